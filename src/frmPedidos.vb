@@ -1,0 +1,741 @@
+Public Class frmPedidos
+    Dim objProveedor As New clsProveedor
+    Dim objProductos As New clsProductos
+    Dim objVentas As New clsVentas
+    Dim objClientes As New clsClientes
+    Dim objPedidos As New clsPedidos
+
+    Private Sub frmPedidos_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+        ' 116 is F5, which reloads the products of the selected category through Button1.
+        If e.KeyValue = 116 Then
+            Button1.PerformClick()
+            e.Handled = True
+        End If
+        If e.KeyValue = 27 Then ' escape
+            txtEan.Text = ""
+            cursorVenta()
+            e.Handled = True
+        End If
+    End Sub
+
+    Private Sub frmPedidos_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Dim objGen As New clsGeneral
+        objGen.insertaLog("Ingresa a formulario pedidos ", 0)
+        frmConfiguracion.Close()
+
+
+        ' In demo mode with over 20 products, the rest of Load is skipped, so the lists stay
+        ' empty.
+        If DEMO = True And DEMOTIEMPO = False Then
+            If objProductos.totalProductos() > 20 Then
+                MessageBox.Show("Error, Versión de prueba no permite mas de 20 productos. Compre nuestro producto para continuar!", "Sistema", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Exit Sub
+            End If
+        End If
+
+        listarComboCategorias()
+        listarComboClientes()
+
+        ' Preselects the document at index 2 and the customer with value 1. Any failure is ignored
+        ' and the form still opens.
+        Try
+
+            cboDocumento.SelectedIndex = 2
+            cboCliente.SelectedValue = 1
+
+        Catch ex As Exception
+
+        End Try
+
+        limpiaIngreso()
+        ' Column 7 is Descuento. Handlers address grid columns by index, so reordering them in the
+        ' designer breaks the pricing code.
+        dgvProductos.Columns(7).DefaultCellStyle.ForeColor = Color.Gray
+        dgvProductos.Columns(7).DefaultCellStyle.Font = New Font("Verdana", 12, FontStyle.Bold)
+        dgvProductos.Columns(7).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
+
+        dgvProductos.Columns(5).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
+
+        ' The document number comes from the fiscal voucher when the fiscal printer is on and a
+        ' positive number is set. Otherwise it comes from ultimaVenta, and falls back to 1 when
+        ' that is not positive.
+        If IMPFISCAL = True And NROVALEFISCAL > 0 Then
+            txtNroDoc.Text = NROVALEFISCAL
+        Else
+            If objVentas.ultimaVenta(IMPFISCAL) > 0 Then
+                txtNroDoc.Text = objVentas.ultimaVenta(IMPFISCAL)
+            Else
+                txtNroDoc.Text = 1
+            End If
+        End If
+
+
+        lblmoneda.Text = SIMBOLOM
+        dgvProductos.Columns(3).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
+        dgvProductos.Columns(6).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
+        dgvProductos.Columns(7).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
+        dgvProductos.Columns(8).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
+
+    End Sub
+    Public Sub cursorVenta()
+
+        ' Focus goes to the barcode box when the scanner option is checked, and to the product
+        ' list otherwise.
+        If chkLector.Checked = True Then
+            txtEan.Select()
+        Else
+            cboProducto.Select()
+        End If
+
+    End Sub
+    Public Sub listarComboCategorias()
+        cboCategoria.DataSource = objProductos.listarcomboCategoriasmtodos
+        cboCategoria.DisplayMember = "Descripcion"
+        cboCategoria.ValueMember = "IDCategoria"
+    End Sub
+    Public Sub listarComboProducto(ByVal categ As Integer)
+        cboProducto.DataSource = objProductos.listarcomboProducto(categ)
+        cboProducto.DisplayMember = "Descripcion"
+        cboProducto.ValueMember = "IDProducto"
+    End Sub
+    Public Sub listarComboClientes()
+        cboCliente.DataSource = objClientes.listarcomboClientes()
+        cboCliente.DisplayMember = "Nombre"
+        cboCliente.ValueMember = "IDCliente"
+    End Sub
+
+    Private Sub btnIngresar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnIngresar.Click
+        If txtCantidad.Text <> "" And txtPrecio.Text <> "" And lblcodigo.Text <> "0" Then
+            Dim dtx As New DataTable
+            Dim x As Double
+            Dim comprado As Boolean
+            Dim dife As Double
+            Dim otrosaldo As Double
+            Dim otrossaldomas As Double
+            Dim total As Double
+            Dim unidad As String
+
+            ' Any open payment form holds the previous total, so it is closed and finishing must
+            ' be started again.
+            frmCobrar.Close()
+
+
+            dtx = objProductos.buscarProductosID(lblcodigo.Text)
+
+            If dtx.Rows.Count > 0 Then
+                unidad = dtx.Rows(0).Item("Unidad")
+            End If
+
+            Dim y As Double
+            ' The loop ends at Count - 2, treating the last grid row as the new-record row, so a
+            ' real line exists only when RowCount is above 1.
+            If dgvProductos.RowCount > 1 Then
+
+                ' If the product is already in the grid, its quantity is added to that row and the
+                ' whole row is repriced on the combined amount. comprado then stops a second row
+                ' being added, and the total is rebuilt from every row's Importe.
+                For i As Integer = 0 To dgvProductos.Rows.Count - 2
+                    y = 0
+                    If dgvProductos.Item(1, i).Value = lblcodigo.Text Then
+                        dgvProductos.Item(4, i).Value = Double.Parse(dgvProductos.Item(4, i).Value) + Double.Parse(txtCantidad.Text)
+
+                        ' Fills the offer fields read below for this product and quantity, so it
+                        ' must run after the quantity is updated.
+                        objProductos.productoOferta(lblcodigo.Text, dgvProductos.Item(4, i).Value)
+                        If unidad = "KILO" Then
+                            ' KILO quantities are grams against a price per kilo, hence the /1000.
+                            ' For example, 8000 per kilo at 250 gr gives 2000.
+                            otrossaldomas = Double.Parse(Double.Parse(dgvProductos.Item(3, i).Value) * Double.Parse(dgvProductos.Item(4, i).Value) / 1000)
+                            If objProductos._cant_minima_oferta > 0 Then
+                                If objProductos._min_vta_igual = True Then
+                                    ' With _min_vta_igual, the offer price covers whole multiples
+                                    ' of the minimum and the remainder goes at normal price. For
+                                    ' example, price 1000, offer 800, minimum 3 and quantity 7
+                                    ' give x = 2 and dife = 1, so y = 800*6 + 1000 = 5800 and the
+                                    ' discount is 1200. The \ operator rounds both operands to
+                                    ' Long first.
+                                    x = Double.Parse(dgvProductos.Item(4, i).Value) \ objProductos._cant_minima_oferta
+                                    dife = Double.Parse(dgvProductos.Item(4, i).Value) Mod objProductos._cant_minima_oferta
+                                    y = Double.Parse(objProductos._precio_oferta * (objProductos._cant_minima_oferta * x) / 1000) + Double.Parse(Double.Parse(dgvProductos.Item(3, i).Value) * dife / 1000)
+                                Else
+                                    ' Without _min_vta_igual, the offer price applies to the
+                                    ' entire quantity.
+                                    y = Double.Parse(Double.Parse(objProductos._precio_oferta) * Double.Parse(dgvProductos.Item(4, i).Value) / 1000)
+                                End If
+                                otrosaldo = otrossaldomas - y
+
+                            Else
+                                otrosaldo = 0
+                                y = otrossaldomas
+                            End If
+                            dgvProductos.Item(5, i).Value = lblUnidadProducto.Text
+                            ' Columns 6, 7 and 8 are Subtotal, Descuento and Importe, rounded per
+                            ' row. The total is the sum of column 8.
+                            dgvProductos.Item(6, i).Value = CLng(otrossaldomas)
+                            dgvProductos.Item(7, i).Value = CLng(otrosaldo)
+                            dgvProductos.Item(8, i).Value = CLng(y)
+                        Else
+                            otrossaldomas = Double.Parse(dgvProductos.Item(3, i).Value) * Double.Parse(dgvProductos.Item(4, i).Value)
+                            If objProductos._cant_minima_oferta > 0 Then
+                                If objProductos._min_vta_igual = True Then
+                                    x = Double.Parse(dgvProductos.Item(4, i).Value) \ objProductos._cant_minima_oferta
+                                    dife = Double.Parse(dgvProductos.Item(4, i).Value) Mod objProductos._cant_minima_oferta
+                                    y = Double.Parse(objProductos._precio_oferta * (objProductos._cant_minima_oferta * x)) + Double.Parse(Double.Parse(dgvProductos.Item(3, i).Value) * dife)
+                                Else
+                                    y = Double.Parse(Double.Parse(objProductos._precio_oferta) * Double.Parse(dgvProductos.Item(4, i).Value))
+                                End If
+                                otrosaldo = otrossaldomas - y
+
+                            Else
+                                otrosaldo = 0
+                                y = otrossaldomas
+                            End If
+                            dgvProductos.Item(5, i).Value = lblUnidadProducto.Text
+                            dgvProductos.Item(6, i).Value = CLng(otrossaldomas)
+                            dgvProductos.Item(7, i).Value = CLng(otrosaldo)
+                            dgvProductos.Item(8, i).Value = CLng(y)
+                        End If
+                        total += y
+                        limpiaIngreso()
+                        comprado = True
+                    Else
+                        total += dgvProductos.Item(8, i).Value
+
+                    End If
+                Next
+                ' Tax is treated as included in the total. For example, total 11900 with IMPUESTO
+                ' 19 gives IVA 2261 and subtotal 9639.
+                txtTotal.Text = CLng(total)
+                txtIva.Text = Double.Parse(Double.Parse(txtTotal.Text) * IMPUESTO / 100)
+                txtSubtotal.Text = Double.Parse(Double.Parse(txtTotal.Text) - Double.Parse(txtIva.Text))
+
+            End If
+            If comprado = False Then
+                objProductos.productoOferta(lblcodigo.Text, txtCantidad.Text)
+                If unidad = "KILO" Then
+                    ' CInt rounds the typed quantity, so fractional grams or units are not kept.
+                    otrossaldomas = CLng(Double.Parse(Double.Parse(txtPrecio.Text) * CInt(txtCantidad.Text) / 1000))
+                    If objProductos._cant_minima_oferta > 0 Then
+                        If objProductos._min_vta_igual = True Then
+                            x = CLng(txtCantidad.Text) \ objProductos._cant_minima_oferta
+                            dife = CDbl(txtCantidad.Text) Mod objProductos._cant_minima_oferta
+                            y = CLng(Double.Parse(objProductos._precio_oferta * (objProductos._cant_minima_oferta * x) / 1000) + Double.Parse(Double.Parse(txtPrecio.Text) * dife / 1000))
+                        Else
+
+                            y = CLng(Double.Parse(Double.Parse(objProductos._precio_oferta) * CInt(txtCantidad.Text) / 1000))
+
+                        End If
+                        otrosaldo = otrossaldomas - y
+                    Else
+                        otrosaldo = 0
+                        y = otrossaldomas
+                    End If
+                    dgvProductos.Rows.Add(dgvProductos.Rows.Count, lblcodigo.Text, cboProducto.Text, txtPrecio.Text, txtCantidad.Text, lblUnidadProducto.Text, otrossaldomas, otrosaldo, y)
+                Else
+                    otrossaldomas = CLng(Double.Parse(Double.Parse(txtPrecio.Text) * CInt(txtCantidad.Text)))
+                    If objProductos._cant_minima_oferta > 0 Then
+                        If objProductos._min_vta_igual = True Then
+                            x = CLng(txtCantidad.Text) \ objProductos._cant_minima_oferta
+                            dife = CDbl(txtCantidad.Text) Mod objProductos._cant_minima_oferta
+                            y = CLng(Double.Parse(objProductos._precio_oferta * (objProductos._cant_minima_oferta * x)) + Double.Parse(Double.Parse(txtPrecio.Text) * dife))
+                        Else
+
+                            y = CLng(Double.Parse(Double.Parse(objProductos._precio_oferta) * CInt(txtCantidad.Text)))
+                        End If
+                        otrosaldo = otrossaldomas - y
+                    Else
+                        otrosaldo = 0
+                        y = otrossaldomas
+                    End If
+
+
+                    dgvProductos.Rows.Add(dgvProductos.Rows.Count, lblcodigo.Text, cboProducto.Text, txtPrecio.Text, txtCantidad.Text, lblUnidadProducto.Text, otrossaldomas, otrosaldo, y)
+                End If
+
+                ' The new-row path adds y to the displayed total instead of summing rows, so
+                ' txtTotal must already equal the sum of column 8.
+                txtTotal.Text = CLng(Double.Parse(txtTotal.Text) + y)
+                txtIva.Text = CLng(Double.Parse(txtTotal.Text) * IMPUESTO / 100)
+                txtSubtotal.Text = CLng(Double.Parse(txtTotal.Text) - Double.Parse(txtIva.Text))
+                limpiaIngreso()
+            End If
+
+
+        Else
+            MessageBox.Show("Ingrese Cantidad y Precio correctamente", "Sistema", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        End If
+
+    End Sub
+    Private Sub insertaAtencionCabecera()
+
+    End Sub
+    Private Sub insertaAtencionDetalle()
+
+    End Sub
+    Private Sub cboDocumento_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboDocumento.SelectedIndexChanged
+        ' Index 2 uses the automatic number and locks the field. Other documents clear it for
+        ' manual entry.
+        If cboDocumento.SelectedIndex = 2 Then
+            If IMPFISCAL = True And NROVALEFISCAL > 0 Then
+                txtNroDoc.Text = NROVALEFISCAL
+            Else
+                If objVentas.ultimaVenta(IMPFISCAL) > 0 Then
+                    txtNroDoc.Text = objVentas.ultimaVenta(IMPFISCAL)
+                Else
+                    txtNroDoc.Text = 1
+                End If
+            End If
+
+            txtNroDoc.Enabled = False
+        Else
+            txtNroDoc.Text = ""
+            txtNroDoc.Enabled = True
+        End If
+    End Sub
+    Private Sub cboProducto_SelectedValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboProducto.SelectedValueChanged
+        ' SelectedValueChanged also fires while DataSource is assigned, before ValueMember is set.
+        ' This guard skips those calls.
+        If cboProducto.ValueMember <> "" Then
+
+            Dim dtx As New DataTable
+            dtx = objProductos.buscarProductosID(cboProducto.SelectedValue)
+            If dtx.Rows.Count > 0 Then
+                txtEan.Text = dtx.Rows(0).Item("EAN")
+                lblcodigo.Text = dtx.Rows(0).Item("IDProducto")
+                txtPrecio.Text = dtx.Rows(0).Item("PVenta")
+                If dtx.Rows(0).Item("Unidad") = "KILO" Then
+                    lblUnidadProducto.Text = "gr."
+                    lbluprecio.Text = "x kilo"
+                Else
+                    lblUnidadProducto.Text = "u."
+                    lbluprecio.Text = "x unidad"
+                End If
+                ' txtPrecio is set first so that txtCantidad_TextChanged tests the new price when
+                ' this assignment fires it.
+                txtCantidad.Text = 1
+                txtCantidad.Focus()
+            Else
+                lblUnidadProducto.Text = ""
+                txtPrecio.Text = "0"
+                lblcodigo.Text = "0"
+                txtEan.Text = ""
+                cursorVenta()
+            End If
+
+
+        End If
+
+    End Sub
+
+    Private Sub txtEan_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtEan.KeyPress
+        ' Enter looks up the typed code, and spaces are dropped from it.
+        If e.KeyChar = Chr(13) Then
+            productoxean()
+        End If
+        If e.KeyChar = " " Then
+            e.KeyChar = Nothing
+        End If
+
+    End Sub
+    Public Sub productoxean()
+
+        Dim readLine, prefix As String
+        Dim dtx As New DataTable
+        Dim pos1, pos2 As Integer
+        readLine = txtEan.Text.Trim
+        If prefix = "24" Then
+            pos1 = Integer.Parse(Mid(readLine, 3, 5))
+            pos2 = Integer.Parse(Mid(readLine, 8, 5))
+            readLine = pos1
+        End If
+        dtx = objProductos.buscarProductosxEan2(readLine)
+        If dtx.Rows.Count > 0 Then
+            cboProducto.Text = dtx.Rows(0).Item("Descripcion")
+            lblcodigo.Text = dtx.Rows(0).Item("IDProducto")
+            ' This query names the price column "P. Venta", unlike "PVenta" from
+            ' buscarProductosID.
+            txtPrecio.Text = dtx.Rows(0).Item("P. Venta")
+            If dtx.Rows(0).Item("Unidad") = "KILO" Then
+                lblUnidadProducto.Text = "gr."
+                lbluprecio.Text = "x kilo"
+            Else
+                lblUnidadProducto.Text = "u."
+                lbluprecio.Text = "x unidad"
+            End If
+            If prefix = "24" Then
+                txtCantidad.Text = pos2
+                btnIngresar.PerformClick()
+            Else
+                txtCantidad.Text = 1
+                txtCantidad.Focus()
+            End If
+
+        Else
+            MessageBox.Show("Producto no esta registrado " & readLine, "Sistema", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            lblUnidadProducto.Text = ""
+            lblcodigo.Text = "0"
+            txtPrecio.Text = "0"
+            txtEan.Text = ""
+            txtCantidad.Enabled = True
+
+            cursorVenta()
+        End If
+
+    End Sub
+    Private Sub btnGuardar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnGuardar.Click
+        ' Expects lblidatencion to hold a number, 0 for a new attention. The id returned by
+        ' insertaAtencion is kept there so later saves modify instead of insert.
+        If CDbl(lblidatencion.Text) > 0 Then
+            objPedidos.modificaAtencion(lblidatencion.Text, cboCliente.SelectedValue, IDUSUARIO, txtTotal.Text)
+        Else
+            lblidatencion.Text = objPedidos.insertaAtencion(cboCliente.SelectedValue, lblidmesa.Text, IDUSUARIO, txtTotal.Text)
+        End If
+
+        If CDbl(lblidatencion.Text) > 0 Then
+            ' Details are replaced wholesale so the stored lines mirror the grid. If the insert
+            ' fails, the attention is left with no lines.
+            objPedidos.eliminaDetalleAtencion(lblidatencion.Text)
+            If dgvProductos.Rows.Count > 0 Then
+                objPedidos.insertaDetalleAtencion(lblidatencion.Text)
+            End If
+
+            MessageBox.Show("Guardado correcto")
+
+        End If
+
+    End Sub
+    Public Sub confirmaVenta(ByVal pagacon As Double, ByVal fiado As Integer, ByVal efectivo As Double, ByVal tcredito As Double, ByVal tdebito As Double, ByVal vuelto As String, ByVal textopaga As String, ByVal recargodespacho As Double, ByVal vtaexterna As Long, ByVal observaciondespacho As String, ByVal totalpagar As Double)
+
+        If objVentas.insertaVenta(cboCliente.SelectedValue, IDUSUARIO, txtNroDoc.Text, CDbl(txtTotal.Text), cboDocumento.SelectedIndex, pagacon, fiado, efectivo, tcredito, tdebito, recargodespacho, vtaexterna, observaciondespacho, "Pedido", lblidatencion.Text) Then
+
+            ' The form is closed before the confirmation appears. The sale is tagged "Pedido" and
+            ' linked to this attention.
+            Me.Close()
+
+            MessageBox.Show("Operación correcta")
+
+        Else
+            MessageBox.Show("Errores al registrar venta", "Sistema", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        End If
+
+    End Sub
+    Private Sub nuevaVenta()
+
+        txtIva.Text = "0"
+        txtTotal.Text = "0"
+        txtSubtotal.Text = "0"
+        cboDocumento.SelectedIndex = 2
+        dgvProductos.Rows.Clear()
+        txtNroDoc.Text = objVentas.ultimaVenta(IMPFISCAL)
+        cursorVenta()
+    End Sub
+    Private Sub txtPrecio_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtPrecio.KeyPress
+        If e.KeyChar = Chr(13) Then
+            txtCantidad.Focus()
+        End If
+        ' Only characters 44 to 57 and backspace pass. Enter moves focus before it is discarded by
+        ' this filter.
+        If (e.KeyChar < Chr(44) Or e.KeyChar > Chr(57)) And e.KeyChar <> Chr(8) Then
+            e.KeyChar = Nothing
+        End If
+        ' One configured character is swapped for another before it reaches the box.
+        If e.KeyChar = Chr(CARACTMAL) Then
+            e.KeyChar = Chr(CARACTREPL)
+        End If
+
+    End Sub
+    Private Sub btnEliminar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnEliminar.Click
+        If dgvProductos.CurrentRow Is Nothing Then
+            MessageBox.Show("Seleccione Registros")
+        Else
+            Try
+                ' Removing a row subtracts its Importe from the total before the row goes.
+                Dim x As Double = Double.Parse(dgvProductos.Item(8, dgvProductos.CurrentRow.Index).Value)
+                txtTotal.Text = Double.Parse(txtTotal.Text) - x
+                txtIva.Text = Double.Parse(Double.Parse(txtTotal.Text) * 0.19)
+                txtSubtotal.Text = Double.Parse(Double.Parse(txtTotal.Text) - Double.Parse(txtIva.Text))
+                dgvProductos.Rows.RemoveAt(dgvProductos.CurrentRow.Index)
+            Catch ex As Exception
+
+            End Try
+
+        End If
+    End Sub
+    Private Sub txtCantidad_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtCantidad.KeyPress
+        If e.KeyChar = Chr(13) And CDbl(txtPrecio.Text) > 0 Then
+            btnIngresar.PerformClick()
+
+        End If
+        ' And binds tighter than Or, so '-' is rejected even though it lies inside the 44 to 57
+        ' range. Enter only triggers entry when the price is positive.
+        If (e.KeyChar < Chr(44) Or e.KeyChar > Chr(57)) And e.KeyChar <> Chr(8) Or e.KeyChar = "-" Or e.KeyChar = "+" Then
+            e.KeyChar = Nothing
+        End If
+        If e.KeyChar = Chr(CARACTMAL) Then
+            e.KeyChar = Chr(CARACTREPL)
+        End If
+    End Sub
+    ''' <summary>
+    ''' Price and lblcodigo are kept, so the same product can be entered again just by typing a new
+    ''' quantity.
+    ''' </summary>
+    Public Sub limpiaIngreso()
+        txtCantidad.Text = ""
+        txtEan.Text = ""
+        cursorVenta()
+    End Sub
+
+    Private Sub txtNroDoc_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtNroDoc.KeyPress
+        If e.KeyChar = Chr(13) Then
+            cboCliente.Focus()
+        End If
+
+    End Sub
+
+    Private Sub txtCantidad_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtCantidad.TextChanged
+        If txtPrecio.Text < 1 Then
+            txtCantidad.Text = 0
+        End If
+    End Sub
+
+    Private Sub btnNueva_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        nuevaVenta()
+    End Sub
+
+
+    Private Sub dgvProductos_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvProductos.CellContentClick
+
+
+    End Sub
+
+    Private Sub dgvProductos_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles dgvProductos.KeyUp
+        ' 46 is the Delete key.
+        If e.KeyValue = 46 Then ' suprimir
+            btnEliminar.PerformClick()
+            e.Handled = True
+        End If
+    End Sub
+
+    Private Sub cboProducto_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboProducto.SelectedIndexChanged
+
+    End Sub
+
+    Private Sub GroupBox2_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs)
+
+    End Sub
+
+    Private Sub Panel1_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Panel1.Paint
+
+    End Sub
+
+    Private Sub txtPrecio_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtPrecio.TextChanged
+
+    End Sub
+
+    Private Sub txtEan_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtEan.TextChanged
+
+    End Sub
+
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+
+        Dim ds As New DataSet
+
+    End Sub
+
+    Private Sub PrintDocument1_PrintPage(ByVal sender As System.Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs)
+        e.Graphics.DrawString(Me.Label1.Text, Me.Label1.Font, Brushes.Black, 100.0F, 100.0F)
+        e.Graphics.PageUnit = GraphicsUnit.Inch
+    End Sub
+
+    Private Sub btnImprimir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+
+    End Sub
+
+    Private Sub Button1_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+        listarComboProducto(cboCategoria.SelectedValue)
+    End Sub
+
+    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
+        frmProductos.Show()
+        frmProductos.Focus()
+    End Sub
+
+    Private Sub btnActualizarCliente_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnActualizarCliente.Click
+        listarComboClientes()
+    End Sub
+
+    Private Sub btnNuevoCliente_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnNuevoCliente.Click
+        frmClientes.Show()
+        frmClientes.Focus()
+    End Sub
+
+    Private Sub btnmas_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnmas.Click
+        If dgvProductos.CurrentRow Is Nothing Then
+            MessageBox.Show("Seleccione Registros")
+        Else
+            cantidadproducto(True)
+        End If
+    End Sub
+    ''' <summary>
+    ''' Steps a "u." row up or down by one and reprices it with its offer. Weight rows and results
+    ''' below zero are left untouched. The total moves by the absolute change in Importe, with the
+    ''' sign taken from the direction. For example, at price 1000 with no offer, going from 2 to 3
+    ''' moves Importe from 2000 to 3000, so the total rises by 1000. Any exception is swallowed
+    ''' before the row cells are written.
+    ''' </summary>
+    Public Sub cantidadproducto(ByVal suma As Boolean)
+        Try
+            Dim diferen, aux As Double
+            Dim x As Integer
+            Dim cociente, resto As Double
+
+            Dim productodid As String
+            Dim idfila As Integer
+
+            Dim cantidad As Integer
+            Dim precioVentaa As Integer
+            Dim losaldomas As Double
+            Dim otrosaldo As Double
+            Dim y As Double
+            Dim unidad As String
+
+            idfila = dgvProductos.CurrentRow.Index
+
+            cantidad = dgvProductos.Item(4, idfila).Value
+            unidad = dgvProductos.Item(5, idfila).Value
+            If suma = True Then
+                cantidad = cantidad + 1
+            Else
+                cantidad = cantidad - 1
+            End If
+
+
+            If cantidad >= 0 And unidad.Equals("u.") Then
+
+                productodid = dgvProductos.Item(1, idfila).Value
+                precioVentaa = dgvProductos.Item(3, idfila).Value
+                otrosaldo = dgvProductos.Item(8, idfila).Value
+
+                x = objProductos.existeEanProducto(productodid)
+                objProductos.productoOferta(x, cantidad)
+                ' Obtiene cantidad apra evaluar ofertas
+
+                y = Double.Parse(precioVentaa) * Double.Parse(cantidad)
+
+                If objProductos._cant_minima_oferta > 0 Then
+                    If objProductos._min_vta_igual = True Then
+                        cociente = Double.Parse(cantidad) \ objProductos._cant_minima_oferta
+                        resto = Double.Parse(cantidad) Mod objProductos._cant_minima_oferta
+                        losaldomas = Double.Parse(objProductos._precio_oferta * (objProductos._cant_minima_oferta * cociente)) + Double.Parse(Double.Parse(precioVentaa) * resto)
+                    Else
+                        losaldomas = Double.Parse(Double.Parse(objProductos._precio_oferta) * Double.Parse(cantidad))
+
+                    End If
+
+                    diferen = y - losaldomas
+                Else
+                    diferen = 0
+                    losaldomas = y
+                End If
+                aux = losaldomas - otrosaldo
+                If aux < 0 Then
+                    aux = aux * -1
+                End If
+                If suma = True Then
+                    txtTotal.Text = Double.Parse(txtTotal.Text) + aux
+                Else
+                    txtTotal.Text = Double.Parse(txtTotal.Text) - aux
+                End If
+
+                txtIva.Text = Double.Parse(Double.Parse(txtTotal.Text) * 0.19)
+                txtSubtotal.Text = Double.Parse(Double.Parse(txtTotal.Text) - Double.Parse(txtIva.Text))
+                dgvProductos.Item(4, idfila).Value = cantidad
+                dgvProductos.Item(6, idfila).Value = CLng(y)
+                dgvProductos.Item(7, idfila).Value = CLng(diferen)
+                dgvProductos.Item(8, idfila).Value = CLng(losaldomas)
+            End If
+
+        Catch ex As Exception
+
+        End Try
+    End Sub
+
+    Private Sub btnmenos_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnmenos.Click
+        If dgvProductos.CurrentRow Is Nothing Then
+            MessageBox.Show("Seleccione Registros")
+        Else
+            cantidadproducto(False)
+        End If
+    End Sub
+
+    Private Sub btnCancelarPedido_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancelarPedido.Click
+        Dim trans As MsgBoxResult
+        ' The dialog calls this freeing the table. Lines and attention are deleted before the
+        ' table state changes.
+        trans = MessageBox.Show("¿Está seguro que desea eliminar atencion y dejar mesa " & lblidmesa.Text & "libre? ", "Sistema", MessageBoxButtons.OKCancel, MessageBoxIcon.Information)
+        If trans = MsgBoxResult.Ok Then
+            ' And evaluates both deletes even if the first returns False. The table is set to
+            ' state 1 only when both succeed.
+            If objPedidos.eliminaAtencion(lblidatencion.Text) And objPedidos.eliminaDetalleAtencion(lblidatencion.Text) Then
+                objPedidos.modificaEstadoMesa(lblidmesa.Text, 1)
+                MessageBox.Show("Operación correcta")
+                Me.Close()
+            End If
+        End If
+    End Sub
+
+    Private Sub btnTerminarPedido_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnTerminarPedido.Click
+        'BUscar si caja está abierta
+        Dim dtx As New DataTable
+        Dim objGeneral As New clsGeneral
+        dtx = objGeneral.cajaAbierta()
+        ' Exactly one open cash box is required, and its code is kept in CODIGOCAJAOPERACION for
+        ' the sale. Otherwise the form closes.
+        If dtx.Rows.Count <> 1 Then
+            MessageBox.Show("Para Terminar pedido primero debe abrir caja ", "Sistema", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Me.Close()
+            Exit Sub
+        Else
+            CODIGOCAJAOPERACION = dtx.Rows(0).Item("Codigo")
+        End If
+
+        ' Requires at least one real grid line besides the new-record row and a positive total.
+        If txtNroDoc.Text <> "" And cboProducto.Text <> "" And dgvProductos.RowCount > 1 And cboDocumento.Text <> "" And CDbl(txtTotal.Text) > 0 Then
+
+            If objVentas.existeFolioVenta(txtNroDoc.Text) = True Then
+                MessageBox.Show("Ya existe una venta para dicho documento", "Sistema", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Else
+                frmCobrar.lbldesde.Text = "Pedido"
+                frmCobrar.lblSubTotalPagar.Text = CLng(txtTotal.Text)
+                ' Prefills a 10 percent surcharge with no decimals. For example, a total of 25000
+                ' gives 2500 before group separators.
+                frmCobrar.txtRecargo.Text = FormatNumber(CLng(txtTotal.Text) * 0.1, 0)
+                frmCobrar.txtObservaciones.Text = "Propina es recargo en este item"
+                frmCobrar.Show()
+            End If
+
+        Else
+            MessageBox.Show("Error al querer guardar con datos Faltantes", "Sistema", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        End If
+
+    End Sub
+
+
+    Private Sub btnlacuenta_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnlacuenta.Click
+        ' After printing, the table is set to state 3.
+        frmPrincipal.imprimir(4, lblidatencion.Text, 0, 0, 0, 0, "", txtTotal.Text, lblmesa.Text, Me)
+        objPedidos.modificaEstadoMesa(lblidmesa.Text, 3)
+    End Sub
+
+    Private Sub cboCategoria_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboCategoria.SelectedIndexChanged
+
+    End Sub
+
+    Private Sub cboCategoria_SelectedValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboCategoria.SelectedValueChanged
+        ' The same guard applies here, because listarComboCategorias sets DataSource before
+        ' ValueMember.
+        If cboCategoria.ValueMember <> "" Then
+            listarComboProducto(cboCategoria.SelectedValue)
+        End If
+    End Sub
+End Class

@@ -1,0 +1,5 @@
+''' <summary>
+''' Purchases. frmCompraVenta keeps an instance and calls nothing on it.
+''' </summary>
+Public Class clsCompras
+End Class

@@ -1,0 +1,2 @@
+Public Class frmClientes
+End Class

@@ -1,0 +1,2 @@
+Public Class frmConfiguracion
+End Class

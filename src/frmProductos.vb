@@ -1,0 +1,2 @@
+Public Class frmProductos
+End Class

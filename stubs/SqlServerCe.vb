@@ -94,11 +94,24 @@ Namespace System.Data.SqlServerCe
             SelectCommand = New SqlCeCommand(selectCommandText, selectConnection)
         End Sub
 
-        ''' <summary>Opens a closed connection for the read and leaves it as it was found.</summary>
+        ''' <summary>
+        ''' Opens a closed connection for the read and leaves it as it was found. SQLite's 64-bit
+        ''' integers come back as Int32, as SQL CE gives its int columns, counts and sums.
+        ''' </summary>
         Public Function Fill(ByVal dataTable As DataTable) As Integer
+            Dim leida As New DataTable
             Using da As New SqliteDataAdapter(SelectCommand.ToSqlite())
-                Return da.Fill(dataTable)
+                da.Fill(leida)
             End Using
+            Dim tabla = leida.Clone()
+            For Each c As DataColumn In tabla.Columns
+                If c.DataType Is GetType(Long) Then c.DataType = GetType(Integer)
+            Next
+            For Each r As DataRow In leida.Rows
+                tabla.Rows.Add(r.ItemArray)
+            Next
+            dataTable.Merge(tabla, False, MissingSchemaAction.Add)
+            Return tabla.Rows.Count
         End Function
     End Class
 

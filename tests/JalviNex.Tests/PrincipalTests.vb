@@ -1,0 +1,73 @@
+''' <summary>frmPrincipal, the main window that frmLogin shows after a good login.</summary>
+Public Class PrincipalTests
+
+    <Fact>
+    Public Sub Al_abrir_carga_la_configuracion_y_los_permisos()
+        Programa.Entra()
+        Dim gen As New clsGeneral
+        gen.updateDatosConfiguracion("2", "PDF", "420", "12")
+        ' Profile 2 without Ver on module 15 (Stock).
+        Assert.True(gen.updatePermiso(34, 0, 1, 1, 1))
+        MONEDA = 0 : SIMBOLOM = "" : IDPERFIL = 2
+        Try
+            UI.Run(Sub()
+                       Dim f As New frmPrincipal
+                       f.Show()
+                       Assert.Equal(14, MONEDA)
+                       Assert.Equal("$", SIMBOLOM)
+                       Assert.Equal("PDF", NOMBREIMPRESORA)
+                       Assert.Equal("420", ANCHOPAPEL)
+                       Assert.Equal("12", ALTOPAPEL)
+                       Assert.False(f.mnuStock.Enabled)
+                       Assert.True(f.mnuVentas.Enabled)
+                       f.Hide()
+                   End Sub)
+        Finally
+            gen.updatePermiso(34, 1, 1, 1, 1)
+            gen.updateDatosConfiguracion("2", "", "320", "10")
+            Programa.Entra()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Una_mesa_abre_su_pedido_y_la_cuenta_imprime_sus_lineas()
+        Programa.Entra()
+        Dim idprod = Datos.Producto(1200)
+        UI.Run(Sub()
+                   Dim principal = JalviNex.My.MyProject.Forms.frmPrincipal
+                   principal.Show()
+                   Dim boton = principal.flpMesas.Controls("mesa7")
+                   DirectCast(boton, Button).PerformClick()
+                   Dim ped = JalviNex.My.MyProject.Forms.frmPedidos
+                   Assert.Equal("7", ped.lblidmesa.Text)
+                   Assert.Equal("0", ped.lblidatencion.Text)
+                   Elige(ped.cboCategoria, 0)
+                   Elige(ped.cboProducto, idprod)
+                   ped.txtCantidad.Text = "2"
+                   ped.btnIngresar.PerformClick()
+                   ped.btnGuardar.PerformClick()
+                   ped.Close()
+                   Assert.Contains("Ocupada", principal.flpMesas.Controls("mesa7").Text)
+                   DirectCast(principal.flpMesas.Controls("mesa7"), Button).PerformClick()
+                   ped = JalviNex.My.MyProject.Forms.frmPedidos
+                   Assert.NotEqual("0", ped.lblidatencion.Text)
+                   Assert.Equal(1, ped.dgvProductos.Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow))
+                   Assert.Equal(CStr(idprod), CStr(ped.dgvProductos.Item(1, 0).Value))
+                   Assert.Equal("2400", ped.txtTotal.Text)
+                   ped.btnlacuenta.PerformClick()
+                   Assert.Contains("  2 u.   $2400", principal.lineasTicket)
+                   Assert.Contains("TOTAL: $2400", principal.lineasTicket)
+                   ped.Close()
+                   Assert.Contains("La cuenta", principal.flpMesas.Controls("mesa7").Text)
+               End Sub)
+    End Sub
+
+    ''' <summary>
+    ''' Picks the item as a user does. Under Mono, binding a list selects its first item without
+    ''' raising SelectedValueChanged, so the pick starts from no selection.
+    ''' </summary>
+    Public Shared Sub Elige(ByVal combo As ComboBox, ByVal valor As Object)
+        combo.SelectedIndex = -1
+        combo.SelectedValue = valor
+    End Sub
+End Class

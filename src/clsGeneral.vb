@@ -17,7 +17,10 @@ Public Class clsGeneral
         Dim cmd As New SqlCeCommand(_query, oBcn._cnn())
         cmd.Parameters.AddWithValue("@evento", If(evento, ""))
         Try
-
+            If oBcn._cnn.State = ConnectionState.Closed Then
+                oBcn._cnn.Open()
+            End If
+            cmd.ExecuteNonQuery()
             Return True
 
         Catch ex As Exception

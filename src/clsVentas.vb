@@ -439,7 +439,7 @@ Public Class clsVentas
                     dataA.Fill(dt)
 
                     For n As Integer = 0 To dt.Rows.Count - 1
-                        rep.insertar_ingreso_salida_rapida(IDUSUARIO, dt.Rows(n).Item("IDProducto"), grilla.Rows(i).Cells(4).Value * dt.Rows(n).Item("Cantidad") * -1, Date.Now.ToString("yyyy-MM-dd HH:mm:ss"), "Insumo en Venta " & IDVenta)
+                        rep.insertar_ingreso_salida_rapida(IDUSUARIO, dt.Rows(n).Item("IDProducto"), grilla.Rows(i).Cells(4).Value * dt.Rows(n).Item("Cantidad") * -1, Date.Now.ToString("yyyy-MM-dd HH:mm:ss"), "Insumo Venta " & IDVenta)
                     Next
 
                 End If

@@ -103,9 +103,15 @@ Public Class frmPrincipal
             Next
             frmPedidos.txtTotal.Text = total
             frmPedidos.txtIva.Text = CLng(total * IMPUESTO / 100)
-            frmPedidos.txtSubtotal.Text = CLng(total - CLng(total * IMPUESTO / 100))
+            frmPedidos.txtSubtotal.Text = CLng(total - CLng(frmPedidos.txtIva.Text))
         End If
-        AddHandler frmPedidos.FormClosed, Sub() listaMesas()
+        ' Once per order window, however often its table is clicked.
+        RemoveHandler frmPedidos.FormClosed, AddressOf pedido_FormClosed
+        AddHandler frmPedidos.FormClosed, AddressOf pedido_FormClosed
+    End Sub
+
+    Private Sub pedido_FormClosed(ByVal sender As Object, ByVal e As FormClosedEventArgs)
+        listaMesas()
     End Sub
 
     ''' <summary>

@@ -10,15 +10,11 @@ Public Module Datos
         Return prod.existeEanProducto(nombre)
     End Function
 
-    ''' <summary>Opens the till as frmCaja's Abrir does.</summary>
+    ''' <summary>Opens the till with frmCaja's Abrir, unless it is open already.</summary>
     Public Sub AbreCaja()
-        Dim gen As New clsGeneral
-        Dim abierta = gen.cajaAbierta()
-        If abierta.Rows.Count = 1 Then
-            CODIGOCAJAOPERACION = abierta.Rows(0)("Codigo")
-        Else
-            CODIGOCAJAOPERACION = gen.getUltimoIDCajaOperacion()
-            Assert.True(gen.abreCaja())
-        End If
+        Dim caja = JalviNex.My.MyProject.Forms.frmCaja
+        caja.Show()
+        If caja.btnAbrirCaja.Enabled Then caja.btnAbrirCaja.PerformClick()
+        caja.Close()
     End Sub
 End Module

@@ -28,7 +28,10 @@ Public Class frmAtenciones
         lblTotal.Text = SIMBOLOM & " " & puntos(totalsp, 0)
         lblPropina.Text = SIMBOLOM & " " & puntos(propina, 0)
         lblsumatotal.Text = SIMBOLOM & " " & puntos(propina + totalsp, 0)
+        ' Columns are sized to the cells once bound: Mono's grid fails to bind rows while it
+        ' sizes them itself.
         Me.dgvAtenciones.DataSource = DT
+        Me.dgvAtenciones.AutoResizeColumns(DataGridViewAutoSizeColumnsMode.DisplayedCells)
         Me.dgvAtenciones.Refresh()
 
     End Sub
@@ -52,6 +55,7 @@ Public Class frmAtenciones
             DT = objPedido.listaDetalleAtencion(idpedido)
 
             Me.dgvDetalle.DataSource = DT
+            Me.dgvDetalle.AutoResizeColumns(DataGridViewAutoSizeColumnsMode.DisplayedCells)
 
         Catch ex As Exception
 

@@ -399,7 +399,7 @@ Partial Class frmCompraVenta
         'dgvDetalleVentas
         '
         Me.dgvDetalleVentas.AllowUserToDeleteRows = False
-        Me.dgvDetalleVentas.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.DisplayedCells
+        Me.dgvDetalleVentas.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.None
         Me.dgvDetalleVentas.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         Me.dgvDetalleVentas.Location = New System.Drawing.Point(6, 285)
         Me.dgvDetalleVentas.MultiSelect = False
@@ -413,7 +413,7 @@ Partial Class frmCompraVenta
         'dgvVentas
         '
         Me.dgvVentas.AllowUserToDeleteRows = False
-        Me.dgvVentas.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.DisplayedCells
+        Me.dgvVentas.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.None
         Me.dgvVentas.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         Me.dgvVentas.Location = New System.Drawing.Point(6, 50)
         Me.dgvVentas.MultiSelect = False
@@ -477,7 +477,7 @@ Partial Class frmCompraVenta
         'dgvDetalleFiado
         '
         Me.dgvDetalleFiado.AllowUserToDeleteRows = False
-        Me.dgvDetalleFiado.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.DisplayedCells
+        Me.dgvDetalleFiado.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.None
         DataGridViewCellStyle11.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleLeft
         DataGridViewCellStyle11.BackColor = System.Drawing.SystemColors.Control
         DataGridViewCellStyle11.Font = New System.Drawing.Font("Maiandra GD", 10.0!, System.Drawing.FontStyle.Bold)
@@ -529,7 +529,7 @@ Partial Class frmCompraVenta
         'dgvFiados
         '
         Me.dgvFiados.AllowUserToDeleteRows = False
-        Me.dgvFiados.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.DisplayedCells
+        Me.dgvFiados.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.None
         DataGridViewCellStyle14.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleLeft
         DataGridViewCellStyle14.BackColor = System.Drawing.SystemColors.Control
         DataGridViewCellStyle14.Font = New System.Drawing.Font("Maiandra GD", 10.0!, System.Drawing.FontStyle.Bold)

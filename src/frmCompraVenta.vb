@@ -70,7 +70,10 @@ Public Class frmCompraVenta
         End If
         _totFiado = total
         lblTotalFiado.Text = SIMBOLOM & " " & total
+        ' Columns are sized to the cells once bound: Mono's grid fails to bind rows while it
+        ' sizes them itself.
         dgvFiados.DataSource = dt
+        dgvFiados.AutoResizeColumns(DataGridViewAutoSizeColumnsMode.DisplayedCells)
         dgvFiados.Refresh()
 
         If dt.Rows.Count > 0 Then
@@ -143,6 +146,7 @@ Public Class frmCompraVenta
         lbltcredito.Text = SIMBOLOM & " " & encredito
         lbltdebito.Text = SIMBOLOM & " " & endebito
         dgvVentas.DataSource = dt
+        dgvVentas.AutoResizeColumns(DataGridViewAutoSizeColumnsMode.DisplayedCells)
         dgvVentas.Refresh()
         If dt.Rows.Count > 0 Then
 
@@ -178,6 +182,7 @@ Public Class frmCompraVenta
             ' column 9 holds the line id used when deleting a line.
             dt = objVentas.detalleVenta(id)
             dgvDetalleVentas.DataSource = dt
+            dgvDetalleVentas.AutoResizeColumns(DataGridViewAutoSizeColumnsMode.DisplayedCells)
             If dt.Rows.Count > 0 Then
                 dgvDetalleVentas.Columns(8).HeaderText = "Costo(" & SIMBOLOM & ")"
             End If
@@ -299,6 +304,7 @@ Public Class frmCompraVenta
             _fiador = dgvFiados.Item(1, dgvFiados.CurrentRow.Index).Value
 
             dgvDetalleFiado.DataSource = objVentas.detalleVenta(id)
+            dgvDetalleFiado.AutoResizeColumns(DataGridViewAutoSizeColumnsMode.DisplayedCells)
 
             dgvDetalleFiado.Columns(3).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
             dgvDetalleFiado.Columns(4).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight

@@ -74,7 +74,10 @@ Public Class frmMovimientoStock
 
         lblunidad.Text = unidad & " u."
 
+        ' Columns are sized to the cells once bound: Mono's grid fails to bind rows while it
+        ' sizes them itself.
         dgvStock.DataSource = dtb
+        dgvStock.AutoResizeColumns(DataGridViewAutoSizeColumnsMode.DisplayedCells)
         dgvStock.Refresh()
     End Sub
     Public Sub listarComboCategorias()

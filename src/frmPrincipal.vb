@@ -35,9 +35,9 @@ Public Class frmPrincipal
         frmLogin.Close()
     End Sub
 
-    Private Sub MenuStrip1_ItemClicked(ByVal sender As Object, ByVal e As ToolStripItemClickedEventArgs) Handles MenuStrip1.ItemClicked
+    Private Sub mnu_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuCaja.Click, mnuVentas.Click, mnuAtenciones.Click, mnuCompraVenta.Click, mnuStock.Click, mnuMovimientoStock.Click, mnuPerdidas.Click, mnuProductos.Click, mnuCategorias.Click, mnuClientes.Click, mnuUsuarios.Click, mnuPermisos.Click, mnuConfiguracion.Click, mnuRespaldo.Click, mnuBorrar.Click, mnuSalir.Click
         Dim pantalla As Form = Nothing
-        Select Case e.ClickedItem.Name
+        Select Case DirectCast(sender, ToolStripItem).Name
             Case "mnuCaja" : pantalla = frmCaja
             Case "mnuVentas" : pantalla = Ventas
             Case "mnuAtenciones" : pantalla = frmAtenciones
@@ -168,10 +168,13 @@ Public Class frmPrincipal
     End Sub
 
     Private Sub imprimeTicket(ByVal sender As Object, ByVal e As PrintPageEventArgs)
+        ' The lines are placed in hundredths of an inch, like the paper size; Mono's printing
+        ' graphics take points instead.
+        Dim escala As Single = If(Type.GetType("Mono.Runtime") Is Nothing, 1, 0.72F)
         Using fuente As New Font("Courier New", 8)
             Dim y As Single = e.MarginBounds.Top
             For Each linea As String In lineasTicket
-                e.Graphics.DrawString(linea, fuente, Brushes.Black, e.MarginBounds.Left, y)
+                e.Graphics.DrawString(linea, fuente, Brushes.Black, e.MarginBounds.Left * escala, y * escala)
                 y += 16
             Next
         End Using

@@ -22,13 +22,313 @@ Partial Class frmProductos
     'No lo modifique con el editor de código.
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
+        Me.lblEAN = New System.Windows.Forms.Label()
+        Me.txtEAN = New System.Windows.Forms.TextBox()
+        Me.lblDescripcion = New System.Windows.Forms.Label()
+        Me.txtDescripcion = New System.Windows.Forms.TextBox()
+        Me.lblCategoria = New System.Windows.Forms.Label()
+        Me.cboCategoria = New System.Windows.Forms.ComboBox()
+        Me.lblPrecioSinIva = New System.Windows.Forms.Label()
+        Me.txtPrecioSinIva = New System.Windows.Forms.TextBox()
+        Me.lblIva = New System.Windows.Forms.Label()
+        Me.txtIva = New System.Windows.Forms.TextBox()
+        Me.lblPrecioConIva = New System.Windows.Forms.Label()
+        Me.txtPrecioConIva = New System.Windows.Forms.TextBox()
+        Me.lblGanancia = New System.Windows.Forms.Label()
+        Me.txtGanancia = New System.Windows.Forms.TextBox()
+        Me.lblPrecioVenta = New System.Windows.Forms.Label()
+        Me.txtPrecioVenta = New System.Windows.Forms.TextBox()
+        Me.lblUnidad = New System.Windows.Forms.Label()
+        Me.cboUnidad = New System.Windows.Forms.ComboBox()
+        Me.lblStockMinimo = New System.Windows.Forms.Label()
+        Me.txtStockMinimo = New System.Windows.Forms.TextBox()
+        Me.lblStock = New System.Windows.Forms.Label()
+        Me.txtStock = New System.Windows.Forms.TextBox()
+        Me.chkVentaSinStock = New System.Windows.Forms.CheckBox()
+        Me.chkCompuesto = New System.Windows.Forms.CheckBox()
+        Me.chkInsumo = New System.Windows.Forms.CheckBox()
+        Me.lblID = New System.Windows.Forms.Label()
+        Me.btnNuevo = New System.Windows.Forms.Button()
+        Me.btnGuardar = New System.Windows.Forms.Button()
+        Me.btnModificar = New System.Windows.Forms.Button()
+        Me.btnEliminar = New System.Windows.Forms.Button()
+        Me.lblBCategoria = New System.Windows.Forms.Label()
+        Me.cboBCategoria = New System.Windows.Forms.ComboBox()
+        Me.dgvProductos = New System.Windows.Forms.DataGridView()
         Me.SuspendLayout()
+        '
+        'lblEAN
+        '
+        Me.lblEAN.Location = New System.Drawing.Point(12, 15)
+        Me.lblEAN.Size = New System.Drawing.Size(110, 20)
+        Me.lblEAN.Text = "EAN"
+        Me.lblEAN.Name = "lblEAN"
+        '
+        'txtEAN
+        '
+        Me.txtEAN.Location = New System.Drawing.Point(125, 12)
+        Me.txtEAN.Size = New System.Drawing.Size(150, 20)
+        Me.txtEAN.Name = "txtEAN"
+        '
+        'lblDescripcion
+        '
+        Me.lblDescripcion.Location = New System.Drawing.Point(12, 45)
+        Me.lblDescripcion.Size = New System.Drawing.Size(110, 20)
+        Me.lblDescripcion.Text = "Descripción"
+        Me.lblDescripcion.Name = "lblDescripcion"
+        '
+        'txtDescripcion
+        '
+        Me.txtDescripcion.Location = New System.Drawing.Point(125, 42)
+        Me.txtDescripcion.Size = New System.Drawing.Size(300, 20)
+        Me.txtDescripcion.Name = "txtDescripcion"
+        '
+        'lblCategoria
+        '
+        Me.lblCategoria.Location = New System.Drawing.Point(12, 75)
+        Me.lblCategoria.Size = New System.Drawing.Size(110, 20)
+        Me.lblCategoria.Text = "Categoría"
+        Me.lblCategoria.Name = "lblCategoria"
+        '
+        'cboCategoria
+        '
+        Me.cboCategoria.Location = New System.Drawing.Point(125, 72)
+        Me.cboCategoria.Size = New System.Drawing.Size(200, 21)
+        Me.cboCategoria.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.cboCategoria.Name = "cboCategoria"
+        '
+        'lblPrecioSinIva
+        '
+        Me.lblPrecioSinIva.Location = New System.Drawing.Point(12, 105)
+        Me.lblPrecioSinIva.Size = New System.Drawing.Size(110, 20)
+        Me.lblPrecioSinIva.Text = "P. compra s/IVA"
+        Me.lblPrecioSinIva.Name = "lblPrecioSinIva"
+        '
+        'txtPrecioSinIva
+        '
+        Me.txtPrecioSinIva.Location = New System.Drawing.Point(125, 102)
+        Me.txtPrecioSinIva.Size = New System.Drawing.Size(100, 20)
+        Me.txtPrecioSinIva.Name = "txtPrecioSinIva"
+        '
+        'lblIva
+        '
+        Me.lblIva.Location = New System.Drawing.Point(240, 105)
+        Me.lblIva.Size = New System.Drawing.Size(60, 20)
+        Me.lblIva.Text = "IVA %"
+        Me.lblIva.Name = "lblIva"
+        '
+        'txtIva
+        '
+        Me.txtIva.Location = New System.Drawing.Point(300, 102)
+        Me.txtIva.Size = New System.Drawing.Size(50, 20)
+        Me.txtIva.Name = "txtIva"
+        '
+        'lblPrecioConIva
+        '
+        Me.lblPrecioConIva.Location = New System.Drawing.Point(12, 135)
+        Me.lblPrecioConIva.Size = New System.Drawing.Size(110, 20)
+        Me.lblPrecioConIva.Text = "P. compra c/IVA"
+        Me.lblPrecioConIva.Name = "lblPrecioConIva"
+        '
+        'txtPrecioConIva
+        '
+        Me.txtPrecioConIva.Location = New System.Drawing.Point(125, 132)
+        Me.txtPrecioConIva.Size = New System.Drawing.Size(100, 20)
+        Me.txtPrecioConIva.Name = "txtPrecioConIva"
+        '
+        'lblGanancia
+        '
+        Me.lblGanancia.Location = New System.Drawing.Point(240, 135)
+        Me.lblGanancia.Size = New System.Drawing.Size(60, 20)
+        Me.lblGanancia.Text = "Margen %"
+        Me.lblGanancia.Name = "lblGanancia"
+        '
+        'txtGanancia
+        '
+        Me.txtGanancia.Location = New System.Drawing.Point(300, 132)
+        Me.txtGanancia.Size = New System.Drawing.Size(50, 20)
+        Me.txtGanancia.Name = "txtGanancia"
+        '
+        'lblPrecioVenta
+        '
+        Me.lblPrecioVenta.Location = New System.Drawing.Point(12, 165)
+        Me.lblPrecioVenta.Size = New System.Drawing.Size(110, 20)
+        Me.lblPrecioVenta.Text = "Precio venta"
+        Me.lblPrecioVenta.Name = "lblPrecioVenta"
+        '
+        'txtPrecioVenta
+        '
+        Me.txtPrecioVenta.Location = New System.Drawing.Point(125, 162)
+        Me.txtPrecioVenta.Size = New System.Drawing.Size(100, 20)
+        Me.txtPrecioVenta.Name = "txtPrecioVenta"
+        '
+        'lblUnidad
+        '
+        Me.lblUnidad.Location = New System.Drawing.Point(240, 165)
+        Me.lblUnidad.Size = New System.Drawing.Size(60, 20)
+        Me.lblUnidad.Text = "Unidad"
+        Me.lblUnidad.Name = "lblUnidad"
+        '
+        'cboUnidad
+        '
+        Me.cboUnidad.Location = New System.Drawing.Point(300, 162)
+        Me.cboUnidad.Size = New System.Drawing.Size(100, 21)
+        Me.cboUnidad.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.cboUnidad.Items.AddRange(New Object() {"UNIDAD", "KILO"})
+        Me.cboUnidad.Name = "cboUnidad"
+        '
+        'lblStockMinimo
+        '
+        Me.lblStockMinimo.Location = New System.Drawing.Point(440, 15)
+        Me.lblStockMinimo.Size = New System.Drawing.Size(90, 20)
+        Me.lblStockMinimo.Text = "Stock mínimo"
+        Me.lblStockMinimo.Name = "lblStockMinimo"
+        '
+        'txtStockMinimo
+        '
+        Me.txtStockMinimo.Location = New System.Drawing.Point(535, 12)
+        Me.txtStockMinimo.Size = New System.Drawing.Size(80, 20)
+        Me.txtStockMinimo.Name = "txtStockMinimo"
+        '
+        'lblStock
+        '
+        Me.lblStock.Location = New System.Drawing.Point(440, 45)
+        Me.lblStock.Size = New System.Drawing.Size(90, 20)
+        Me.lblStock.Text = "Stock"
+        Me.lblStock.Name = "lblStock"
+        '
+        'txtStock
+        '
+        Me.txtStock.Location = New System.Drawing.Point(535, 42)
+        Me.txtStock.Size = New System.Drawing.Size(80, 20)
+        Me.txtStock.Name = "txtStock"
+        '
+        'chkVentaSinStock
+        '
+        Me.chkVentaSinStock.Location = New System.Drawing.Point(440, 75)
+        Me.chkVentaSinStock.Size = New System.Drawing.Size(200, 20)
+        Me.chkVentaSinStock.Text = "Vender sin stock"
+        Me.chkVentaSinStock.UseVisualStyleBackColor = True
+        Me.chkVentaSinStock.Name = "chkVentaSinStock"
+        '
+        'chkCompuesto
+        '
+        Me.chkCompuesto.Location = New System.Drawing.Point(440, 100)
+        Me.chkCompuesto.Size = New System.Drawing.Size(200, 20)
+        Me.chkCompuesto.Text = "Compuesto"
+        Me.chkCompuesto.UseVisualStyleBackColor = True
+        Me.chkCompuesto.Name = "chkCompuesto"
+        '
+        'chkInsumo
+        '
+        Me.chkInsumo.Location = New System.Drawing.Point(440, 125)
+        Me.chkInsumo.Size = New System.Drawing.Size(200, 20)
+        Me.chkInsumo.Text = "Insumo"
+        Me.chkInsumo.UseVisualStyleBackColor = True
+        Me.chkInsumo.Name = "chkInsumo"
+        '
+        'lblID
+        '
+        Me.lblID.Location = New System.Drawing.Point(440, 165)
+        Me.lblID.Size = New System.Drawing.Size(50, 20)
+        Me.lblID.Text = ""
+        Me.lblID.Visible = False
+        Me.lblID.Name = "lblID"
+        '
+        'btnNuevo
+        '
+        Me.btnNuevo.Location = New System.Drawing.Point(660, 12)
+        Me.btnNuevo.Size = New System.Drawing.Size(140, 30)
+        Me.btnNuevo.Text = "Nuevo"
+        Me.btnNuevo.UseVisualStyleBackColor = True
+        Me.btnNuevo.Name = "btnNuevo"
+        '
+        'btnGuardar
+        '
+        Me.btnGuardar.Location = New System.Drawing.Point(660, 47)
+        Me.btnGuardar.Size = New System.Drawing.Size(140, 30)
+        Me.btnGuardar.Text = "Guardar"
+        Me.btnGuardar.UseVisualStyleBackColor = True
+        Me.btnGuardar.Name = "btnGuardar"
+        '
+        'btnModificar
+        '
+        Me.btnModificar.Location = New System.Drawing.Point(660, 82)
+        Me.btnModificar.Size = New System.Drawing.Size(140, 30)
+        Me.btnModificar.Text = "Modificar"
+        Me.btnModificar.UseVisualStyleBackColor = True
+        Me.btnModificar.Name = "btnModificar"
+        '
+        'btnEliminar
+        '
+        Me.btnEliminar.Location = New System.Drawing.Point(660, 117)
+        Me.btnEliminar.Size = New System.Drawing.Size(140, 30)
+        Me.btnEliminar.Text = "Eliminar"
+        Me.btnEliminar.UseVisualStyleBackColor = True
+        Me.btnEliminar.Name = "btnEliminar"
+        '
+        'lblBCategoria
+        '
+        Me.lblBCategoria.Location = New System.Drawing.Point(12, 200)
+        Me.lblBCategoria.Size = New System.Drawing.Size(110, 20)
+        Me.lblBCategoria.Text = "Ver categoría"
+        Me.lblBCategoria.Name = "lblBCategoria"
+        '
+        'cboBCategoria
+        '
+        Me.cboBCategoria.Location = New System.Drawing.Point(125, 197)
+        Me.cboBCategoria.Size = New System.Drawing.Size(200, 21)
+        Me.cboBCategoria.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.cboBCategoria.Name = "cboBCategoria"
+        '
+        'dgvProductos
+        '
+        Me.dgvProductos.Location = New System.Drawing.Point(12, 228)
+        Me.dgvProductos.Size = New System.Drawing.Size(796, 320)
+        Me.dgvProductos.AllowUserToAddRows = False
+        Me.dgvProductos.ReadOnly = True
+        Me.dgvProductos.MultiSelect = False
+        Me.dgvProductos.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
+        Me.dgvProductos.Name = "dgvProductos"
         '
         'frmProductos
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.ClientSize = New System.Drawing.Size(600, 400)
+        Me.ClientSize = New System.Drawing.Size(820, 560)
+        Me.Controls.Add(Me.dgvProductos)
+        Me.Controls.Add(Me.cboBCategoria)
+        Me.Controls.Add(Me.lblBCategoria)
+        Me.Controls.Add(Me.btnEliminar)
+        Me.Controls.Add(Me.btnModificar)
+        Me.Controls.Add(Me.btnGuardar)
+        Me.Controls.Add(Me.btnNuevo)
+        Me.Controls.Add(Me.lblID)
+        Me.Controls.Add(Me.chkInsumo)
+        Me.Controls.Add(Me.chkCompuesto)
+        Me.Controls.Add(Me.chkVentaSinStock)
+        Me.Controls.Add(Me.txtStock)
+        Me.Controls.Add(Me.lblStock)
+        Me.Controls.Add(Me.txtStockMinimo)
+        Me.Controls.Add(Me.lblStockMinimo)
+        Me.Controls.Add(Me.cboUnidad)
+        Me.Controls.Add(Me.lblUnidad)
+        Me.Controls.Add(Me.txtPrecioVenta)
+        Me.Controls.Add(Me.lblPrecioVenta)
+        Me.Controls.Add(Me.txtGanancia)
+        Me.Controls.Add(Me.lblGanancia)
+        Me.Controls.Add(Me.txtPrecioConIva)
+        Me.Controls.Add(Me.lblPrecioConIva)
+        Me.Controls.Add(Me.txtIva)
+        Me.Controls.Add(Me.lblIva)
+        Me.Controls.Add(Me.txtPrecioSinIva)
+        Me.Controls.Add(Me.lblPrecioSinIva)
+        Me.Controls.Add(Me.cboCategoria)
+        Me.Controls.Add(Me.lblCategoria)
+        Me.Controls.Add(Me.txtDescripcion)
+        Me.Controls.Add(Me.lblDescripcion)
+        Me.Controls.Add(Me.txtEAN)
+        Me.Controls.Add(Me.lblEAN)
         Me.Name = "frmProductos"
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Text = "Productos"
@@ -36,4 +336,37 @@ Partial Class frmProductos
         Me.PerformLayout()
 
     End Sub
+    Friend WithEvents lblEAN As System.Windows.Forms.Label
+    Friend WithEvents txtEAN As System.Windows.Forms.TextBox
+    Friend WithEvents lblDescripcion As System.Windows.Forms.Label
+    Friend WithEvents txtDescripcion As System.Windows.Forms.TextBox
+    Friend WithEvents lblCategoria As System.Windows.Forms.Label
+    Friend WithEvents cboCategoria As System.Windows.Forms.ComboBox
+    Friend WithEvents lblPrecioSinIva As System.Windows.Forms.Label
+    Friend WithEvents txtPrecioSinIva As System.Windows.Forms.TextBox
+    Friend WithEvents lblIva As System.Windows.Forms.Label
+    Friend WithEvents txtIva As System.Windows.Forms.TextBox
+    Friend WithEvents lblPrecioConIva As System.Windows.Forms.Label
+    Friend WithEvents txtPrecioConIva As System.Windows.Forms.TextBox
+    Friend WithEvents lblGanancia As System.Windows.Forms.Label
+    Friend WithEvents txtGanancia As System.Windows.Forms.TextBox
+    Friend WithEvents lblPrecioVenta As System.Windows.Forms.Label
+    Friend WithEvents txtPrecioVenta As System.Windows.Forms.TextBox
+    Friend WithEvents lblUnidad As System.Windows.Forms.Label
+    Friend WithEvents cboUnidad As System.Windows.Forms.ComboBox
+    Friend WithEvents lblStockMinimo As System.Windows.Forms.Label
+    Friend WithEvents txtStockMinimo As System.Windows.Forms.TextBox
+    Friend WithEvents lblStock As System.Windows.Forms.Label
+    Friend WithEvents txtStock As System.Windows.Forms.TextBox
+    Friend WithEvents chkVentaSinStock As System.Windows.Forms.CheckBox
+    Friend WithEvents chkCompuesto As System.Windows.Forms.CheckBox
+    Friend WithEvents chkInsumo As System.Windows.Forms.CheckBox
+    Friend WithEvents lblID As System.Windows.Forms.Label
+    Friend WithEvents btnNuevo As System.Windows.Forms.Button
+    Friend WithEvents btnGuardar As System.Windows.Forms.Button
+    Friend WithEvents btnModificar As System.Windows.Forms.Button
+    Friend WithEvents btnEliminar As System.Windows.Forms.Button
+    Friend WithEvents lblBCategoria As System.Windows.Forms.Label
+    Friend WithEvents cboBCategoria As System.Windows.Forms.ComboBox
+    Friend WithEvents dgvProductos As System.Windows.Forms.DataGridView
 End Class

@@ -62,6 +62,68 @@ Public Class PrincipalTests
                End Sub)
     End Sub
 
+    <Fact>
+    Public Sub Cada_entrada_del_menu_abre_su_pantalla()
+        Programa.Entra()
+        Dim abiertas As New List(Of String)
+        Dim msgs = UI.Mensajes_de(Sub()
+                                      Datos.AbreCaja()
+                                      Dim principal = JalviNex.My.MyProject.Forms.frmPrincipal
+                                      principal.Show()
+                                      For Each item In {principal.mnuCaja, principal.mnuVentas, principal.mnuAtenciones, principal.mnuCompraVenta, principal.mnuStock, principal.mnuMovimientoStock, principal.mnuPerdidas, principal.mnuProductos, principal.mnuCategorias, principal.mnuClientes, principal.mnuUsuarios, principal.mnuPermisos, principal.mnuConfiguracion, principal.mnuRespaldo, principal.mnuBorrar}
+                                          item.PerformClick()
+                                          Dim pantalla = Application.OpenForms.Cast(Of Form).Last()
+                                          abiertas.Add(pantalla.Name)
+                                          pantalla.Close()
+                                      Next
+                                      principal.Hide()
+                                  End Sub)
+        Assert.Equal({"frmCaja", "Ventas", "frmAtenciones", "frmCompraVenta", "frmStock", "frmMovimientoStock", "frmListaMermas", "frmProductos", "frmCategoriaProductos", "frmClientes", "frmUsuarios", "frmPermisos", "frmConfiguracion", "frmRespaldo", "LimpiarDatos"}, abiertas)
+        Assert.Empty(msgs)
+    End Sub
+
+    <Fact>
+    Public Sub Una_venta_guardada_imprime_su_ticket_como_PDF_en_cups_pdf()
+        Programa.Entra()
+        Dim idprod = Datos.Producto(700)
+        ' cups-pdf writes each job to ~/PDF of the user who prints (README).
+        Dim carpeta = IO.Path.Combine(IO.File.ReadAllLines("/etc/passwd").First(Function(l) l.StartsWith(Environment.UserName & ":")).Split(":"c)(5), "PDF")
+        Dim antes = If(IO.Directory.Exists(carpeta), IO.Directory.GetFiles(carpeta).Length, 0)
+        Dim folio As String = ""
+        NOMBREIMPRESORA = "PDF"
+        Try
+            Dim msgs = UI.Mensajes_de(Sub()
+                                          Datos.AbreCaja()
+                                          Dim v = JalviNex.My.MyProject.Forms.Ventas
+                                          v.Show()
+                                          folio = v.txtNroDoc.Text
+                                          Elige(v.cboCategoria, 0)
+                                          Elige(v.cboProducto, idprod)
+                                          v.txtCantidad.Text = "3"
+                                          v.btnIngresar.PerformClick()
+                                          v.btnGuardar.PerformClick()
+                                          Dim cobro = JalviNex.My.MyProject.Forms.frmCobrar
+                                          cobro.txtPagaCon.Text = "3000"
+                                          UI.Respuestas.Enqueue(DialogResult.OK)
+                                          cobro.btnEfectivo.PerformClick()
+                                          v.Close()
+                                      End Sub)
+            Assert.Equal({"Desea imprimir venta ?"}, msgs)
+        Finally
+            NOMBREIMPRESORA = ""
+        End Try
+        Dim lineas = UI.Run(Function() JalviNex.My.MyProject.Forms.frmPrincipal.lineasTicket)
+        Assert.Contains("VENTA N° " & folio, lineas)
+        Assert.Contains("  3 u.   $2100", lineas)
+        Assert.Contains("TOTAL: $2100", lineas)
+        Assert.Contains("Vuelto: $900", lineas)
+        Dim espera = Date.Now.AddSeconds(30)
+        Do While (Not IO.Directory.Exists(carpeta) OrElse IO.Directory.GetFiles(carpeta).Length = antes) AndAlso Date.Now < espera
+            Threading.Thread.Sleep(500)
+        Loop
+        Assert.True(IO.Directory.GetFiles(carpeta).Length > antes)
+    End Sub
+
     ''' <summary>
     ''' Picks the item as a user does. Under Mono, binding a list selects its first item without
     ''' raising SelectedValueChanged, so the pick starts from no selection.

@@ -14,6 +14,7 @@ Public Module UI
     Public ReadOnly Mensajes As New List(Of String)
     Public ReadOnly Respuestas As New Queue(Of Object)
     Private host As Form
+    Private fallo As Exception
     Private ReadOnly lista As New ManualResetEvent(False)
     Private Const Privado As BindingFlags = BindingFlags.Instance Or BindingFlags.NonPublic
 
@@ -26,6 +27,9 @@ Public Module UI
                                    AddHandler timer.Tick, AddressOf Responde
                                    timer.Start()
                                    lista.Set()
+                                   ' An exception that a form's event lets out would end the loop, and
+                                   ' every form with it; Run throws it instead.
+                                   AddHandler Application.ThreadException, Sub(s, e) If fallo Is Nothing Then fallo = e.Exception
                                    Application.Run()
                                End Sub)
         hilo.SetApartmentState(ApartmentState.STA)
@@ -45,6 +49,8 @@ Public Module UI
                                               err = ex
                                           End Try
                                       End Sub))
+        If err Is Nothing Then err = fallo
+        fallo = Nothing
         If err IsNot Nothing Then Throw New Exception(err.Message, err)
     End Sub
 

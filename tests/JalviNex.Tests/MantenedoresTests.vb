@@ -146,4 +146,52 @@ Public Class MantenedoresTests
             gen.updateDatosConfiguracion("2", "", "320", "10")
         End Try
     End Sub
+
+    <Fact>
+    Public Sub frmCategoriaProductos_crea_rechaza_la_repetida_renombra_y_elimina()
+        Programa.Entra()
+        Dim nombre = "CAT" & Date.Now.Ticks
+        Dim prod As New clsProductos
+        Dim msgs = UI.Mensajes_de(Sub()
+                                      Dim f = JalviNex.My.MyProject.Forms.frmCategoriaProductos
+                                      f.Show()
+                                      For i = 1 To 2
+                                          f.txtCategoria.Text = nombre.ToLower()
+                                          f.btnCrearCateg.PerformClick()
+                                      Next
+                                      Dim id = prod.buscaCategoriasDES(nombre).Rows(0)("IDCategoria")
+                                      f.TreeView1.SelectedNode = f.TreeView1.Nodes(CStr(id))
+                                      f.txtCatmodificada.Text = nombre & "B"
+                                      f.btnGuardarModifica.PerformClick()
+                                      Assert.Equal(nombre & "B", prod.buscaCategoriasID(id).Rows(0)("Descripcion"))
+                                      f.TreeView1.SelectedNode = f.TreeView1.Nodes(CStr(id))
+                                      f.btnEliminar.PerformClick()
+                                      Assert.Equal(0, prod.buscaCategoriasID(id).Rows.Count)
+                                      f.Close()
+                                  End Sub)
+        Assert.Equal({"Categoria nueva agregada Correctamente", "Esta Categoria ya existe", "Categoria modificada Correctamente", "Está seguro de eliminar " & nombre & "B ?", "Eliminado correctamente"}, msgs)
+    End Sub
+
+    <Fact>
+    Public Sub frmPermisos_lista_y_guarda_los_permisos_del_perfil_2()
+        Programa.Entra()
+        Dim gen As New clsGeneral
+        Try
+            UI.Run(Sub()
+                       Dim f = JalviNex.My.MyProject.Forms.frmPermisos
+                       f.Show()
+                       Assert.Equal(gen.permisosperfil(2).Rows.Count, f.dgvPermisos.Rows.Count)
+                       f.dgvPermisos.Item(2, 0).Value = False
+                       f.dgvPermisos.Item(5, 0).Value = False
+                       f.btnGuardar.PerformClick()
+                       Assert.Equal("False", f.dgvPermisos.Item(2, 0).Value)
+                       Assert.Equal("True", f.dgvPermisos.Item(3, 0).Value)
+                       f.Close()
+                   End Sub)
+            Dim fila = gen.permisos().Rows(0)
+            Assert.Equal({"False", "True", "True", "False"}, {fila("Ver"), fila("Crear"), fila("Modificar"), fila("Eliminar")})
+        Finally
+            gen.updatePermiso(gen.permisos().Rows(0)("IDPermiso"), 1, 1, 1, 1)
+        End Try
+    End Sub
 End Class

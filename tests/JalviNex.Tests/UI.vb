@@ -60,6 +60,11 @@ Public Module UI
         Return r
     End Function
 
+    ''' <summary>A key typed in the control, as its KeyPress handlers get it.</summary>
+    Public Sub Tecla(ByVal control As Control, ByVal tecla As Char)
+        GetType(Control).GetMethod("OnKeyPress", Privado).Invoke(control, {New KeyPressEventArgs(tecla)})
+    End Sub
+
     ''' <summary>Runs the action and gives the texts of the message boxes it showed.</summary>
     Public Function Mensajes_de(ByVal accion As Action) As List(Of String)
         Mensajes.Clear()

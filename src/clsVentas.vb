@@ -717,7 +717,7 @@ Public Class clsVentas
             cmd = New SqlCeCommand(_query, oBcn._cnn)
             cmd.ExecuteNonQuery()
 
-            _query = "delete from ingreso_salida_rapida " & " WHERE" & " Concepto='Insumo Venta " & idventa & "' and IDProducto='" & idproducto & "'"
+            _query = "delete from ingreso_salida_rapida " & " WHERE" & " (Concepto='Venta " & idventa & "' and IDProducto='" & idproducto & "') or (Concepto='Insumo Venta " & idventa & "' and IDProducto in (select IDProducto from productos_compuestos where IDProductoCompuesto=" & idproducto & "))"
             cmd = New SqlCeCommand(_query, oBcn._cnn)
             cmd.ExecuteNonQuery()
 

@@ -17,4 +17,29 @@ Public Module Datos
         If caja.btnAbrirCaja.Enabled Then caja.btnAbrirCaja.PerformClick()
         caja.Close()
     End Sub
+
+    ''' <summary>Ventas, opened on an open till, with one unit of each product added.</summary>
+    Public Function VentaCon(ByVal ParamArray productos() As Integer) As Ventas
+        AbreCaja()
+        Dim v = JalviNex.My.MyProject.Forms.Ventas
+        v.Show()
+        For Each id In productos
+            PrincipalTests.Elige(v.cboCategoria, 0)
+            PrincipalTests.Elige(v.cboProducto, id)
+            v.txtCantidad.Text = "1"
+            v.btnIngresar.PerformClick()
+        Next
+        Return v
+    End Function
+
+    ''' <summary>A new client; gives its IDCliente.</summary>
+    Public Function Cliente() As Integer
+        Dim cli As New clsClientes
+        cli.run = ""
+        cli.nombre = "Cliente " & Date.Now.Ticks
+        cli.ciudad = ""
+        cli.telefono = ""
+        Assert.True(cli.insertarCliente(cli))
+        Return cli.listarcomboClientes().Rows.Cast(Of DataRow).Single(Function(r) r("Nombre") = cli.nombre)("IDCliente")
+    End Function
 End Module

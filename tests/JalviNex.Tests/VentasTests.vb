@@ -56,4 +56,68 @@ Public Class VentasTests
         Assert.Equal(1, dt.Rows.Count)
         Assert.Equal(1, CInt(dt.Rows(0)("Error")))
     End Sub
+
+    <Fact>
+    Public Sub Tarjetas_fiado_y_venta_externa_guardan_su_pago_y_un_folio_repetido_se_rechaza()
+        Programa.Entra()
+        Dim idprod = Datos.Producto(1000)
+        Dim idcli = Datos.Cliente()
+        Dim nombre = New clsClientes().listarcomboClientes().Rows.Cast(Of DataRow).Single(Function(r) r("IDCliente") = idcli)("Nombre")
+        Dim folios As New List(Of String)
+        Dim msgs = UI.Mensajes_de(Sub()
+                                      For Each boton In {"btnCredito", "btnDebito"}
+                                          Dim v = Datos.VentaCon(idprod)
+                                          folios.Add(v.txtNroDoc.Text)
+                                          v.btnGuardar.PerformClick()
+                                          UI.Respuestas.Enqueue(DialogResult.Cancel)
+                                          DirectCast(JalviNex.My.MyProject.Forms.frmCobrar.Controls.Find(boton, True)(0), Button).PerformClick()
+                                      Next
+                                      Dim vf = Datos.VentaCon(idprod)
+                                      folios.Add(vf.txtNroDoc.Text)
+                                      vf.btnGuardar.PerformClick()
+                                      JalviNex.My.MyProject.Forms.frmCobrar.btnNoPago.PerformClick()
+                                      PrincipalTests.Elige(vf.cboCliente, idcli)
+                                      UI.Respuestas.Enqueue(DialogResult.OK)
+                                      UI.Respuestas.Enqueue(DialogResult.Cancel)
+                                      JalviNex.My.MyProject.Forms.frmCobrar.btnNoPago.PerformClick()
+                                      Dim ve = Datos.VentaCon(idprod)
+                                      folios.Add(ve.txtNroDoc.Text)
+                                      ve.chkvtaexterna.Checked = True
+                                      PrincipalTests.Elige(ve.cboCliente, 1)
+                                      ve.btnGuardar.PerformClick()
+                                      PrincipalTests.Elige(ve.cboCliente, idcli)
+                                      ve.btnGuardar.PerformClick()
+                                      Dim cobro = JalviNex.My.MyProject.Forms.frmCobrar
+                                      cobro.btnNoPago.PerformClick()
+                                      cobro.txtRecargo.Text = "500"
+                                      cobro.txtObservaciones.Text = "Calle 2"
+                                      cobro.txtPagaCon.Text = "2000"
+                                      UI.Respuestas.Enqueue(DialogResult.Cancel)
+                                      cobro.btnEfectivo.PerformClick()
+                                      ve.chkvtaexterna.Checked = False
+                                      ve.txtNroDoc.Text = folios(0)
+                                      PrincipalTests.Elige(ve.cboProducto, idprod)
+                                      ve.txtCantidad.Text = "1"
+                                      ve.btnIngresar.PerformClick()
+                                      ve.btnGuardar.PerformClick()
+                                      ve.Close()
+                                  End Sub)
+        Assert.Equal({"Desea imprimir venta ?", "Desea imprimir venta ?",
+                      "Para poder fiar se necesita elegir un cliente válido. El primer cliente solo es genérico para cualquier venta mas no fiado",
+                      "Está seguro que desea fiar venta de $ 1000 a " & nombre & " ?", "Desea imprimir venta ?",
+                      "Para continuar primero seleccione un cliente válido. Las ventas externas necesitan un cliente para el despacho",
+                      "Está seguro que desea fiar venta de $ 1000 a " & nombre & " ?",
+                      "No se puede fiar cuando la venta es externa", "Desea imprimir venta ?",
+                      "Ya existe una venta para dicho documento"}, msgs)
+        Dim ven As New clsVentas
+        Dim hoy = Date.Now.ToString("yyyy-MM-dd")
+        Dim pagos = ven.listaVentas("admin", hoy, hoy)
+        Dim pago = Function(folio As String) pagos.Rows.Cast(Of DataRow).Single(Function(r) r("IDVenta") = ven.getIDVentaxFolio(folio))("Tipo Pago")
+        Assert.Equal({"Tarjeta crédito", "Tarjeta débito"}, {pago(folios(0)), pago(folios(1))})
+        Assert.Contains(ven.listaFiados("admin", hoy, hoy).Rows.Cast(Of DataRow), Function(r) r("NROFolio") = folios(2))
+        Dim externa As New DataTable
+        Dim da As New System.Data.SqlServerCe.SqlCeDataAdapter("select Recargo,Observacion,Externa,IDCliente from ventas where IDVenta=" & ven.getIDVentaxFolio(folios(3)), ven.oBcn._cnn)
+        da.Fill(externa)
+        Assert.Equal({"500", "Calle 2", "1", CStr(idcli)}, externa.Rows(0).ItemArray.Select(Function(x) CStr(x)))
+    End Sub
 End Class

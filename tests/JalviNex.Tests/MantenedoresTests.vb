@@ -194,4 +194,20 @@ Public Class MantenedoresTests
             gen.updatePermiso(gen.permisos().Rows(0)("IDPermiso"), 1, 1, 1, 1)
         End Try
     End Sub
+
+    <Fact>
+    Public Sub frmImpresora_sin_alto_no_guarda()
+        Programa.Entra()
+        Dim msgs = UI.Mensajes_de(Sub()
+                                      Dim imp = JalviNex.My.MyProject.Forms.frmImpresora
+                                      imp.lblIDConf.Text = "2"
+                                      imp.Show()
+                                      imp.cboDefinido.SelectedIndex = 0
+                                      imp.txtalto.Text = ""
+                                      imp.btnGuardarconf.PerformClick()
+                                      Assert.Equal("200", imp.txtancho.Text)
+                                      imp.Close()
+                                  End Sub)
+        Assert.Equal({"Error, fantan datos"}, msgs)
+    End Sub
 End Class

@@ -120,4 +120,75 @@ Public Class VentasTests
         da.Fill(externa)
         Assert.Equal({"500", "Calle 2", "1", CStr(idcli)}, externa.Rows(0).ItemArray.Select(Function(x) CStr(x)))
     End Sub
+
+    <Fact>
+    Public Sub Ventas_agrega_por_EAN_y_etiqueta_de_peso_junta_lineas_aplica_ofertas_y_quita_lineas()
+        Programa.Entra()
+        IMPUESTO = 19
+        Dim prod As New clsProductos
+        Dim p1 = Datos.Producto(1000)
+        ' Offers of p1: blocks of 3 at 800, and from 6 all at 700.
+        Assert.True(prod.insertarProductoOferta(p1, 3, 800, 1))
+        Assert.True(prod.insertarProductoOferta(p1, 6, 700, 0))
+        Dim p2 = Datos.Producto(2000, "KILO")
+        Dim codigo = CStr(10000 + p2 Mod 90000)
+        Dim cat2 = prod.listarProductos().Rows.Cast(Of DataRow).Single(Function(r) r("IDProducto") = p2)("IDCategoria")
+        Assert.True(prod.actualizaProducto(p2, codigo, "Queso " & codigo, cat2, 0, 0, 2000, "KILO", 19, 30, 0, 1, 0, 0, 0))
+        Dim p3 = Datos.Producto(300)
+        Dim ean3 = prod.buscarProductosID(p3).Rows(0)("EAN")
+        Dim msgs = UI.Mensajes_de(Sub()
+                                      Dim v = Datos.VentaCon()
+                                      PrincipalTests.Elige(v.cboCategoria, 0)
+                                      For Each cantidad In {"2", "2", "3"}
+                                          PrincipalTests.Elige(v.cboProducto, p1)
+                                          v.txtCantidad.Text = cantidad
+                                          v.btnIngresar.PerformClick()
+                                      Next
+                                      Assert.Equal(1, v.dgvProductos.Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow))
+                                      Assert.Equal({"7", "7000", "2100", "4900"}, {4, 6, 7, 8}.Select(Function(c) CStr(v.dgvProductos.Item(c, 0).Value)))
+                                      v.txtEan.Text = "24" & codigo & "00250" & "0"
+                                      UI.Tecla(v.txtEan, ChrW(13))
+                                      Assert.Equal({"250", "gr.", "500"}, {4, 5, 8}.Select(Function(c) CStr(v.dgvProductos.Item(c, 1).Value)))
+                                      v.txtEan.Text = ean3
+                                      UI.Tecla(v.txtEan, ChrW(13))
+                                      v.btnIngresar.PerformClick()
+                                      Assert.Equal("5700", v.txtTotal.Text)
+                                      Assert.Equal("1083", v.txtIva.Text)
+                                      Assert.Equal("4617", v.txtSubtotal.Text)
+                                      Assert.Equal("CINCO MIL SETECIENTOS  PESOS.", v.lblletras.Text)
+                                      v.dgvProductos.CurrentCell = v.dgvProductos.Item(2, 2)
+                                      v.btnEliminar.PerformClick()
+                                      Assert.Equal("5400", v.txtTotal.Text)
+                                      Assert.Equal(2, v.dgvProductos.Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow))
+                                      v.txtEan.Text = "no-existe"
+                                      UI.Tecla(v.txtEan, ChrW(13))
+                                      v.btnNueva.PerformClick()
+                                      Assert.Equal("0", v.txtTotal.Text)
+                                      Assert.Equal(0, v.dgvProductos.Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow))
+                                      v.Close()
+                                  End Sub)
+        Assert.Equal({"Producto no esta registrado no-existe"}, msgs)
+    End Sub
+
+    <Fact>
+    Public Sub La_version_de_prueba_no_vende_con_mas_de_20_productos()
+        Programa.Entra()
+        Dim prod As New clsProductos
+        Dim nuevos As New List(Of Integer)
+        Try
+            Do While prod.totalProductos() <= 20
+                nuevos.Add(Datos.Producto(100))
+            Loop
+            Dim msgs = UI.Mensajes_de(Sub()
+                                          Datos.AbreCaja()
+                                          JalviNex.My.MyProject.Forms.Ventas.Show()
+                                          JalviNex.My.MyProject.Forms.Ventas.Close()
+                                      End Sub)
+            Assert.Equal({"Error, Versión de prueba no permite mas de 20 productos. Compre nuestro producto para continuar!"}, msgs)
+        Finally
+            For Each id In nuevos
+                prod.eliminaProductoID(id)
+            Next
+        End Try
+    End Sub
 End Class

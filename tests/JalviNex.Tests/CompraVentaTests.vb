@@ -39,6 +39,9 @@ Public Class CompraVentaTests
                                       UI.Respuestas.Enqueue("ventas")
                                       UI.Respuestas.Enqueue(carpeta)
                                       f.btnExpVentas.PerformClick()
+                                      f.txtusuario.Text = "nadie"
+                                      Assert.Equal(0, f.dgvVentas.Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow))
+                                      f.txtusuario.Text = "admin"
                                       f.dgvVentas.CurrentCell = fila(f.dgvVentas, venta).Cells(1)
                                       Assert.Equal(2, f.dgvDetalleVentas.Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow))
                                       Dim linea = f.dgvDetalleVentas.Rows.Cast(Of DataGridViewRow).Single(Function(r) Not r.IsNewRow AndAlso CInt(r.Cells(9).Value) = p1)

@@ -30,8 +30,7 @@ Public Class CompraVentaTests
         Dim fiado = ven.getIDVentaxFolio(folios(1))
         Dim stock = Function(id As Integer) CDbl(rep.listarProductosStockID(id).Rows(0)("Cantidad"))
         Dim fila = Function(grilla As DataGridView, id As Integer) grilla.Rows.Cast(Of DataGridViewRow).Single(Function(r) Not r.IsNewRow AndAlso CInt(r.Cells(0).Value) = id)
-        Dim carpeta = IO.Path.Combine(IO.Path.GetTempPath(), "ventas" & Date.Now.Ticks)
-        IO.Directory.CreateDirectory(carpeta)
+        Dim carpeta = Datos.Carpeta("ventas")
         Dim msgs = UI.Mensajes_de(Sub()
                                       Dim f = JalviNex.My.MyProject.Forms.frmCompraVenta
                                       f.Show()

@@ -42,4 +42,19 @@ Public Module Datos
         Assert.True(cli.insertarCliente(cli))
         Return cli.listarcomboClientes().Rows.Cast(Of DataRow).Single(Function(r) r("Nombre") = cli.nombre)("IDCliente")
     End Function
+
+    ''' <summary>The rows a query gives on the program's database.</summary>
+    Public Function Consulta(ByVal sql As String) As DataTable
+        Dim dt As New DataTable
+        Dim da As New System.Data.SqlServerCe.SqlCeDataAdapter(sql, New clsGeneral().oBcn._cnn)
+        da.Fill(dt)
+        Return dt
+    End Function
+
+    ''' <summary>A new empty folder for the files a screen saves.</summary>
+    Public Function Carpeta(ByVal nombre As String) As String
+        Dim ruta = IO.Path.Combine(IO.Path.GetTempPath(), nombre & Date.Now.Ticks)
+        IO.Directory.CreateDirectory(ruta)
+        Return ruta
+    End Function
 End Module

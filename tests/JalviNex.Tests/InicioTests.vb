@@ -1,13 +1,6 @@
 ''' <summary>The program's start and its login, behind the licence check.</summary>
 Public Class InicioTests
 
-    Private Shared Function Consulta(ByVal sql As String) As DataTable
-        Dim dt As New DataTable
-        Dim da As New System.Data.SqlServerCe.SqlCeDataAdapter(sql, New clsGeneral().oBcn._cnn)
-        da.Fill(dt)
-        Return dt
-    End Function
-
     <Fact>
     Public Sub El_inicio_crea_la_base_y_modificaBase_la_pone_al_dia()
         Programa.Inicia()
@@ -24,7 +17,7 @@ Public Class InicioTests
         ' A second run, at the next start, changes nothing.
         Dim forma = Function()
                         Return String.Join(";", From t In {"ventas", "empresa", "ofertas", "productos", "clientes", "modulos", "permiso_perfil", "tipopago", "mesas", "estado_mesa"}
-                                                Let dt = Consulta("select * from " & t)
+                                                Let dt = Datos.Consulta("select * from " & t)
                                                 Select t & ":" & dt.Columns.Count & "x" & dt.Rows.Count)
                     End Function
         Dim antes = forma()

@@ -1,19 +1,10 @@
 ''' <summary>The database's own screens: frmRespaldo and LimpiarDatos.</summary>
 Public Class RespaldoTests
 
-    Private Shared Function Consulta(ByVal sql As String) As DataTable
-        Dim dt As New DataTable
-        Dim gen As New clsGeneral
-        Dim da As New System.Data.SqlServerCe.SqlCeDataAdapter(sql, gen.oBcn._cnn)
-        da.Fill(dt)
-        Return dt
-    End Function
-
     <Fact>
     Public Sub frmRespaldo_copia_la_base_y_solo_restaura_un_respaldo_con_usuarios()
         Programa.Entra()
-        Dim carpeta = IO.Path.Combine(IO.Path.GetTempPath(), "resp" & Date.Now.Ticks)
-        IO.Directory.CreateDirectory(carpeta)
+        Dim carpeta = Datos.Carpeta("resp")
         Dim falsa = IO.Path.Combine(carpeta, "falsa.sdf")
         IO.File.WriteAllText(falsa, "no es una base")
         Dim restaurada = Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & "/bdpventresTmp.sdf"
@@ -50,15 +41,15 @@ Public Class RespaldoTests
                                       Dim f = JalviNex.My.MyProject.Forms.LimpiarDatos
                                       f.Show()
                                       f.btnBorraOperaciones.PerformClick()
-                                      Assert.Equal(0, Consulta("select * from logs").Rows.Count)
-                                      Assert.NotEqual(0, Consulta("select * from productos").Rows.Count)
+                                      Assert.Equal(0, Datos.Consulta("select * from logs").Rows.Count)
+                                      Assert.NotEqual(0, Datos.Consulta("select * from productos").Rows.Count)
                                       gen.insertaLog("después de limpiar", 0)
-                                      Assert.Equal(1, CInt(Consulta("select IDLog from logs").Rows(0)(0)))
+                                      Assert.Equal(1, CInt(Datos.Consulta("select IDLog from logs").Rows(0)(0)))
                                       f.btnBorraTodo.PerformClick()
                                       f.Close()
                                   End Sub)
-        Assert.Equal(0, Consulta("select * from productos").Rows.Count)
-        Dim clientes = Consulta("select IDCliente,Nombre from clientes")
+        Assert.Equal(0, Datos.Consulta("select * from productos").Rows.Count)
+        Dim clientes = Datos.Consulta("select IDCliente,Nombre from clientes")
         Assert.Equal(1, clientes.Rows.Count)
         Assert.Equal({"1", "Genérico"}, {CStr(clientes.Rows(0)(0)), CStr(clientes.Rows(0)(1))})
         Dim prod As New clsProductos

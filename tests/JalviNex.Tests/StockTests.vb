@@ -6,8 +6,7 @@ Public Class StockTests
         Programa.Entra()
         Dim idprod = Datos.Producto(300)
         Dim prod = New clsProductos().listarProductos().Rows.Cast(Of DataRow).Single(Function(r) r("IDProducto") = idprod)
-        Dim carpeta = IO.Path.Combine(IO.Path.GetTempPath(), "stock" & Date.Now.Ticks)
-        IO.Directory.CreateDirectory(carpeta)
+        Dim carpeta = Datos.Carpeta("stock")
         Dim msgs = UI.Mensajes_de(Sub()
                                       Dim f = JalviNex.My.MyProject.Forms.frmStock
                                       f.Show()
@@ -92,8 +91,7 @@ Public Class StockTests
         Dim idprod = Datos.Producto(300)
         Dim nombre = New clsProductos().buscarProductosID(idprod).Rows(0)("Descripcion")
         Assert.True(New clsMermas().insertarMerma(idprod, 3))
-        Dim carpeta = IO.Path.Combine(IO.Path.GetTempPath(), "mermas" & Date.Now.Ticks)
-        IO.Directory.CreateDirectory(carpeta)
+        Dim carpeta = Datos.Carpeta("mermas")
         Dim msgs = UI.Mensajes_de(Sub()
                                       Dim f = JalviNex.My.MyProject.Forms.frmListaMermas
                                       f.Show()

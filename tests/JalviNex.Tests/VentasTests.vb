@@ -50,9 +50,7 @@ Public Class VentasTests
         Programa.Entra()
         Dim gen As New clsGeneral
         Assert.True(gen.insertaLog("Se intentó ingresar al sistema con usuario :intruso", 1))
-        Dim dt As New DataTable
-        Dim da As New System.Data.SqlServerCe.SqlCeDataAdapter("select Evento,Error from logs where Evento like '%intruso'", gen.oBcn._cnn)
-        da.Fill(dt)
+        Dim dt = Datos.Consulta("select Evento,Error from logs where Evento like '%intruso'")
         Assert.Equal(1, dt.Rows.Count)
         Assert.Equal(1, CInt(dt.Rows(0)("Error")))
     End Sub
@@ -115,9 +113,7 @@ Public Class VentasTests
         Dim pago = Function(folio As String) pagos.Rows.Cast(Of DataRow).Single(Function(r) r("IDVenta") = ven.getIDVentaxFolio(folio))("Tipo Pago")
         Assert.Equal({"Tarjeta crédito", "Tarjeta débito"}, {pago(folios(0)), pago(folios(1))})
         Assert.Contains(ven.listaFiados("admin", hoy, hoy).Rows.Cast(Of DataRow), Function(r) r("NROFolio") = folios(2))
-        Dim externa As New DataTable
-        Dim da As New System.Data.SqlServerCe.SqlCeDataAdapter("select Recargo,Observacion,Externa,IDCliente from ventas where IDVenta=" & ven.getIDVentaxFolio(folios(3)), ven.oBcn._cnn)
-        da.Fill(externa)
+        Dim externa = Datos.Consulta("select Recargo,Observacion,Externa,IDCliente from ventas where IDVenta=" & ven.getIDVentaxFolio(folios(3)))
         Assert.Equal({"500", "Calle 2", "1", CStr(idcli)}, externa.Rows(0).ItemArray.Select(Function(x) CStr(x)))
     End Sub
 

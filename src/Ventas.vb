@@ -109,7 +109,7 @@ Public Class Ventas
         cboCategoria.DataSource = objProductos.listarcomboCategoriasmtodos
         cboCategoria.DisplayMember = "Descripcion" 'valor que se muestra en el combox
         cboCategoria.ValueMember = "IDCategoria"
-
+        listarComboProducto(cboCategoria.SelectedValue)
     End Sub
 
     Public Sub listarComboProducto(ByVal categ As Integer)
@@ -476,6 +476,7 @@ Public Class Ventas
         ' This overwrites the number set when cboDocumento changed to index 2, without the
         ' NROVALEFISCAL or 1 fallbacks used there.
         txtNroDoc.Text = objVentas.ultimaVenta(IMPFISCAL)
+        If MONEDA = 14 Then letrasPrecio()
         cursorVenta()
 
     End Sub
@@ -508,6 +509,7 @@ Public Class Ventas
             txtIva.Text = Double.Parse(Double.Parse(txtTotal.Text) * IMPUESTO / 100)
             txtSubtotal.Text = Double.Parse(Double.Parse(txtTotal.Text) - Double.Parse(txtIva.Text))
             dgvProductos.Rows.RemoveAt(dgvProductos.CurrentRow.Index)
+            If MONEDA = 14 Then letrasPrecio()
         Catch ex As Exception
 
         End Try

@@ -182,7 +182,7 @@ Public Class clsProductos
         Dim dt As New DataTable
         ' Highest IDProducto, taken as the most recently inserted product. Returns an empty table
         ' when there are no products.
-        _query = "select top(1) IDProducto,EAN,P.Descripcion from productos order by IDProducto DESC  "
+        _query = "select top(1) IDProducto,EAN,P.Descripcion from productos as P order by IDProducto DESC  "
         Dim da As New SqlCeDataAdapter(_query, oBcn._cnn)
         da.Fill(dt)
         Return dt

@@ -277,7 +277,7 @@ Public Class frmCompraVenta
             ' 0.
             er = objVentas.eliminaVenta(id)
             If er = True Then
-                iniciaGrids(False, False, True)
+                iniciaGrids(False, True, True)
             Else
                 MessageBox.Show("Hubo un problema en eliminar, inténtelo mas tarde", "Sistema", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End If

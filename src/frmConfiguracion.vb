@@ -40,6 +40,13 @@ Public Class frmConfiguracion
 
     Private Sub btnGuardarImpresiones_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnGuardarImpresiones.Click
         dgvImpresoras.EndEdit()
+        Dim copias As Integer
+        For Each fila As DataRow In DirectCast(dgvImpresoras.DataSource, DataTable).Rows
+            If Not Integer.TryParse(fila("Impresiones").ToString(), copias) OrElse copias < 1 Then
+                MessageBox.Show("Ingrese las impresiones de " & fila("Concepto") & " como un número de al menos 1", "Sistema", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Exit Sub
+            End If
+        Next
         For Each fila As DataRow In DirectCast(dgvImpresoras.DataSource, DataTable).Rows
             objGeneral.updateConfiguracionImpresora(fila("ID"), Val(fila("Impresiones")))
         Next

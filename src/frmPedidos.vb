@@ -92,6 +92,7 @@ Public Class frmPedidos
         cboCategoria.DataSource = objProductos.listarcomboCategoriasmtodos
         cboCategoria.DisplayMember = "Descripcion"
         cboCategoria.ValueMember = "IDCategoria"
+        listarComboProducto(cboCategoria.SelectedValue)
     End Sub
     Public Sub listarComboProducto(ByVal categ As Integer)
         cboProducto.DataSource = objProductos.listarcomboProducto(categ)
@@ -343,6 +344,7 @@ Public Class frmPedidos
         Dim dtx As New DataTable
         Dim pos1, pos2 As Integer
         readLine = txtEan.Text.Trim
+        If readLine.Length = 13 AndAlso readLine.All(AddressOf Char.IsDigit) Then prefix = Mid(readLine, 1, 2)
         If prefix = "24" Then
             pos1 = Integer.Parse(Mid(readLine, 3, 5))
             pos2 = Integer.Parse(Mid(readLine, 8, 5))
@@ -616,8 +618,7 @@ Public Class frmPedidos
                 precioVentaa = dgvProductos.Item(3, idfila).Value
                 otrosaldo = dgvProductos.Item(8, idfila).Value
 
-                x = objProductos.existeEanProducto(productodid)
-                objProductos.productoOferta(x, cantidad)
+                objProductos.productoOferta(productodid, cantidad)
                 ' Obtiene cantidad apra evaluar ofertas
 
                 y = Double.Parse(precioVentaa) * Double.Parse(cantidad)

@@ -11,7 +11,7 @@ Public Class frmPermisos
         For Each dtr As DataRow In dtpermiso.Rows
             ' The result columns must come in grid order: ID, window name, then view, create,
             ' change and delete.
-            Dim row() As String = New String() {CStr(dtr(0)), CStr(dtr(1)), CStr(dtr(2)), CStr(dtr(3)), CStr(dtr(4)), CStr(dtr(5))}
+            Dim row() As Object = New Object() {CStr(dtr(0)), CStr(dtr(1)), CBool(dtr(2)), CBool(dtr(3)), CBool(dtr(4)), CBool(dtr(5))}
             dgvPermisos.Rows.Add(row)
         Next
     End Sub

@@ -23,6 +23,10 @@ Partial Class frmPrincipal
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Me.MenuStrip1 = New System.Windows.Forms.MenuStrip()
+        Me.mnuOperacion = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuInventario = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuAdministracion = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuFiados = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuCaja = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuVentas = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuAtenciones = New System.Windows.Forms.ToolStripMenuItem()
@@ -47,8 +51,32 @@ Partial Class frmPrincipal
         '
         Me.MenuStrip1.Location = New System.Drawing.Point(0, 0)
         Me.MenuStrip1.Size = New System.Drawing.Size(900, 24)
-        Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuCaja, Me.mnuVentas, Me.mnuAtenciones, Me.mnuCompraVenta, Me.mnuStock, Me.mnuMovimientoStock, Me.mnuPerdidas, Me.mnuProductos, Me.mnuCategorias, Me.mnuClientes, Me.mnuUsuarios, Me.mnuPermisos, Me.mnuConfiguracion, Me.mnuRespaldo, Me.mnuBorrar, Me.mnuSalir})
+        Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuOperacion, Me.mnuInventario, Me.mnuAdministracion})
         Me.MenuStrip1.Name = "MenuStrip1"
+        '
+        'mnuOperacion
+        '
+        Me.mnuOperacion.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuCaja, Me.mnuVentas, Me.mnuAtenciones, Me.mnuFiados, Me.mnuCompraVenta})
+        Me.mnuOperacion.Text = "Operación"
+        Me.mnuOperacion.Name = "mnuOperacion"
+        '
+        'mnuInventario
+        '
+        Me.mnuInventario.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuStock, Me.mnuMovimientoStock, Me.mnuPerdidas, Me.mnuProductos, Me.mnuCategorias})
+        Me.mnuInventario.Text = "Inventario"
+        Me.mnuInventario.Name = "mnuInventario"
+        '
+        'mnuAdministracion
+        '
+        Me.mnuAdministracion.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuClientes, Me.mnuUsuarios, Me.mnuPermisos, Me.mnuConfiguracion, Me.mnuRespaldo, Me.mnuBorrar, Me.mnuSalir})
+        Me.mnuAdministracion.Text = "Administración"
+        Me.mnuAdministracion.Name = "mnuAdministracion"
+        '
+        'mnuFiados
+        '
+        Me.mnuFiados.Text = "Fiados"
+        Me.mnuFiados.Tag = 12
+        Me.mnuFiados.Name = "mnuFiados"
         '
         'mnuCaja
         '
@@ -177,6 +205,10 @@ Partial Class frmPrincipal
 
     End Sub
     Friend WithEvents MenuStrip1 As System.Windows.Forms.MenuStrip
+    Friend WithEvents mnuOperacion As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuInventario As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuAdministracion As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuFiados As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuCaja As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuVentas As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuAtenciones As System.Windows.Forms.ToolStripMenuItem

@@ -2,7 +2,8 @@ Imports System.Drawing.Printing
 ''' <summary>
 ''' The main window after login: opens every screen from its menu, loads the settings the screens
 ''' read, shows the tables and prints the tickets. Each menu entry's Tag is its module in
-''' modulos, whose Ver permission for the logged profile enables it.
+''' modulos, whose Ver permission for the logged profile enables it; the entries are grouped
+''' under a few drop-down menus so that all of them fit the bar.
 ''' </summary>
 Public Class frmPrincipal
     Dim objGeneral As New clsGeneral
@@ -23,8 +24,10 @@ Public Class frmPrincipal
             ALTOPAPEL = dt.Rows(0).Item("Param5").ToString
         End If
         For Each row As DataRow In objGeneral.permisosperfil(IDPERFIL).Rows
-            For Each item As ToolStripMenuItem In MenuStrip1.Items
-                If CInt(item.Tag) = CInt(row.Item("IDModulo")) And CInt(row.Item("Ver")) = 0 Then item.Enabled = False
+            For Each grupo As ToolStripMenuItem In MenuStrip1.Items
+                For Each item As ToolStripItem In grupo.DropDownItems
+                    If CInt(item.Tag) = CInt(row.Item("IDModulo")) And CInt(row.Item("Ver")) = 0 Then item.Enabled = False
+                Next
             Next
         Next
         listaMesas()
@@ -35,12 +38,13 @@ Public Class frmPrincipal
         frmLogin.Close()
     End Sub
 
-    Private Sub mnu_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuCaja.Click, mnuVentas.Click, mnuAtenciones.Click, mnuCompraVenta.Click, mnuStock.Click, mnuMovimientoStock.Click, mnuPerdidas.Click, mnuProductos.Click, mnuCategorias.Click, mnuClientes.Click, mnuUsuarios.Click, mnuPermisos.Click, mnuConfiguracion.Click, mnuRespaldo.Click, mnuBorrar.Click, mnuSalir.Click
+    Private Sub mnu_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuCaja.Click, mnuVentas.Click, mnuAtenciones.Click, mnuFiados.Click, mnuCompraVenta.Click, mnuStock.Click, mnuMovimientoStock.Click, mnuPerdidas.Click, mnuProductos.Click, mnuCategorias.Click, mnuClientes.Click, mnuUsuarios.Click, mnuPermisos.Click, mnuConfiguracion.Click, mnuRespaldo.Click, mnuBorrar.Click, mnuSalir.Click
         Dim pantalla As Form = Nothing
         Select Case DirectCast(sender, ToolStripItem).Name
             Case "mnuCaja" : pantalla = frmCaja
             Case "mnuVentas" : pantalla = Ventas
             Case "mnuAtenciones" : pantalla = frmAtenciones
+            Case "mnuFiados" : pantalla = frmFiados
             Case "mnuCompraVenta" : pantalla = frmCompraVenta
             Case "mnuStock" : pantalla = frmStock
             Case "mnuMovimientoStock" : pantalla = frmMovimientoStock
@@ -83,28 +87,29 @@ Public Class frmPrincipal
     End Sub
 
     ''' <summary>
-    ''' Opens the order of the table, with its open attention when there is one.
+    ''' Opens the order of the table: its open attention (with or without lines) and its lines,
+    ''' or an empty order with the generic client when it has none.
     ''' </summary>
     Private Sub mesa_Click(ByVal sender As Object, ByVal e As EventArgs)
         Dim boton As Button = sender
         frmPedidos.Show()
         frmPedidos.lblidmesa.Text = boton.Tag
         frmPedidos.lblmesa.Text = boton.Text.Split(vbCrLf.ToCharArray())(0)
-        frmPedidos.lblidatencion.Text = 0
+        frmPedidos.lblidatencion.Text = objPedidos.buscaAtencionActiva2(boton.Tag)
+        frmPedidos.cboCliente.SelectedValue = 1
+        frmPedidos.dgvProductos.Rows.Clear()
+        Dim total As Double = 0
         Dim dt As DataTable = objPedidos.buscaAtencionActiva(boton.Tag)
         If dt.Rows.Count > 0 Then
-            frmPedidos.lblidatencion.Text = dt.Rows(0).Item("IDAtencion")
             frmPedidos.cboCliente.SelectedValue = dt.Rows(0).Item("IDCliente")
-            frmPedidos.dgvProductos.Rows.Clear()
-            Dim total As Double = 0
             For Each row As DataRow In dt.Rows
                 frmPedidos.dgvProductos.Rows.Add(frmPedidos.dgvProductos.Rows.Count, row.Item("IDProducto"), row.Item("Producto"), row.Item("Precio"), row.Item("Cantidad"), row.Item("Unidad"), row.Item("Subtotal"), row.Item("Descuento"), row.Item("Importe"))
                 total += row.Item("Importe")
             Next
-            frmPedidos.txtTotal.Text = total
-            frmPedidos.txtIva.Text = CLng(total * IMPUESTO / 100)
-            frmPedidos.txtSubtotal.Text = CLng(total - CLng(frmPedidos.txtIva.Text))
         End If
+        frmPedidos.txtTotal.Text = total
+        frmPedidos.txtIva.Text = CLng(total * IMPUESTO / 100)
+        frmPedidos.txtSubtotal.Text = CLng(total - CLng(frmPedidos.txtIva.Text))
         ' Once per order window, however often its table is clicked.
         RemoveHandler frmPedidos.FormClosed, AddressOf pedido_FormClosed
         AddHandler frmPedidos.FormClosed, AddressOf pedido_FormClosed
@@ -115,9 +120,9 @@ Public Class frmPrincipal
     End Sub
 
     ''' <summary>
-    ''' Prints a ticket on NOMBREIMPRESORA, ANCHOPAPEL wide, in as many copies as configuration 2
-    ''' says: tipo 1 is the sale with folio nrodoc, tipo 4 the bill of attention nrodoc at table
-    ''' mesa. The lines come from formulario's dgvProductos.
+    ''' Prints a ticket on NOMBREIMPRESORA, ANCHOPAPEL wide and ALTOPAPEL longer than its lines,
+    ''' in as many copies as configuration 2 says: tipo 1 is the sale with folio nrodoc, tipo 4
+    ''' the bill of attention nrodoc at table mesa. The lines come from formulario's dgvProductos.
     ''' </summary>
     Public Sub imprimir(ByVal tipo As Integer, ByVal nrodoc As String, ByVal textopaga As String, ByVal vuelto As String, ByVal recargo As Double, ByVal externa As Long, ByVal observacion As String, ByVal total As Double, ByVal mesa As String, ByVal formulario As Form)
         lineasTicket = New List(Of String) From {NOMBRENEGOCIO, "RUT: " & RUTNEGOCIO, GIRONEGOCIO, DIRECCIONNEGOCIO, CIUDADNEGOCIO, "Fono: " & TELEFONONEGOCIO}
@@ -157,7 +162,8 @@ Public Class frmPrincipal
             documento.PrinterSettings.Copies = copias.Rows(0).Item("Param2")
         End If
         Dim ancho As Integer = If(IsNumeric(ANCHOPAPEL), CInt(ANCHOPAPEL), 320)
-        documento.DefaultPageSettings.PaperSize = New PaperSize("Ticket", ancho, 40 + lineasTicket.Count * 16)
+        Dim alto As Integer = If(IsNumeric(ALTOPAPEL), CInt(ALTOPAPEL), 0)
+        documento.DefaultPageSettings.PaperSize = New PaperSize("Ticket", ancho, 40 + lineasTicket.Count * 16 + alto)
         documento.DefaultPageSettings.Margins = New Margins(5, 5, 5, 5)
         AddHandler documento.PrintPage, AddressOf imprimeTicket
         Try

@@ -55,6 +55,25 @@ Partial Class frmProductos
         Me.lblBCategoria = New System.Windows.Forms.Label()
         Me.cboBCategoria = New System.Windows.Forms.ComboBox()
         Me.dgvProductos = New System.Windows.Forms.DataGridView()
+        Me.gbOfertas = New System.Windows.Forms.GroupBox()
+        Me.dgvOfertas = New System.Windows.Forms.DataGridView()
+        Me.lblOfCantidad = New System.Windows.Forms.Label()
+        Me.txtOfCantidad = New System.Windows.Forms.TextBox()
+        Me.lblOfPrecio = New System.Windows.Forms.Label()
+        Me.txtOfPrecio = New System.Windows.Forms.TextBox()
+        Me.chkOfIgual = New System.Windows.Forms.CheckBox()
+        Me.btnAgregarOferta = New System.Windows.Forms.Button()
+        Me.btnModificarOferta = New System.Windows.Forms.Button()
+        Me.btnEliminarOferta = New System.Windows.Forms.Button()
+        Me.gbIngredientes = New System.Windows.Forms.GroupBox()
+        Me.dgvIngredientes = New System.Windows.Forms.DataGridView()
+        Me.lblIngrediente = New System.Windows.Forms.Label()
+        Me.cboIngrediente = New System.Windows.Forms.ComboBox()
+        Me.lblIngCantidad = New System.Windows.Forms.Label()
+        Me.txtIngCantidad = New System.Windows.Forms.TextBox()
+        Me.btnAgregarIngrediente = New System.Windows.Forms.Button()
+        Me.btnModificarIngrediente = New System.Windows.Forms.Button()
+        Me.btnEliminarIngrediente = New System.Windows.Forms.Button()
         Me.SuspendLayout()
         '
         'lblEAN
@@ -291,11 +310,152 @@ Partial Class frmProductos
         Me.dgvProductos.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
         Me.dgvProductos.Name = "dgvProductos"
         '
+        'gbOfertas
+        '
+        Me.gbOfertas.Controls.AddRange(New System.Windows.Forms.Control() {Me.dgvOfertas, Me.lblOfCantidad, Me.txtOfCantidad, Me.lblOfPrecio, Me.txtOfPrecio, Me.chkOfIgual, Me.btnAgregarOferta, Me.btnModificarOferta, Me.btnEliminarOferta})
+        Me.gbOfertas.Location = New System.Drawing.Point(820, 12)
+        Me.gbOfertas.Size = New System.Drawing.Size(400, 260)
+        Me.gbOfertas.Text = "Ofertas"
+        Me.gbOfertas.Name = "gbOfertas"
+        '
+        'dgvOfertas
+        '
+        Me.dgvOfertas.Location = New System.Drawing.Point(10, 20)
+        Me.dgvOfertas.Size = New System.Drawing.Size(380, 130)
+        Me.dgvOfertas.AllowUserToAddRows = False
+        Me.dgvOfertas.ReadOnly = True
+        Me.dgvOfertas.MultiSelect = False
+        Me.dgvOfertas.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
+        Me.dgvOfertas.Name = "dgvOfertas"
+        '
+        'lblOfCantidad
+        '
+        Me.lblOfCantidad.Location = New System.Drawing.Point(10, 163)
+        Me.lblOfCantidad.Size = New System.Drawing.Size(85, 20)
+        Me.lblOfCantidad.Text = "Cantidad mín."
+        Me.lblOfCantidad.Name = "lblOfCantidad"
+        '
+        'txtOfCantidad
+        '
+        Me.txtOfCantidad.Location = New System.Drawing.Point(95, 160)
+        Me.txtOfCantidad.Size = New System.Drawing.Size(60, 20)
+        Me.txtOfCantidad.Name = "txtOfCantidad"
+        '
+        'lblOfPrecio
+        '
+        Me.lblOfPrecio.Location = New System.Drawing.Point(165, 163)
+        Me.lblOfPrecio.Size = New System.Drawing.Size(85, 20)
+        Me.lblOfPrecio.Text = "Precio unidad"
+        Me.lblOfPrecio.Name = "lblOfPrecio"
+        '
+        'txtOfPrecio
+        '
+        Me.txtOfPrecio.Location = New System.Drawing.Point(250, 160)
+        Me.txtOfPrecio.Size = New System.Drawing.Size(70, 20)
+        Me.txtOfPrecio.Name = "txtOfPrecio"
+        '
+        'chkOfIgual
+        '
+        Me.chkOfIgual.Location = New System.Drawing.Point(330, 160)
+        Me.chkOfIgual.Size = New System.Drawing.Size(60, 20)
+        Me.chkOfIgual.Text = "Igual"
+        Me.chkOfIgual.Name = "chkOfIgual"
+        '
+        'btnAgregarOferta
+        '
+        Me.btnAgregarOferta.Location = New System.Drawing.Point(10, 200)
+        Me.btnAgregarOferta.Size = New System.Drawing.Size(120, 30)
+        Me.btnAgregarOferta.Text = "Agregar"
+        Me.btnAgregarOferta.Name = "btnAgregarOferta"
+        '
+        'btnModificarOferta
+        '
+        Me.btnModificarOferta.Location = New System.Drawing.Point(140, 200)
+        Me.btnModificarOferta.Size = New System.Drawing.Size(120, 30)
+        Me.btnModificarOferta.Text = "Modificar"
+        Me.btnModificarOferta.Name = "btnModificarOferta"
+        '
+        'btnEliminarOferta
+        '
+        Me.btnEliminarOferta.Location = New System.Drawing.Point(270, 200)
+        Me.btnEliminarOferta.Size = New System.Drawing.Size(120, 30)
+        Me.btnEliminarOferta.Text = "Eliminar"
+        Me.btnEliminarOferta.Name = "btnEliminarOferta"
+        '
+        'gbIngredientes
+        '
+        Me.gbIngredientes.Controls.AddRange(New System.Windows.Forms.Control() {Me.dgvIngredientes, Me.lblIngrediente, Me.cboIngrediente, Me.lblIngCantidad, Me.txtIngCantidad, Me.btnAgregarIngrediente, Me.btnModificarIngrediente, Me.btnEliminarIngrediente})
+        Me.gbIngredientes.Location = New System.Drawing.Point(820, 280)
+        Me.gbIngredientes.Size = New System.Drawing.Size(400, 268)
+        Me.gbIngredientes.Text = "Ingredientes (compuesto)"
+        Me.gbIngredientes.Enabled = False
+        Me.gbIngredientes.Name = "gbIngredientes"
+        '
+        'dgvIngredientes
+        '
+        Me.dgvIngredientes.Location = New System.Drawing.Point(10, 20)
+        Me.dgvIngredientes.Size = New System.Drawing.Size(380, 130)
+        Me.dgvIngredientes.AllowUserToAddRows = False
+        Me.dgvIngredientes.ReadOnly = True
+        Me.dgvIngredientes.MultiSelect = False
+        Me.dgvIngredientes.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
+        Me.dgvIngredientes.Name = "dgvIngredientes"
+        '
+        'lblIngrediente
+        '
+        Me.lblIngrediente.Location = New System.Drawing.Point(10, 163)
+        Me.lblIngrediente.Size = New System.Drawing.Size(70, 20)
+        Me.lblIngrediente.Text = "Insumo"
+        Me.lblIngrediente.Name = "lblIngrediente"
+        '
+        'cboIngrediente
+        '
+        Me.cboIngrediente.Location = New System.Drawing.Point(80, 160)
+        Me.cboIngrediente.Size = New System.Drawing.Size(170, 21)
+        Me.cboIngrediente.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.cboIngrediente.Name = "cboIngrediente"
+        '
+        'lblIngCantidad
+        '
+        Me.lblIngCantidad.Location = New System.Drawing.Point(260, 163)
+        Me.lblIngCantidad.Size = New System.Drawing.Size(60, 20)
+        Me.lblIngCantidad.Text = "Cantidad"
+        Me.lblIngCantidad.Name = "lblIngCantidad"
+        '
+        'txtIngCantidad
+        '
+        Me.txtIngCantidad.Location = New System.Drawing.Point(320, 160)
+        Me.txtIngCantidad.Size = New System.Drawing.Size(70, 20)
+        Me.txtIngCantidad.Name = "txtIngCantidad"
+        '
+        'btnAgregarIngrediente
+        '
+        Me.btnAgregarIngrediente.Location = New System.Drawing.Point(10, 200)
+        Me.btnAgregarIngrediente.Size = New System.Drawing.Size(120, 30)
+        Me.btnAgregarIngrediente.Text = "Agregar"
+        Me.btnAgregarIngrediente.Name = "btnAgregarIngrediente"
+        '
+        'btnModificarIngrediente
+        '
+        Me.btnModificarIngrediente.Location = New System.Drawing.Point(140, 200)
+        Me.btnModificarIngrediente.Size = New System.Drawing.Size(120, 30)
+        Me.btnModificarIngrediente.Text = "Modificar"
+        Me.btnModificarIngrediente.Name = "btnModificarIngrediente"
+        '
+        'btnEliminarIngrediente
+        '
+        Me.btnEliminarIngrediente.Location = New System.Drawing.Point(270, 200)
+        Me.btnEliminarIngrediente.Size = New System.Drawing.Size(120, 30)
+        Me.btnEliminarIngrediente.Text = "Quitar"
+        Me.btnEliminarIngrediente.Name = "btnEliminarIngrediente"
+        '
         'frmProductos
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.ClientSize = New System.Drawing.Size(820, 560)
+        Me.ClientSize = New System.Drawing.Size(1232, 560)
+        Me.Controls.Add(Me.gbIngredientes)
+        Me.Controls.Add(Me.gbOfertas)
         Me.Controls.Add(Me.dgvProductos)
         Me.Controls.Add(Me.cboBCategoria)
         Me.Controls.Add(Me.lblBCategoria)
@@ -369,4 +529,23 @@ Partial Class frmProductos
     Friend WithEvents lblBCategoria As System.Windows.Forms.Label
     Friend WithEvents cboBCategoria As System.Windows.Forms.ComboBox
     Friend WithEvents dgvProductos As System.Windows.Forms.DataGridView
+    Friend WithEvents gbOfertas As System.Windows.Forms.GroupBox
+    Friend WithEvents dgvOfertas As System.Windows.Forms.DataGridView
+    Friend WithEvents lblOfCantidad As System.Windows.Forms.Label
+    Friend WithEvents txtOfCantidad As System.Windows.Forms.TextBox
+    Friend WithEvents lblOfPrecio As System.Windows.Forms.Label
+    Friend WithEvents txtOfPrecio As System.Windows.Forms.TextBox
+    Friend WithEvents chkOfIgual As System.Windows.Forms.CheckBox
+    Friend WithEvents btnAgregarOferta As System.Windows.Forms.Button
+    Friend WithEvents btnModificarOferta As System.Windows.Forms.Button
+    Friend WithEvents btnEliminarOferta As System.Windows.Forms.Button
+    Friend WithEvents gbIngredientes As System.Windows.Forms.GroupBox
+    Friend WithEvents dgvIngredientes As System.Windows.Forms.DataGridView
+    Friend WithEvents lblIngrediente As System.Windows.Forms.Label
+    Friend WithEvents cboIngrediente As System.Windows.Forms.ComboBox
+    Friend WithEvents lblIngCantidad As System.Windows.Forms.Label
+    Friend WithEvents txtIngCantidad As System.Windows.Forms.TextBox
+    Friend WithEvents btnAgregarIngrediente As System.Windows.Forms.Button
+    Friend WithEvents btnModificarIngrediente As System.Windows.Forms.Button
+    Friend WithEvents btnEliminarIngrediente As System.Windows.Forms.Button
 End Class

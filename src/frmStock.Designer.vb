@@ -46,6 +46,7 @@ Partial Class frmStock
         Me.Label1 = New System.Windows.Forms.Label()
         Me.lblProducto = New System.Windows.Forms.Label()
         Me.btnAgregarstock = New System.Windows.Forms.Button()
+        Me.btnPerdida = New System.Windows.Forms.Button()
         Me.Panel2.SuspendLayout()
         Me.Panel1.SuspendLayout()
         CType(Me.dgvProductos, System.ComponentModel.ISupportInitialize).BeginInit()
@@ -243,6 +244,7 @@ Partial Class frmStock
         Me.gbProducto.Controls.Add(Me.Label1)
         Me.gbProducto.Controls.Add(Me.lblProducto)
         Me.gbProducto.Controls.Add(Me.btnAgregarstock)
+        Me.gbProducto.Controls.Add(Me.btnPerdida)
         Me.gbProducto.Font = New System.Drawing.Font("Maiandra GD", 10.0!, System.Drawing.FontStyle.Bold)
         Me.gbProducto.ForeColor = System.Drawing.Color.Black
         Me.gbProducto.Location = New System.Drawing.Point(9, 416)
@@ -301,6 +303,16 @@ Partial Class frmStock
         Me.btnAgregarstock.Text = "Agregar"
         Me.btnAgregarstock.UseVisualStyleBackColor = True
         '
+        'btnPerdida
+        '
+        Me.btnPerdida.ForeColor = System.Drawing.Color.FromArgb(CType(CType(71, Byte), Integer), CType(CType(56, Byte), Integer), CType(CType(53, Byte), Integer))
+        Me.btnPerdida.Location = New System.Drawing.Point(670, 32)
+        Me.btnPerdida.Name = "btnPerdida"
+        Me.btnPerdida.Size = New System.Drawing.Size(142, 37)
+        Me.btnPerdida.TabIndex = 5
+        Me.btnPerdida.Text = "Pérdida"
+        Me.btnPerdida.UseVisualStyleBackColor = True
+        '
         'frmStock
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
@@ -343,6 +355,7 @@ Partial Class frmStock
     Friend WithEvents Label1 As System.Windows.Forms.Label
     Friend WithEvents lblProducto As System.Windows.Forms.Label
     Friend WithEvents btnAgregarstock As System.Windows.Forms.Button
+    Friend WithEvents btnPerdida As System.Windows.Forms.Button
     Friend WithEvents nuCantidad As System.Windows.Forms.NumericUpDown
     Friend WithEvents btnMenosde As System.Windows.Forms.Button
     Friend WithEvents btnSinStock As System.Windows.Forms.Button

@@ -4,6 +4,7 @@ Public Class frmStock
     Private objStock As New clsReportes
     Private objProductos As New clsProductos
     Private objGenericos As New clsGeneral
+    Private objMermas As New clsMermas
     Private sNombreproducto As String
     Private idpro As Integer
     Private archivoguardar As String
@@ -322,6 +323,22 @@ Public Class frmStock
         Else
             MessageBox.Show("Faltan Datos", "Sistema", MessageBoxButtons.OK, MessageBoxIcon.Error)
 
+        End If
+    End Sub
+    Private Sub btnPerdida_Click(sender As System.Object, e As System.EventArgs) Handles btnPerdida.Click
+        ' The quantity is recorded as a loss (merma), which takes it out of stock together with a
+        ' composite product's ingredients.
+        If txtCantidad.Text <> "" And idpro > 0 Then
+            If MessageBox.Show("Está seguro de registrar pérdida de " & txtCantidad.Text & "  de producto " & sNombreproducto & " ?", "Sistema", MessageBoxButtons.YesNo, MessageBoxIcon.Information) = Windows.Forms.DialogResult.No Then Exit Sub
+            If objMermas.insertarMerma(idpro, CInt(txtCantidad.Text)) Then
+                MessageBox.Show("Pérdida registrada correctamente", "Sistema")
+                txtCantidad.Text = ""
+                listarProductos()
+            Else
+                MessageBox.Show("Falló operación", "Sistema", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            End If
+        Else
+            MessageBox.Show("Faltan Datos", "Sistema", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End If
     End Sub
     Sub perfilqueIngresa()

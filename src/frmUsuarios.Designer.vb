@@ -34,6 +34,7 @@ Partial Class frmUsuarios
         Me.btnNuevo = New System.Windows.Forms.Button()
         Me.btnCrear = New System.Windows.Forms.Button()
         Me.btnCambiarClave = New System.Windows.Forms.Button()
+        Me.btnModificar = New System.Windows.Forms.Button()
         Me.dgvUsuarios = New System.Windows.Forms.DataGridView()
         Me.SuspendLayout()
         '
@@ -124,6 +125,14 @@ Partial Class frmUsuarios
         Me.btnCambiarClave.UseVisualStyleBackColor = True
         Me.btnCambiarClave.Name = "btnCambiarClave"
         '
+        'btnModificar
+        '
+        Me.btnModificar.Location = New System.Drawing.Point(330, 47)
+        Me.btnModificar.Size = New System.Drawing.Size(140, 30)
+        Me.btnModificar.Text = "Modificar"
+        Me.btnModificar.UseVisualStyleBackColor = True
+        Me.btnModificar.Name = "btnModificar"
+        '
         'dgvUsuarios
         '
         Me.dgvUsuarios.Location = New System.Drawing.Point(12, 130)
@@ -140,6 +149,7 @@ Partial Class frmUsuarios
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(640, 420)
         Me.Controls.Add(Me.dgvUsuarios)
+        Me.Controls.Add(Me.btnModificar)
         Me.Controls.Add(Me.btnCambiarClave)
         Me.Controls.Add(Me.btnCrear)
         Me.Controls.Add(Me.btnNuevo)
@@ -171,5 +181,6 @@ Partial Class frmUsuarios
     Friend WithEvents btnNuevo As System.Windows.Forms.Button
     Friend WithEvents btnCrear As System.Windows.Forms.Button
     Friend WithEvents btnCambiarClave As System.Windows.Forms.Button
+    Friend WithEvents btnModificar As System.Windows.Forms.Button
     Friend WithEvents dgvUsuarios As System.Windows.Forms.DataGridView
 End Class

@@ -1,6 +1,7 @@
 ''' <summary>
-''' Lists the users and creates them; frmClave asks for the password and calls back creaUsuario,
-''' or modificaPassUsuario for the user selected (lblID) when opened as NUEVA CONTRASEÑA.
+''' Lists the users, creates them and saves the selected one's (lblID) name, profile and Activo;
+''' frmClave asks for the password and calls back creaUsuario, or modificaPassUsuario for the
+''' selected user when opened as NUEVA CONTRASEÑA.
 ''' </summary>
 Public Class frmUsuarios
     Dim objUsuarios As New clsUsuarios
@@ -41,8 +42,30 @@ Public Class frmUsuarios
     End Sub
 
     Private Sub btnCrear_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCrear.Click
+        If txtNombre.Text.Trim() = "" Or txtCuenta.Text.Trim() = "" Then
+            MessageBox.Show("Ingrese el nombre y la cuenta del usuario", "Sistema", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Exit Sub
+        End If
         frmClave.lblPass.Text = "CONTRASEÑA"
         frmClave.Show()
+    End Sub
+
+    Private Sub btnModificar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnModificar.Click
+        If lblID.Text = "" Then
+            MessageBox.Show("Seleccione un usuario", "Sistema")
+            Exit Sub
+        End If
+        Dim usu As New clsUsuarios
+        usu.idusuario = lblID.Text
+        usu.nombre = txtNombre.Text
+        usu.idperfil = cboPerfil.SelectedValue
+        usu.activo = If(chkActivo.Checked, 1, 0)
+        If objUsuarios.modificaUsuario(usu) Then
+            MessageBox.Show("Usuario modificado correctamente", "Sistema")
+            lista()
+        Else
+            MessageBox.Show("Falló operación", "Sistema", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        End If
     End Sub
 
     Private Sub btnCambiarClave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCambiarClave.Click

@@ -8,6 +8,7 @@ Public Class CajaTests
                                       Datos.AbreCaja()
                                       Dim caja = JalviNex.My.MyProject.Forms.frmCaja
                                       caja.Show()
+                                      Dim saldo = CInt(caja.lblTotal.Text)
                                       caja.txtDinero.Text = "abc"
                                       caja.btnIngresar.PerformClick()
                                       caja.txtDinero.Text = "1000"
@@ -16,7 +17,7 @@ Public Class CajaTests
                                       caja.btnRetirar.PerformClick()
                                       Assert.True(New clsGeneral().pagoFiadoCaja(200))
                                       caja.actualizaGrilla()
-                                      Assert.Equal(CInt(caja.lblVentas.Text) + 1000 + 200 - 300, CInt(caja.lblTotal.Text))
+                                      Assert.Equal(saldo + 1000 + 200 - 300, CInt(caja.lblTotal.Text))
                                       caja.btnCerrarCaja.PerformClick()
                                       Assert.True(caja.IsDisposed)
                                       Dim v = JalviNex.My.MyProject.Forms.Ventas

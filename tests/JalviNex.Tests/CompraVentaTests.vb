@@ -55,8 +55,10 @@ Public Class CompraVentaTests
                                       Assert.Equal(-1.0, stock(p1))
                                       f.TabControl1.SelectedTab = f.TabPage3
                                       f.dgvFiados.CurrentCell = fila(f.dgvFiados, fiado).Cells(1)
+                                      Dim vendido = CDbl(f.lblTotalVenta.Text.Replace(SIMBOLOM, ""))
                                       f.btnEliminarFiado.PerformClick()
                                       Assert.Equal(0.0, stock(p1))
+                                      Assert.Equal(vendido - 1000, CDbl(f.lblTotalVenta.Text.Replace(SIMBOLOM, "")))
                                       f.Close()
                                   End Sub)
         Assert.Equal(0, ven.getIDVentaxFolio(folios(0)))

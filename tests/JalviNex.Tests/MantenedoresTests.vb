@@ -40,6 +40,8 @@ Public Class MantenedoresTests
                                       f.txtDescripcion.Text = "Queso " & ean
                                       f.btnGuardar.PerformClick()
                                       f.txtEAN.Text = ean
+                                      f.cboCategoria.SelectedIndex = -1
+                                      f.btnGuardar.PerformClick()
                                       PrincipalTests.Elige(f.cboCategoria, idcat)
                                       f.txtPrecioConIva.Text = "1190"
                                       f.txtIva.Text = "19"
@@ -47,6 +49,7 @@ Public Class MantenedoresTests
                                       f.cboUnidad.Text = "KILO"
                                       f.chkVentaSinStock.Checked = True
                                       f.btnGuardar.PerformClick()
+                                      Assert.Equal(ean, prod.ultimoProducto().Rows(0)("EAN"))
                                       f.dgvProductos.Rows.Cast(Of DataGridViewRow).Single(Function(r) r.Cells("EAN").Value = ean).Selected = True
                                       Assert.Equal("1000", f.txtPrecioSinIva.Text)
                                       f.txtPrecioVenta.Text = "2000"
@@ -65,7 +68,7 @@ Public Class MantenedoresTests
                                       v.Close()
                                   End Sub)
         Assert.Equal(0, prod.existeEanProducto(ean))
-        Assert.Equal({"Ingrese el EAN y la descripción del producto", "Operación realizada correctamente", "Operación realizada correctamente", "¿Eliminar Queso " & ean & "?", "Operación realizada correctamente"}, msgs)
+        Assert.Equal({"Ingrese el EAN y la descripción del producto", "Elija la categoría del producto", "Operación realizada correctamente", "Operación realizada correctamente", "¿Eliminar Queso " & ean & "?", "Operación realizada correctamente"}, msgs)
     End Sub
 
     <Fact>
@@ -78,6 +81,9 @@ Public Class MantenedoresTests
                                       principal.Show()
                                       principal.mnuUsuarios.PerformClick()
                                       Dim f = JalviNex.My.MyProject.Forms.frmUsuarios
+                                      f.txtNombre.Text = "Cajero"
+                                      f.btnCrear.PerformClick()
+                                      Assert.DoesNotContain(Application.OpenForms.Cast(Of Form), Function(x) x.Name = "frmClave")
                                       For i = 1 To 2
                                           f.txtNombre.Text = "Cajero"
                                           f.txtCuenta.Text = cuenta
@@ -94,12 +100,19 @@ Public Class MantenedoresTests
                                       Assert.Equal("NUEVA CONTRASEÑA", JalviNex.My.MyProject.Forms.frmClave.lblPass.Text)
                                       JalviNex.My.MyProject.Forms.frmClave.txtClave.Text = "dos"
                                       JalviNex.My.MyProject.Forms.frmClave.btnOk.PerformClick()
+                                      Assert.Equal("", usuario.validaLogin(cuenta, "uno"))
+                                      Assert.Equal("Cajero", usuario.validaLogin(cuenta, "dos"))
+                                      f.dgvUsuarios.Rows.Cast(Of DataGridViewRow).Single(Function(r) r.Cells("Cuenta").Value = cuenta).Selected = True
+                                      f.txtNombre.Text = "Cajera"
+                                      f.chkActivo.Checked = False
+                                      f.btnModificar.PerformClick()
+                                      Dim fila = f.dgvUsuarios.Rows.Cast(Of DataGridViewRow).Single(Function(r) r.Cells("Cuenta").Value = cuenta)
+                                      Assert.Equal({"Cajera", "0"}, {CStr(fila.Cells("Nombre").Value), CStr(fila.Cells("Activo").Value)})
                                       f.Close()
                                       principal.Hide()
                                   End Sub)
-        Assert.Equal("", usuario.validaLogin(cuenta, "uno"))
-        Assert.Equal("Cajero", usuario.validaLogin(cuenta, "dos"))
-        Assert.Equal({"Usuario creado correctamente", "La cuenta " & cuenta & " ya existe", "Clave modificada correctamente"}, msgs)
+        Assert.Equal("", usuario.validaLogin(cuenta, "dos"))
+        Assert.Equal({"Ingrese el nombre y la cuenta del usuario", "Usuario creado correctamente", "La cuenta " & cuenta & " ya existe", "Clave modificada correctamente", "Usuario modificado correctamente"}, msgs)
     End Sub
 
     <Fact>
@@ -107,7 +120,7 @@ Public Class MantenedoresTests
         Programa.Entra()
         Dim gen As New clsGeneral
         Try
-            UI.Run(Sub()
+            Dim msgs = UI.Mensajes_de(Sub()
                        Dim principal = JalviNex.My.MyProject.Forms.frmPrincipal
                        principal.Show()
                        principal.mnuConfiguracion.PerformClick()
@@ -123,6 +136,9 @@ Public Class MantenedoresTests
                        f.chkImpFiscal.Checked = False
                        f.btnGuardar.PerformClick()
                        Dim fila = f.dgvImpresoras.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("ID").Value) = "2")
+                       fila.Cells("Impresiones").Value = "dos"
+                       f.btnGuardarImpresiones.PerformClick()
+                       Assert.Equal("1", CStr(gen.datosConfiguracionByID(2).Rows(0)("Param2")))
                        fila.Cells("Impresiones").Value = "2"
                        f.btnGuardarImpresiones.PerformClick()
                        Assert.Equal("2", CStr(gen.datosConfiguracionByID(2).Rows(0)("Param2")))
@@ -141,6 +157,7 @@ Public Class MantenedoresTests
                        f.Close()
                        principal.Hide()
                    End Sub)
+            Assert.Contains("Ingrese las impresiones de Ticket como un número de al menos 1", msgs)
         Finally
             gen.updateConfiguracionImpresora(2, 1)
             gen.updateDatosConfiguracion("2", "", "320", "10")
@@ -184,8 +201,8 @@ Public Class MantenedoresTests
                        f.dgvPermisos.Item(2, 0).Value = False
                        f.dgvPermisos.Item(5, 0).Value = False
                        f.btnGuardar.PerformClick()
-                       Assert.Equal("False", f.dgvPermisos.Item(2, 0).Value)
-                       Assert.Equal("True", f.dgvPermisos.Item(3, 0).Value)
+                       Assert.Equal(CObj(False), f.dgvPermisos.Item(2, 0).Value)
+                       Assert.Equal(CObj(True), f.dgvPermisos.Item(3, 0).Value)
                        f.Close()
                    End Sub)
             Dim fila = gen.permisos().Rows(0)
@@ -209,5 +226,102 @@ Public Class MantenedoresTests
                                       imp.Close()
                                   End Sub)
         Assert.Equal({"Error, fantan datos"}, msgs)
+    End Sub
+
+    ''' <summary>The product's row selected in frmProductos, as a user clicks it.</summary>
+    Private Shared Sub Selecciona(ByVal f As frmProductos, ByVal id As Integer)
+        f.dgvProductos.Rows.Cast(Of DataGridViewRow).Single(Function(r) CInt(r.Cells("IDProducto").Value) = id).Selected = True
+    End Sub
+
+    ''' <summary>The total of a new sale of this quantity of the product in Ventas.</summary>
+    Private Shared Function Vende(ByVal id As Integer, ByVal cantidad As String) As String
+        Dim v = JalviNex.My.MyProject.Forms.Ventas
+        v.Show()
+        v.btnNueva.PerformClick()
+        PrincipalTests.Elige(v.cboCategoria, 0)
+        PrincipalTests.Elige(v.cboProducto, id)
+        v.txtCantidad.Text = cantidad
+        v.btnIngresar.PerformClick()
+        Return v.txtTotal.Text
+    End Function
+
+    <Fact>
+    Public Sub Una_oferta_hecha_en_frmProductos_la_aplica_Ventas_y_se_modifica_y_elimina()
+        Programa.Entra()
+        Dim p = Datos.Producto(1000)
+        Dim msgs = UI.Mensajes_de(Sub()
+                                      Datos.AbreCaja()
+                                      Dim principal = JalviNex.My.MyProject.Forms.frmPrincipal
+                                      principal.Show()
+                                      principal.mnuProductos.PerformClick()
+                                      Dim f = JalviNex.My.MyProject.Forms.frmProductos
+                                      f.txtOfCantidad.Text = "3"
+                                      f.txtOfPrecio.Text = "800"
+                                      f.btnAgregarOferta.PerformClick()
+                                      Selecciona(f, p)
+                                      f.txtOfCantidad.Text = "tres"
+                                      f.btnAgregarOferta.PerformClick()
+                                      f.txtOfCantidad.Text = "3"
+                                      f.chkOfIgual.Checked = True
+                                      f.btnAgregarOferta.PerformClick()
+                                      Assert.Equal("2400", Vende(p, "3"))
+                                      f.dgvOfertas.Rows(0).Selected = True
+                                      f.txtOfPrecio.Text = "700"
+                                      f.btnModificarOferta.PerformClick()
+                                      Assert.Equal("2100", Vende(p, "3"))
+                                      f.dgvOfertas.Rows(0).Selected = True
+                                      f.btnEliminarOferta.PerformClick()
+                                      Assert.Equal(0, f.dgvOfertas.Rows.Count)
+                                      Assert.Equal("3000", Vende(p, "3"))
+                                      JalviNex.My.MyProject.Forms.Ventas.Close()
+                                      f.Close()
+                                      principal.Hide()
+                                  End Sub)
+        Assert.Equal({"Seleccione un producto", "Ingrese la cantidad mínima y el precio por unidad de la oferta", "Operación realizada correctamente", "Operación realizada correctamente", "Operación realizada correctamente"}, msgs)
+    End Sub
+
+    <Fact>
+    Public Sub Un_compuesto_hecho_en_frmProductos_vendido_en_Ventas_baja_el_stock_de_sus_insumos()
+        Programa.Entra()
+        Dim plato = Datos.Producto(1000)
+        Dim insumo = Datos.Producto(0)
+        Dim msgs = UI.Mensajes_de(Sub()
+                                      Datos.AbreCaja()
+                                      Dim principal = JalviNex.My.MyProject.Forms.frmPrincipal
+                                      principal.Show()
+                                      principal.mnuProductos.PerformClick()
+                                      Dim f = JalviNex.My.MyProject.Forms.frmProductos
+                                      Selecciona(f, insumo)
+                                      f.chkInsumo.Checked = True
+                                      f.btnModificar.PerformClick()
+                                      Selecciona(f, plato)
+                                      f.chkCompuesto.Checked = True
+                                      f.btnModificar.PerformClick()
+                                      Selecciona(f, plato)
+                                      For Each cantidad In {"100", "100"}
+                                          PrincipalTests.Elige(f.cboIngrediente, insumo)
+                                          f.txtIngCantidad.Text = cantidad
+                                          f.btnAgregarIngrediente.PerformClick()
+                                      Next
+                                      f.dgvIngredientes.Rows(0).Selected = True
+                                      f.txtIngCantidad.Text = "150"
+                                      f.btnModificarIngrediente.PerformClick()
+                                      Assert.Equal(150.0, CDbl(f.dgvIngredientes.Rows(0).Cells("Cantidad").Value))
+                                      Assert.Equal("2000", Vende(plato, "2"))
+                                      Dim v = JalviNex.My.MyProject.Forms.Ventas
+                                      v.btnGuardar.PerformClick()
+                                      JalviNex.My.MyProject.Forms.frmCobrar.txtPagaCon.Text = "2000"
+                                      UI.Respuestas.Enqueue(DialogResult.Cancel)
+                                      JalviNex.My.MyProject.Forms.frmCobrar.btnEfectivo.PerformClick()
+                                      v.Close()
+                                      f.dgvIngredientes.Rows(0).Selected = True
+                                      f.btnEliminarIngrediente.PerformClick()
+                                      Assert.Equal(0, f.dgvIngredientes.Rows.Count)
+                                      f.Close()
+                                      principal.Hide()
+                                  End Sub)
+        Assert.Equal(-300.0, CDbl(New clsReportes().listarProductosStockID(insumo).Rows(0)("Cantidad")))
+        Dim prod As New clsProductos
+        Assert.Equal(prod.buscarProductosID(insumo).Rows(0)("Descripcion") & " ya es ingrediente de " & prod.buscarProductosID(plato).Rows(0)("Descripcion"), msgs(3))
     End Sub
 End Class

@@ -72,4 +72,87 @@ Public Class PedidosTests
                                   End Sub)
         Assert.Equal({"Guardado correcto", "¿Está seguro que desea eliminar atencion y dejar mesa 4libre? ", "Operación correcta"}, msgs)
     End Sub
+
+    <Fact>
+    Public Sub Una_mesa_libre_abre_un_pedido_vacio_y_el_guardado_sin_lineas_se_reabre_y_se_cancela()
+        Programa.Entra()
+        Dim idprod = Datos.Producto(1000)
+        Dim idcli = Datos.Cliente()
+        UI.Run(Sub()
+                   Dim principal = JalviNex.My.MyProject.Forms.frmPrincipal
+                   principal.Show()
+                   Dim ped = AbreMesa(principal, 1, idprod)
+                   PrincipalTests.Elige(ped.cboCliente, idcli)
+                   ped.btnGuardar.PerformClick()
+                   DirectCast(principal.flpMesas.Controls("mesa3"), Button).PerformClick()
+                   Assert.Equal({"0", "0", "1"}, {ped.lblidatencion.Text, ped.txtTotal.Text, CStr(ped.cboCliente.SelectedValue)})
+                   Assert.Equal(0, ped.dgvProductos.Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow))
+                   ped.btnGuardar.PerformClick()
+                   Dim id = ped.lblidatencion.Text
+                   ped.Close()
+                   Assert.Contains("Ocupada", principal.flpMesas.Controls("mesa3").Text)
+                   DirectCast(principal.flpMesas.Controls("mesa3"), Button).PerformClick()
+                   ped = JalviNex.My.MyProject.Forms.frmPedidos
+                   Assert.Equal(id, ped.lblidatencion.Text)
+                   ped.btnCancelarPedido.PerformClick()
+                   Assert.Contains("Libre", principal.flpMesas.Controls("mesa3").Text)
+                   Assert.Equal(0, New clsPedidos().buscaAtencionActiva2(3))
+                   DirectCast(principal.flpMesas.Controls("mesa1"), Button).PerformClick()
+                   JalviNex.My.MyProject.Forms.frmPedidos.btnCancelarPedido.PerformClick()
+                   principal.Hide()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub frmPedidos_lee_la_etiqueta_de_peso_y_mas_conserva_la_oferta()
+        Programa.Entra()
+        Dim prod As New clsProductos
+        Dim p1 = Datos.Producto(1000)
+        Assert.True(prod.insertarProductoOferta(p1, 3, 800, 1))
+        Dim p2 = Datos.Producto(2000, "KILO")
+        Dim codigo = CStr(10000 + p2 Mod 90000)
+        Dim cat2 = prod.listarProductos().Rows.Cast(Of DataRow).Single(Function(r) r("IDProducto") = p2)("IDCategoria")
+        Assert.True(prod.actualizaProducto(p2, codigo, "Queso " & codigo, cat2, 0, 0, 2000, "KILO", 19, 30, 0, 1, 0, 0, 0))
+        UI.Run(Sub()
+                   Dim principal = JalviNex.My.MyProject.Forms.frmPrincipal
+                   principal.Show()
+                   DirectCast(principal.flpMesas.Controls("mesa6"), Button).PerformClick()
+                   Dim ped = JalviNex.My.MyProject.Forms.frmPedidos
+                   PrincipalTests.Elige(ped.cboCategoria, 0)
+                   PrincipalTests.Elige(ped.cboProducto, p1)
+                   ped.txtCantidad.Text = "2"
+                   ped.btnIngresar.PerformClick()
+                   ped.dgvProductos.CurrentCell = ped.dgvProductos.Item(2, 0)
+                   ped.btnmas.PerformClick()
+                   Assert.Equal({"3", "3000", "600", "2400"}, {4, 6, 7, 8}.Select(Function(c) CStr(ped.dgvProductos.Item(c, 0).Value)))
+                   Assert.Equal("2400", ped.txtTotal.Text)
+                   ped.txtEan.Text = "24" & codigo & "01250" & "0"
+                   UI.Tecla(ped.txtEan, ChrW(13))
+                   Assert.Equal({"1250", "gr.", "2500"}, {4, 5, 8}.Select(Function(c) CStr(ped.dgvProductos.Item(c, 1).Value)))
+                   ped.Close()
+                   principal.Hide()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Un_pedido_reabierto_lista_sus_productos_y_se_termina()
+        Programa.Entra()
+        Dim idprod = Datos.Producto(1000)
+        Dim msgs = UI.Mensajes_de(Sub()
+                                      Datos.AbreCaja()
+                                      Dim principal = JalviNex.My.MyProject.Forms.frmPrincipal
+                                      principal.Show()
+                                      AbreMesa(principal, 5, idprod).Close()
+                                      DirectCast(principal.flpMesas.Controls("mesa5"), Button).PerformClick()
+                                      Dim ped = JalviNex.My.MyProject.Forms.frmPedidos
+                                      Assert.NotEmpty(DirectCast(ped.cboProducto.DataSource, DataTable).Rows)
+                                      ped.btnTerminarPedido.PerformClick()
+                                      Dim cobro = JalviNex.My.MyProject.Forms.frmCobrar
+                                      cobro.txtPagaCon.Text = "3000"
+                                      cobro.btnEfectivo.PerformClick()
+                                      Assert.Contains("Libre", principal.flpMesas.Controls("mesa5").Text)
+                                      principal.Hide()
+                                  End Sub)
+        Assert.Equal({"Guardado correcto", "Operación correcta"}, msgs)
+    End Sub
 End Class

@@ -70,15 +70,17 @@ Public Class PrincipalTests
                                       Datos.AbreCaja()
                                       Dim principal = JalviNex.My.MyProject.Forms.frmPrincipal
                                       principal.Show()
-                                      For Each item In {principal.mnuCaja, principal.mnuVentas, principal.mnuAtenciones, principal.mnuCompraVenta, principal.mnuStock, principal.mnuMovimientoStock, principal.mnuPerdidas, principal.mnuProductos, principal.mnuCategorias, principal.mnuClientes, principal.mnuUsuarios, principal.mnuPermisos, principal.mnuConfiguracion, principal.mnuRespaldo, principal.mnuBorrar}
-                                          item.PerformClick()
-                                          Dim pantalla = Application.OpenForms.Cast(Of Form).Last()
-                                          abiertas.Add(pantalla.Name)
-                                          pantalla.Close()
+                                      For Each grupo As ToolStripMenuItem In principal.MenuStrip1.Items
+                                          For Each item In grupo.DropDownItems.Cast(Of ToolStripItem).Where(Function(i) i.Name <> "mnuSalir")
+                                              item.PerformClick()
+                                              Dim pantalla = Application.OpenForms.Cast(Of Form).Last()
+                                              abiertas.Add(pantalla.Name)
+                                              pantalla.Close()
+                                          Next
                                       Next
                                       principal.Hide()
                                   End Sub)
-        Assert.Equal({"frmCaja", "Ventas", "frmAtenciones", "frmCompraVenta", "frmStock", "frmMovimientoStock", "frmListaMermas", "frmProductos", "frmCategoriaProductos", "frmClientes", "frmUsuarios", "frmPermisos", "frmConfiguracion", "frmRespaldo", "LimpiarDatos"}, abiertas)
+        Assert.Equal({"frmCaja", "Ventas", "frmAtenciones", "frmFiados", "frmCompraVenta", "frmStock", "frmMovimientoStock", "frmListaMermas", "frmProductos", "frmCategoriaProductos", "frmClientes", "frmUsuarios", "frmPermisos", "frmConfiguracion", "frmRespaldo", "LimpiarDatos"}, abiertas)
         Assert.Empty(msgs)
     End Sub
 
@@ -90,7 +92,9 @@ Public Class PrincipalTests
         Dim carpeta = IO.Path.Combine(IO.File.ReadAllLines("/etc/passwd").First(Function(l) l.StartsWith(Environment.UserName & ":")).Split(":"c)(5), "PDF")
         Dim antes = If(IO.Directory.Exists(carpeta), IO.Directory.GetFiles(carpeta).Length, 0)
         Dim folio As String = ""
+        Dim alto = ALTOPAPEL
         NOMBREIMPRESORA = "PDF"
+        ALTOPAPEL = "100"
         Try
             Dim msgs = UI.Mensajes_de(Sub()
                                           Datos.AbreCaja()
@@ -111,17 +115,26 @@ Public Class PrincipalTests
             Assert.Equal({"Desea imprimir venta ?"}, msgs)
         Finally
             NOMBREIMPRESORA = ""
+            ALTOPAPEL = alto
         End Try
         Dim lineas = UI.Run(Function() JalviNex.My.MyProject.Forms.frmPrincipal.lineasTicket)
         Assert.Contains("VENTA N° " & folio, lineas)
         Assert.Contains("  3 u.   $2100", lineas)
         Assert.Contains("TOTAL: $2100", lineas)
         Assert.Contains("Vuelto: $900", lineas)
+        ' The page is as long as the lines (16 each, 40 of margins) and ALTOPAPEL, in hundredths of
+        ' an inch; the PDF gives it in points.
+        Dim pagina As Text.RegularExpressions.Match = Text.RegularExpressions.Match.Empty
         Dim espera = Date.Now.AddSeconds(30)
-        Do While (Not IO.Directory.Exists(carpeta) OrElse IO.Directory.GetFiles(carpeta).Length = antes) AndAlso Date.Now < espera
+        Do While Not pagina.Success AndAlso Date.Now < espera
             Threading.Thread.Sleep(500)
+            If IO.Directory.Exists(carpeta) AndAlso IO.Directory.GetFiles(carpeta).Length > antes Then
+                Dim pdf = IO.Directory.GetFiles(carpeta).OrderBy(Function(a) IO.File.GetLastWriteTime(a)).Last()
+                pagina = Text.RegularExpressions.Regex.Match(IO.File.ReadAllText(pdf, Text.Encoding.ASCII), "MediaBox \[0 0 \d+ (\d+)\]")
+            End If
         Loop
-        Assert.True(IO.Directory.GetFiles(carpeta).Length > antes)
+        Assert.True(pagina.Success)
+        Assert.InRange(CDbl(pagina.Groups(1).Value), (40 + lineas.Count * 16 + 100) * 0.72 - 1, (40 + lineas.Count * 16 + 100) * 0.72 + 1)
     End Sub
 
     ''' <summary>

@@ -28,6 +28,9 @@ Public Module Programa
         IDUSUARIO = usuario.idusuario
         IDPERFIL = usuario.idperfil
         NROCAJA = usuario.idcaja
+        ' A registered licence's login leaves the demo limits off (frmLogin_Load); the test of the
+        ' demo limit turns them on for itself.
+        DEMO = False
         Dim conf = New clsGeneral().datosConfiguracion()
         MONEDA = conf.Rows(0)("Param2")
         SIMBOLOM = conf.Rows(0)("SimboloM")

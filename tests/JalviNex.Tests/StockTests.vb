@@ -86,15 +86,24 @@ Public Class StockTests
     End Sub
 
     <Fact>
-    Public Sub frmListaMermas_lista_las_perdidas_del_periodo_y_las_exporta()
+    Public Sub Una_perdida_de_frmStock_baja_el_stock_y_frmListaMermas_la_lista_y_exporta()
         Programa.Entra()
         Dim idprod = Datos.Producto(300)
         Dim nombre = New clsProductos().buscarProductosID(idprod).Rows(0)("Descripcion")
-        Assert.True(New clsMermas().insertarMerma(idprod, 3))
         Dim carpeta = Datos.Carpeta("mermas")
         Dim msgs = UI.Mensajes_de(Sub()
+                                      Dim principal = JalviNex.My.MyProject.Forms.frmPrincipal
+                                      principal.Show()
+                                      principal.mnuStock.PerformClick()
+                                      Dim s = JalviNex.My.MyProject.Forms.frmStock
+                                      PrincipalTests.Elige(s.cboProducto, idprod)
+                                      s.dgvProductos.CurrentCell = s.dgvProductos.Item(1, 0)
+                                      s.btnPerdida.PerformClick()
+                                      s.txtCantidad.Text = "3"
+                                      s.btnPerdida.PerformClick()
+                                      s.Close()
+                                      principal.mnuPerdidas.PerformClick()
                                       Dim f = JalviNex.My.MyProject.Forms.frmListaMermas
-                                      f.Show()
                                       Dim fila = f.dgvTabMermas.Rows.Cast(Of DataGridViewRow).Single(Function(r) Not r.IsNewRow AndAlso r.Cells("Producto").Value = nombre)
                                       Assert.Equal(3.0, CDbl(fila.Cells("Cantidad").Value))
                                       UI.Respuestas.Enqueue("mermas")
@@ -103,8 +112,10 @@ Public Class StockTests
                                       f.dteFechaHasta.Value = Date.Now.AddDays(-1)
                                       Assert.Equal(0, f.dgvTabMermas.Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow))
                                       f.Close()
+                                      principal.Hide()
                                   End Sub)
-        Assert.Equal("Exportación guardada correctamente", msgs(0))
+        Assert.Equal({"Faltan Datos", "Está seguro de registrar pérdida de 3  de producto " & nombre & " ?", "Pérdida registrada correctamente", "Exportación guardada correctamente"}, msgs.Take(4))
+        Assert.Equal(-3.0, CDbl(New clsReportes().listarProductosStockID(idprod).Rows(0)("Cantidad")))
         Assert.True(IO.File.Exists(IO.Path.Combine(carpeta, "mermas.xlsx")))
     End Sub
 End Class

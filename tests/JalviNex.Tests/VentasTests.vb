@@ -134,6 +134,7 @@ Public Class VentasTests
         Dim ean3 = prod.buscarProductosID(p3).Rows(0)("EAN")
         Dim msgs = UI.Mensajes_de(Sub()
                                       Dim v = Datos.VentaCon()
+                                      Assert.NotEmpty(DirectCast(v.cboProducto.DataSource, DataTable).Rows)
                                       PrincipalTests.Elige(v.cboCategoria, 0)
                                       For Each cantidad In {"2", "2", "3"}
                                           PrincipalTests.Elige(v.cboProducto, p1)
@@ -155,11 +156,13 @@ Public Class VentasTests
                                       v.dgvProductos.CurrentCell = v.dgvProductos.Item(2, 2)
                                       v.btnEliminar.PerformClick()
                                       Assert.Equal("5400", v.txtTotal.Text)
+                                      Assert.Equal("CINCO MIL CUATROCIENTOS  PESOS.", v.lblletras.Text)
                                       Assert.Equal(2, v.dgvProductos.Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow))
                                       v.txtEan.Text = "no-existe"
                                       UI.Tecla(v.txtEan, ChrW(13))
                                       v.btnNueva.PerformClick()
                                       Assert.Equal("0", v.txtTotal.Text)
+                                      Assert.Equal("  ", v.lblletras.Text)
                                       Assert.Equal(0, v.dgvProductos.Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow))
                                       v.Close()
                                   End Sub)
@@ -171,6 +174,7 @@ Public Class VentasTests
         Programa.Entra()
         Dim prod As New clsProductos
         Dim nuevos As New List(Of Integer)
+        DEMO = True
         Try
             Do While prod.totalProductos() <= 20
                 nuevos.Add(Datos.Producto(100))
@@ -182,6 +186,7 @@ Public Class VentasTests
                                       End Sub)
             Assert.Equal({"Error, Versión de prueba no permite mas de 20 productos. Compre nuestro producto para continuar!"}, msgs)
         Finally
+            DEMO = False
             For Each id In nuevos
                 prod.eliminaProductoID(id)
             Next

@@ -1,0 +1,62 @@
+''' <summary>frmFiados, opened from the main menu, on a credit sale made in Ventas.</summary>
+Public Class FiadosTests
+
+    <Fact>
+    Public Sub Un_fiado_de_Ventas_recibe_un_abono_que_suma_la_caja_y_se_salda_y_sin_caja_no_abre()
+        Programa.Entra()
+        Dim idprod = Datos.Producto(1000)
+        Dim idcli = Datos.Cliente()
+        Dim nombre = New clsClientes().listarcomboClientes().Rows.Cast(Of DataRow).Single(Function(r) r("IDCliente") = idcli)("Nombre")
+        Dim folio As String = ""
+        Dim msgs = UI.Mensajes_de(Sub()
+                                      Dim principal = JalviNex.My.MyProject.Forms.frmPrincipal
+                                      principal.Show()
+                                      Datos.AbreCaja()
+                                      JalviNex.My.MyProject.Forms.frmCaja.Show()
+                                      JalviNex.My.MyProject.Forms.frmCaja.btnCerrarCaja.PerformClick()
+                                      Dim sinCaja = JalviNex.My.MyProject.Forms.frmFiados
+                                      principal.mnuFiados.PerformClick()
+                                      Assert.True(sinCaja.IsDisposed)
+                                      Dim v = Datos.VentaCon(idprod)
+                                      folio = v.txtNroDoc.Text
+                                      PrincipalTests.Elige(v.cboCliente, idcli)
+                                      v.btnGuardar.PerformClick()
+                                      UI.Respuestas.Enqueue(DialogResult.OK)
+                                      UI.Respuestas.Enqueue(DialogResult.Cancel)
+                                      JalviNex.My.MyProject.Forms.frmCobrar.btnNoPago.PerformClick()
+                                      v.Close()
+                                      Dim saldo = Function() As Integer
+                                                      Dim caja = JalviNex.My.MyProject.Forms.frmCaja
+                                                      caja.Show()
+                                                      Dim total = CInt(caja.lblTotal.Text)
+                                                      caja.Close()
+                                                      Return total
+                                                  End Function
+                                      Dim antes = saldo()
+                                      principal.mnuFiados.PerformClick()
+                                      Dim f = JalviNex.My.MyProject.Forms.frmFiados
+                                      PrincipalTests.Elige(f.cboCliente, idcli)
+                                      Assert.Equal("Deuda: $ 1000", f.lblDeuda.Text)
+                                      Assert.Equal(1, f.dgvVentasFiadas.Rows.Count)
+                                      f.txtAbono.Text = "cien"
+                                      f.btnAbonar.PerformClick()
+                                      f.txtAbono.Text = "400"
+                                      f.btnAbonar.PerformClick()
+                                      Assert.Equal({"Total fiado: $ 1000", "Abonado: $ 400", "Deuda: $ 600"}, {f.lblTotalFiado.Text, f.lblTotalAbono.Text, f.lblDeuda.Text})
+                                      Assert.Equal(1, f.dgvAbonos.Rows.Count)
+                                      Assert.Equal(antes + 400, saldo())
+                                      f.btnSaldar.PerformClick()
+                                      Assert.Equal("Deuda: $ 0", f.lblDeuda.Text)
+                                      Assert.Equal(0, f.dgvVentasFiadas.Rows.Count)
+                                      f.txtAbono.Text = "100"
+                                      f.btnAbonar.PerformClick()
+                                      f.Close()
+                                      Assert.Equal(antes + 1000, saldo())
+                                      principal.Hide()
+                                  End Sub)
+        Assert.Equal({"Esta seguro que deseas cerrar caja  ?", "Cierre correcto", "Para Iniciar ventas primero debe abrir caja ",
+                      "Está seguro que desea fiar venta de $ 1000 a " & nombre & " ?", "Desea imprimir venta ?", "Ingrese un monto mayor que 0",
+                      "Abono registrado correctamente", "Deuda saldada correctamente", nombre & " no tiene deuda"}, msgs)
+        Assert.Equal(0, CInt(Datos.Consulta("select Fiado from ventas where IDVenta=" & New clsVentas().getIDVentaxFolio(folio)).Rows(0)(0)))
+    End Sub
+End Class

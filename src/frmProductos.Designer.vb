@@ -303,7 +303,7 @@ Partial Class frmProductos
         'dgvProductos
         '
         Me.dgvProductos.Location = New System.Drawing.Point(12, 228)
-        Me.dgvProductos.Size = New System.Drawing.Size(796, 320)
+        Me.dgvProductos.Size = New System.Drawing.Size(796, 220)
         Me.dgvProductos.AllowUserToAddRows = False
         Me.dgvProductos.ReadOnly = True
         Me.dgvProductos.MultiSelect = False
@@ -313,15 +313,15 @@ Partial Class frmProductos
         'gbOfertas
         '
         Me.gbOfertas.Controls.AddRange(New System.Windows.Forms.Control() {Me.dgvOfertas, Me.lblOfCantidad, Me.txtOfCantidad, Me.lblOfPrecio, Me.txtOfPrecio, Me.chkOfIgual, Me.btnAgregarOferta, Me.btnModificarOferta, Me.btnEliminarOferta})
-        Me.gbOfertas.Location = New System.Drawing.Point(820, 12)
-        Me.gbOfertas.Size = New System.Drawing.Size(400, 260)
+        Me.gbOfertas.Location = New System.Drawing.Point(12, 456)
+        Me.gbOfertas.Size = New System.Drawing.Size(395, 260)
         Me.gbOfertas.Text = "Ofertas"
         Me.gbOfertas.Name = "gbOfertas"
         '
         'dgvOfertas
         '
         Me.dgvOfertas.Location = New System.Drawing.Point(10, 20)
-        Me.dgvOfertas.Size = New System.Drawing.Size(380, 130)
+        Me.dgvOfertas.Size = New System.Drawing.Size(375, 130)
         Me.dgvOfertas.AllowUserToAddRows = False
         Me.dgvOfertas.ReadOnly = True
         Me.dgvOfertas.MultiSelect = False
@@ -338,25 +338,25 @@ Partial Class frmProductos
         'txtOfCantidad
         '
         Me.txtOfCantidad.Location = New System.Drawing.Point(95, 160)
-        Me.txtOfCantidad.Size = New System.Drawing.Size(60, 20)
+        Me.txtOfCantidad.Size = New System.Drawing.Size(55, 20)
         Me.txtOfCantidad.Name = "txtOfCantidad"
         '
         'lblOfPrecio
         '
-        Me.lblOfPrecio.Location = New System.Drawing.Point(165, 163)
-        Me.lblOfPrecio.Size = New System.Drawing.Size(85, 20)
+        Me.lblOfPrecio.Location = New System.Drawing.Point(155, 163)
+        Me.lblOfPrecio.Size = New System.Drawing.Size(80, 20)
         Me.lblOfPrecio.Text = "Precio unidad"
         Me.lblOfPrecio.Name = "lblOfPrecio"
         '
         'txtOfPrecio
         '
-        Me.txtOfPrecio.Location = New System.Drawing.Point(250, 160)
-        Me.txtOfPrecio.Size = New System.Drawing.Size(70, 20)
+        Me.txtOfPrecio.Location = New System.Drawing.Point(235, 160)
+        Me.txtOfPrecio.Size = New System.Drawing.Size(65, 20)
         Me.txtOfPrecio.Name = "txtOfPrecio"
         '
         'chkOfIgual
         '
-        Me.chkOfIgual.Location = New System.Drawing.Point(330, 160)
+        Me.chkOfIgual.Location = New System.Drawing.Point(305, 160)
         Me.chkOfIgual.Size = New System.Drawing.Size(60, 20)
         Me.chkOfIgual.Text = "Igual"
         Me.chkOfIgual.Name = "chkOfIgual"
@@ -364,29 +364,29 @@ Partial Class frmProductos
         'btnAgregarOferta
         '
         Me.btnAgregarOferta.Location = New System.Drawing.Point(10, 200)
-        Me.btnAgregarOferta.Size = New System.Drawing.Size(120, 30)
+        Me.btnAgregarOferta.Size = New System.Drawing.Size(115, 30)
         Me.btnAgregarOferta.Text = "Agregar"
         Me.btnAgregarOferta.Name = "btnAgregarOferta"
         '
         'btnModificarOferta
         '
-        Me.btnModificarOferta.Location = New System.Drawing.Point(140, 200)
-        Me.btnModificarOferta.Size = New System.Drawing.Size(120, 30)
+        Me.btnModificarOferta.Location = New System.Drawing.Point(130, 200)
+        Me.btnModificarOferta.Size = New System.Drawing.Size(115, 30)
         Me.btnModificarOferta.Text = "Modificar"
         Me.btnModificarOferta.Name = "btnModificarOferta"
         '
         'btnEliminarOferta
         '
-        Me.btnEliminarOferta.Location = New System.Drawing.Point(270, 200)
-        Me.btnEliminarOferta.Size = New System.Drawing.Size(120, 30)
+        Me.btnEliminarOferta.Location = New System.Drawing.Point(250, 200)
+        Me.btnEliminarOferta.Size = New System.Drawing.Size(115, 30)
         Me.btnEliminarOferta.Text = "Eliminar"
         Me.btnEliminarOferta.Name = "btnEliminarOferta"
         '
         'gbIngredientes
         '
         Me.gbIngredientes.Controls.AddRange(New System.Windows.Forms.Control() {Me.dgvIngredientes, Me.lblIngrediente, Me.cboIngrediente, Me.lblIngCantidad, Me.txtIngCantidad, Me.btnAgregarIngrediente, Me.btnModificarIngrediente, Me.btnEliminarIngrediente})
-        Me.gbIngredientes.Location = New System.Drawing.Point(820, 280)
-        Me.gbIngredientes.Size = New System.Drawing.Size(400, 268)
+        Me.gbIngredientes.Location = New System.Drawing.Point(413, 456)
+        Me.gbIngredientes.Size = New System.Drawing.Size(395, 260)
         Me.gbIngredientes.Text = "Ingredientes (compuesto)"
         Me.gbIngredientes.Enabled = False
         Me.gbIngredientes.Name = "gbIngredientes"
@@ -394,7 +394,7 @@ Partial Class frmProductos
         'dgvIngredientes
         '
         Me.dgvIngredientes.Location = New System.Drawing.Point(10, 20)
-        Me.dgvIngredientes.Size = New System.Drawing.Size(380, 130)
+        Me.dgvIngredientes.Size = New System.Drawing.Size(375, 130)
         Me.dgvIngredientes.AllowUserToAddRows = False
         Me.dgvIngredientes.ReadOnly = True
         Me.dgvIngredientes.MultiSelect = False
@@ -404,48 +404,48 @@ Partial Class frmProductos
         'lblIngrediente
         '
         Me.lblIngrediente.Location = New System.Drawing.Point(10, 163)
-        Me.lblIngrediente.Size = New System.Drawing.Size(70, 20)
+        Me.lblIngrediente.Size = New System.Drawing.Size(60, 20)
         Me.lblIngrediente.Text = "Insumo"
         Me.lblIngrediente.Name = "lblIngrediente"
         '
         'cboIngrediente
         '
-        Me.cboIngrediente.Location = New System.Drawing.Point(80, 160)
+        Me.cboIngrediente.Location = New System.Drawing.Point(70, 160)
         Me.cboIngrediente.Size = New System.Drawing.Size(170, 21)
         Me.cboIngrediente.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cboIngrediente.Name = "cboIngrediente"
         '
         'lblIngCantidad
         '
-        Me.lblIngCantidad.Location = New System.Drawing.Point(260, 163)
+        Me.lblIngCantidad.Location = New System.Drawing.Point(250, 163)
         Me.lblIngCantidad.Size = New System.Drawing.Size(60, 20)
         Me.lblIngCantidad.Text = "Cantidad"
         Me.lblIngCantidad.Name = "lblIngCantidad"
         '
         'txtIngCantidad
         '
-        Me.txtIngCantidad.Location = New System.Drawing.Point(320, 160)
-        Me.txtIngCantidad.Size = New System.Drawing.Size(70, 20)
+        Me.txtIngCantidad.Location = New System.Drawing.Point(310, 160)
+        Me.txtIngCantidad.Size = New System.Drawing.Size(65, 20)
         Me.txtIngCantidad.Name = "txtIngCantidad"
         '
         'btnAgregarIngrediente
         '
         Me.btnAgregarIngrediente.Location = New System.Drawing.Point(10, 200)
-        Me.btnAgregarIngrediente.Size = New System.Drawing.Size(120, 30)
+        Me.btnAgregarIngrediente.Size = New System.Drawing.Size(115, 30)
         Me.btnAgregarIngrediente.Text = "Agregar"
         Me.btnAgregarIngrediente.Name = "btnAgregarIngrediente"
         '
         'btnModificarIngrediente
         '
-        Me.btnModificarIngrediente.Location = New System.Drawing.Point(140, 200)
-        Me.btnModificarIngrediente.Size = New System.Drawing.Size(120, 30)
+        Me.btnModificarIngrediente.Location = New System.Drawing.Point(130, 200)
+        Me.btnModificarIngrediente.Size = New System.Drawing.Size(115, 30)
         Me.btnModificarIngrediente.Text = "Modificar"
         Me.btnModificarIngrediente.Name = "btnModificarIngrediente"
         '
         'btnEliminarIngrediente
         '
-        Me.btnEliminarIngrediente.Location = New System.Drawing.Point(270, 200)
-        Me.btnEliminarIngrediente.Size = New System.Drawing.Size(120, 30)
+        Me.btnEliminarIngrediente.Location = New System.Drawing.Point(250, 200)
+        Me.btnEliminarIngrediente.Size = New System.Drawing.Size(115, 30)
         Me.btnEliminarIngrediente.Text = "Quitar"
         Me.btnEliminarIngrediente.Name = "btnEliminarIngrediente"
         '
@@ -453,7 +453,7 @@ Partial Class frmProductos
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.ClientSize = New System.Drawing.Size(1232, 560)
+        Me.ClientSize = New System.Drawing.Size(820, 726)
         Me.Controls.Add(Me.gbIngredientes)
         Me.Controls.Add(Me.gbOfertas)
         Me.Controls.Add(Me.dgvProductos)

@@ -40,8 +40,10 @@ Public Class MantenedoresTests
                                       f.txtDescripcion.Text = "Queso " & ean
                                       f.btnGuardar.PerformClick()
                                       f.txtEAN.Text = ean
-                                      f.cboCategoria.SelectedIndex = -1
+                                      ' No category to choose, as on a new database.
+                                      f.cboCategoria.DataSource = DirectCast(f.cboCategoria.DataSource, DataTable).Clone()
                                       f.btnGuardar.PerformClick()
+                                      f.cboCategoria.DataSource = prod.listarCategorias()
                                       PrincipalTests.Elige(f.cboCategoria, idcat)
                                       f.txtPrecioConIva.Text = "1190"
                                       f.txtIva.Text = "19"
@@ -50,7 +52,7 @@ Public Class MantenedoresTests
                                       f.chkVentaSinStock.Checked = True
                                       f.btnGuardar.PerformClick()
                                       Assert.Equal(ean, prod.ultimoProducto().Rows(0)("EAN"))
-                                      f.dgvProductos.Rows.Cast(Of DataGridViewRow).Single(Function(r) r.Cells("EAN").Value = ean).Selected = True
+                                      f.dgvProductos.CurrentCell = f.dgvProductos.Rows.Cast(Of DataGridViewRow).Single(Function(r) r.Cells("EAN").Value = ean).Cells(1)
                                       Assert.Equal("1000", f.txtPrecioSinIva.Text)
                                       f.txtPrecioVenta.Text = "2000"
                                       f.btnModificar.PerformClick()
@@ -62,7 +64,7 @@ Public Class MantenedoresTests
                                       Assert.Equal("1000", v.txtTotal.Text)
                                       v.Button2.PerformClick()
                                       f = JalviNex.My.MyProject.Forms.frmProductos
-                                      f.dgvProductos.Rows.Cast(Of DataGridViewRow).Single(Function(r) r.Cells("EAN").Value = ean).Selected = True
+                                      f.dgvProductos.CurrentCell = f.dgvProductos.Rows.Cast(Of DataGridViewRow).Single(Function(r) r.Cells("EAN").Value = ean).Cells(1)
                                       f.btnEliminar.PerformClick()
                                       f.Close()
                                       v.Close()
@@ -95,14 +97,14 @@ Public Class MantenedoresTests
                                       Next
                                       Assert.Equal("Cajero", usuario.validaLogin(cuenta, "uno"))
                                       Assert.Equal(2, usuario.idperfil)
-                                      f.dgvUsuarios.Rows.Cast(Of DataGridViewRow).Single(Function(r) r.Cells("Cuenta").Value = cuenta).Selected = True
+                                      f.dgvUsuarios.CurrentCell = f.dgvUsuarios.Rows.Cast(Of DataGridViewRow).Single(Function(r) r.Cells("Cuenta").Value = cuenta).Cells(1)
                                       f.btnCambiarClave.PerformClick()
                                       Assert.Equal("NUEVA CONTRASEÑA", JalviNex.My.MyProject.Forms.frmClave.lblPass.Text)
                                       JalviNex.My.MyProject.Forms.frmClave.txtClave.Text = "dos"
                                       JalviNex.My.MyProject.Forms.frmClave.btnOk.PerformClick()
                                       Assert.Equal("", usuario.validaLogin(cuenta, "uno"))
                                       Assert.Equal("Cajero", usuario.validaLogin(cuenta, "dos"))
-                                      f.dgvUsuarios.Rows.Cast(Of DataGridViewRow).Single(Function(r) r.Cells("Cuenta").Value = cuenta).Selected = True
+                                      f.dgvUsuarios.CurrentCell = f.dgvUsuarios.Rows.Cast(Of DataGridViewRow).Single(Function(r) r.Cells("Cuenta").Value = cuenta).Cells(1)
                                       f.txtNombre.Text = "Cajera"
                                       f.chkActivo.Checked = False
                                       f.btnModificar.PerformClick()
@@ -230,7 +232,7 @@ Public Class MantenedoresTests
 
     ''' <summary>The product's row selected in frmProductos, as a user clicks it.</summary>
     Private Shared Sub Selecciona(ByVal f As frmProductos, ByVal id As Integer)
-        f.dgvProductos.Rows.Cast(Of DataGridViewRow).Single(Function(r) CInt(r.Cells("IDProducto").Value) = id).Selected = True
+        f.dgvProductos.CurrentCell = f.dgvProductos.Rows.Cast(Of DataGridViewRow).Single(Function(r) CInt(r.Cells("IDProducto").Value) = id).Cells(1)
     End Sub
 
     ''' <summary>The total of a new sale of this quantity of the product in Ventas.</summary>
@@ -265,11 +267,11 @@ Public Class MantenedoresTests
                                       f.chkOfIgual.Checked = True
                                       f.btnAgregarOferta.PerformClick()
                                       Assert.Equal("2400", Vende(p, "3"))
-                                      f.dgvOfertas.Rows(0).Selected = True
+                                      f.dgvOfertas.CurrentCell = f.dgvOfertas.Rows(0).Cells(1)
                                       f.txtOfPrecio.Text = "700"
                                       f.btnModificarOferta.PerformClick()
                                       Assert.Equal("2100", Vende(p, "3"))
-                                      f.dgvOfertas.Rows(0).Selected = True
+                                      f.dgvOfertas.CurrentCell = f.dgvOfertas.Rows(0).Cells(1)
                                       f.btnEliminarOferta.PerformClick()
                                       Assert.Equal(0, f.dgvOfertas.Rows.Count)
                                       Assert.Equal("3000", Vende(p, "3"))
@@ -303,7 +305,7 @@ Public Class MantenedoresTests
                                           f.txtIngCantidad.Text = cantidad
                                           f.btnAgregarIngrediente.PerformClick()
                                       Next
-                                      f.dgvIngredientes.Rows(0).Selected = True
+                                      f.dgvIngredientes.CurrentCell = f.dgvIngredientes.Rows(0).Cells(1)
                                       f.txtIngCantidad.Text = "150"
                                       f.btnModificarIngrediente.PerformClick()
                                       Assert.Equal(150.0, CDbl(f.dgvIngredientes.Rows(0).Cells("Cantidad").Value))
@@ -314,7 +316,7 @@ Public Class MantenedoresTests
                                       UI.Respuestas.Enqueue(DialogResult.Cancel)
                                       JalviNex.My.MyProject.Forms.frmCobrar.btnEfectivo.PerformClick()
                                       v.Close()
-                                      f.dgvIngredientes.Rows(0).Selected = True
+                                      f.dgvIngredientes.CurrentCell = f.dgvIngredientes.Rows(0).Cells(1)
                                       f.btnEliminarIngrediente.PerformClick()
                                       Assert.Equal(0, f.dgvIngredientes.Rows.Count)
                                       f.Close()

@@ -138,6 +138,9 @@ Public Class PedidosTests
     Public Sub Un_pedido_reabierto_lista_sus_productos_y_se_termina()
         Programa.Entra()
         Dim idprod = Datos.Producto(1000)
+        Dim prod As New clsProductos
+        ' frmPedidos opens on the first category by name: this product's.
+        Assert.True(prod.modificarCategoria(prod.listarProductos().Rows.Cast(Of DataRow).Single(Function(r) r("IDProducto") = idprod)("IDCategoria"), " " & idprod))
         Dim msgs = UI.Mensajes_de(Sub()
                                       Datos.AbreCaja()
                                       Dim principal = JalviNex.My.MyProject.Forms.frmPrincipal
@@ -145,7 +148,7 @@ Public Class PedidosTests
                                       AbreMesa(principal, 5, idprod).Close()
                                       DirectCast(principal.flpMesas.Controls("mesa5"), Button).PerformClick()
                                       Dim ped = JalviNex.My.MyProject.Forms.frmPedidos
-                                      Assert.NotEmpty(DirectCast(ped.cboProducto.DataSource, DataTable).Rows)
+                                      Assert.Equal(CObj(idprod), ped.cboProducto.SelectedValue)
                                       ped.btnTerminarPedido.PerformClick()
                                       Dim cobro = JalviNex.My.MyProject.Forms.frmCobrar
                                       cobro.txtPagaCon.Text = "3000"

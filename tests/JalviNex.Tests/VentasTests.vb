@@ -134,7 +134,7 @@ Public Class VentasTests
         Dim ean3 = prod.buscarProductosID(p3).Rows(0)("EAN")
         Dim msgs = UI.Mensajes_de(Sub()
                                       Dim v = Datos.VentaCon()
-                                      Assert.NotEmpty(DirectCast(v.cboProducto.DataSource, DataTable).Rows)
+                                      Assert.Equal(prod.listarcomboProducto(v.cboCategoria.SelectedValue).Rows.Count, DirectCast(v.cboProducto.DataSource, DataTable).Rows.Count)
                                       PrincipalTests.Elige(v.cboCategoria, 0)
                                       For Each cantidad In {"2", "2", "3"}
                                           PrincipalTests.Elige(v.cboProducto, p1)

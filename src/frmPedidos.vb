@@ -588,7 +588,6 @@ Public Class frmPedidos
     Public Sub cantidadproducto(ByVal suma As Boolean)
         Try
             Dim diferen, aux As Double
-            Dim x As Integer
             Dim cociente, resto As Double
 
             Dim productodid As String

@@ -36,12 +36,17 @@ Public Class frmFiados
     End Sub
 
     Private Sub btnAbonar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAbonar.Click
+        ' A payment may not exceed the debt; one that brings it to 0 settles the account, as Saldar does.
         Dim idcliente As Integer = CInt(cboCliente.SelectedValue)
+        Dim deuda As Integer = objVentas.getMiDeuda(idcliente)
         If Not IsNumeric(txtAbono.Text) OrElse CDbl(txtAbono.Text) <= 0 Then
             MessageBox.Show("Ingrese un monto mayor que 0", "Sistema", MessageBoxButtons.OK, MessageBoxIcon.Error)
-        ElseIf objVentas.getMiDeuda(idcliente) <= 0 Then
+        ElseIf deuda <= 0 Then
             MessageBox.Show(cboCliente.Text & " no tiene deuda", "Sistema", MessageBoxButtons.OK, MessageBoxIcon.Error)
-        ElseIf objVentas.insertaAbono(CDbl(txtAbono.Text), txtComentario.Text, idcliente) AndAlso objGeneral.pagoFiadoCaja(CDbl(txtAbono.Text)) Then
+        ElseIf CDbl(txtAbono.Text) > deuda Then
+            MessageBox.Show("El abono supera la deuda de " & SIMBOLOM & " " & deuda, "Sistema", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        ElseIf objVentas.insertaAbono(CDbl(txtAbono.Text), txtComentario.Text, idcliente) AndAlso objGeneral.pagoFiadoCaja(CDbl(txtAbono.Text)) _
+               AndAlso (CDbl(txtAbono.Text) < deuda OrElse objVentas.pagoTodo(idcliente)) Then
             MessageBox.Show("Abono registrado correctamente", "Sistema")
             txtAbono.Text = ""
             txtComentario.Text = ""

@@ -163,9 +163,9 @@ Public Class frmProductos
         txtIngCantidad.Text = fila("Cantidad")
     End Sub
 
-    ''' <summary>An ingredient needs the selected product, an Insumo and a number for its quantity.</summary>
+    ''' <summary>An ingredient needs the selected product, an Insumo and a number above 0, as Val reads it, for its quantity.</summary>
     Function ingredienteValido() As Boolean
-        If lblID.Text = "" Or cboIngrediente.SelectedValue Is Nothing Or Not IsNumeric(txtIngCantidad.Text) Then
+        If lblID.Text = "" Or cboIngrediente.SelectedValue Is Nothing Or Not IsNumeric(txtIngCantidad.Text) OrElse Val(txtIngCantidad.Text) <= 0 Then
             MessageBox.Show("Seleccione el producto compuesto, el insumo y su cantidad", "Sistema", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Return False
         End If

@@ -300,14 +300,16 @@ Public Class MantenedoresTests
                                       f.chkCompuesto.Checked = True
                                       f.btnModificar.PerformClick()
                                       Selecciona(f, plato)
-                                      For Each cantidad In {"100", "100"}
+                                      For Each cantidad In {"0,5", "100", "100"}
                                           PrincipalTests.Elige(f.cboIngrediente, insumo)
                                           f.txtIngCantidad.Text = cantidad
                                           f.btnAgregarIngrediente.PerformClick()
                                       Next
-                                      f.dgvIngredientes.CurrentCell = f.dgvIngredientes.Rows(0).Cells(1)
-                                      f.txtIngCantidad.Text = "150"
-                                      f.btnModificarIngrediente.PerformClick()
+                                      For Each cantidad In {"150", "0,5"}
+                                          f.dgvIngredientes.CurrentCell = f.dgvIngredientes.Rows(0).Cells(1)
+                                          f.txtIngCantidad.Text = cantidad
+                                          f.btnModificarIngrediente.PerformClick()
+                                      Next
                                       Assert.Equal(150.0, CDbl(f.dgvIngredientes.Rows(0).Cells("Cantidad").Value))
                                       Assert.Equal("2000", Vende(plato, "2"))
                                       Dim v = JalviNex.My.MyProject.Forms.Ventas
@@ -324,6 +326,8 @@ Public Class MantenedoresTests
                                   End Sub)
         Assert.Equal(-300.0, CDbl(New clsReportes().listarProductosStockID(insumo).Rows(0)("Cantidad")))
         Dim prod As New clsProductos
-        Assert.Equal(prod.buscarProductosID(insumo).Rows(0)("Descripcion") & " ya es ingrediente de " & prod.buscarProductosID(plato).Rows(0)("Descripcion"), msgs(3))
+        Dim cero = "Seleccione el producto compuesto, el insumo y su cantidad"
+        Assert.Equal({cero, "Operación realizada correctamente", prod.buscarProductosID(insumo).Rows(0)("Descripcion") & " ya es ingrediente de " & prod.buscarProductosID(plato).Rows(0)("Descripcion"),
+                      "Operación realizada correctamente", cero}, msgs.Skip(2).Take(5))
     End Sub
 End Class

@@ -473,9 +473,9 @@ Public Class Ventas
         cboDocumento.SelectedIndex = 2
         dgvProductos.Rows.Clear()
 
-        ' This overwrites the number set when cboDocumento changed to index 2, without the
-        ' NROVALEFISCAL or 1 fallbacks used there.
-        txtNroDoc.Text = objVentas.ultimaVenta(IMPFISCAL)
+        ' The number comes as when cboDocumento changes to index 2, with the NROVALEFISCAL and
+        ' 1 fallbacks; the index may already have been 2, which raises no change.
+        cboDocumento_SelectedIndexChanged(cboDocumento, EventArgs.Empty)
         If MONEDA = 14 Then letrasPrecio()
         cursorVenta()
 
@@ -516,8 +516,9 @@ Public Class Ventas
     End Sub
 
     Private Sub txtCantidad_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtCantidad.KeyPress
-        ' Enter adds the line only once a price greater than zero is loaded.
-        If e.KeyChar = ChrW(Keys.Enter) And CDbl(txtPrecio.Text) > 0 Then
+        ' Enter adds the line only once a price greater than zero is loaded. The price is read
+        ' only for Enter, and only when it is a number.
+        If e.KeyChar = ChrW(Keys.Enter) AndAlso IsNumeric(txtPrecio.Text) AndAlso CDbl(txtPrecio.Text) > 0 Then
             btnIngresar.PerformClick()
         End If
         ' And binds tighter than Or, so "-" is always blocked here; "+" already falls outside the

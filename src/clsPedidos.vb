@@ -252,7 +252,7 @@ Public Class clsPedidos
                 End If
             Next
         Catch ex As Exception
-            resultado = True
+            resultado = False
         Finally
 
         End Try

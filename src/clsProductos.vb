@@ -422,8 +422,9 @@ Public Class clsProductos
     End Function
     Public Function agregaProductoACompuesto(ByVal idproductocompuesto As Integer, ByVal idproductoadd As Integer, ByVal cantidad As Double, ByVal unidad As String) As Boolean
         ' IDProducto is the ingredient and IDProductoCompuesto is the dish it belongs to.
-        _query = "insert into productos_compuestos(IDProducto,IDProductoCompuesto,Cantidad,Unidad) values('" & idproductoadd & "','" & idproductocompuesto & "'," & cantidad & ",@unidad)"
+        _query = "insert into productos_compuestos(IDProducto,IDProductoCompuesto,Cantidad,Unidad) values('" & idproductoadd & "','" & idproductocompuesto & "',@cantidad,@unidad)"
         Dim cmd As New SqlCeCommand(_query, oBcn._cnn)
+        cmd.Parameters.AddWithValue("@cantidad", cantidad)
         cmd.Parameters.AddWithValue("@unidad", If(unidad, ""))
         Try
             If oBcn._cnn.State = ConnectionState.Closed Then
@@ -436,8 +437,9 @@ Public Class clsProductos
         End Try
     End Function
     Public Function modificaProductoACompuesto(ByVal idcompuesto As Integer, ByVal idproductoadd As Integer, ByVal cantidad As Double, ByVal unidad As String) As Boolean
-        _query = "update productos_compuestos set IDProducto='" & idproductoadd & "',Cantidad=" & cantidad & ", Unidad=@unidad where IDCompuesto=" & idcompuesto & ""
+        _query = "update productos_compuestos set IDProducto='" & idproductoadd & "',Cantidad=@cantidad, Unidad=@unidad where IDCompuesto=" & idcompuesto & ""
         Dim cmd As New SqlCeCommand(_query, oBcn._cnn)
+        cmd.Parameters.AddWithValue("@cantidad", cantidad)
         cmd.Parameters.AddWithValue("@unidad", If(unidad, ""))
         Try
             If oBcn._cnn.State = ConnectionState.Closed Then

@@ -32,7 +32,7 @@ Public Class clsUsuarios
         Dim _oDaT As SqlCeDataAdapter
         Dim _oDT As New DataTable
 
-        _query = "select Perfil from usuarios where Cuenta=@login AND CONVERT(aes_decrypt(FROM_BASE64(Password),'AES_KEY_PLACEHOLDER') USING utf8)=@pass"
+        _query = "select IDPerfil as Perfil from usuarios where Cuenta=@login AND Cast(Password As nvarchar(255))=@pass"
         _oDaT = New SqlCeDataAdapter(_query, oBcn._cnn)
         _oDaT.SelectCommand.Parameters.AddWithValue("@login", If(login, ""))
         _oDaT.SelectCommand.Parameters.AddWithValue("@pass", If(pass, ""))
@@ -40,7 +40,8 @@ Public Class clsUsuarios
         _oDaT.Fill(_oDT)
 
         If _oDT.Rows.Count > 0 Then
-            If _oDT.Rows(0)("Perfil") = 2 Then
+            ' Profile 2 is the seller; every other profile is an administrator, as at login.
+            If _oDT.Rows(0)("Perfil") <> 2 Then
                 Return True
             End If
         End If

@@ -141,7 +141,8 @@ Public Class clsVentas
         If fechaHasta <> "" Then da.SelectCommand.Parameters.AddWithValue("@fechaHasta", fechaHasta)
         da.Fill(dt)
 
-        Dim costoTotal As Double = dt.Compute("SUM(Costo)", "")
+        ' With no lines SUM gives DBNull, so the cost is 0.
+        Dim costoTotal As Double = If(dt.Rows.Count > 0, dt.Compute("SUM(Costo)", ""), 0)
 
         Return costoTotal
     End Function
@@ -162,9 +163,9 @@ Public Class clsVentas
 
 
     ''' <summary>
-    ''' Next folio. In fiscal mode it is the highest NroDocFiscal + 1. When that is 0, it is
-    ''' NroIniVale + 1, or 1 with no company row. Otherwise it is the highest IDVenta + 1, or 1
-    ''' on an empty table.
+    ''' Next folio. In fiscal mode it is the highest NroDocFiscal + 1. When that is 0, or there
+    ''' are no sales, it is NroIniVale + 1, or 1 with no company row. Otherwise it is the highest
+    ''' IDVenta + 1, or 1 on an empty table.
     ''' </summary>
     Function ultimaVenta(ByVal fiscal As Boolean) As Long
         Dim dt = New DataTable
@@ -175,9 +176,9 @@ Public Class clsVentas
             Dim da As New SqlCeDataAdapter(_query, oBcn._cnn)
             da.Fill(dt)
 
-            ultimaVenta = dt.Rows(0)("IDVenta") + 1
+            If dt.Rows.Count > 0 Then ultimaVenta = dt.Rows(0)("IDVenta") + 1
 
-            If dt.Rows(0)("IDVenta") = 0 Then
+            If dt.Rows.Count = 0 OrElse dt.Rows(0)("IDVenta") = 0 Then
                 _query = "select NroIniVale as IDVenta from empresa   where IDEmpresa=1   "
                 dt = New DataTable
                 Dim da1 As New SqlCeDataAdapter(_query, oBcn._cnn)
@@ -334,7 +335,7 @@ Public Class clsVentas
             End If
 
             _query = "insert into ventas(IDCliente,IDUsuario,NROFolio,Total,Caja,PagaCon,CodigoCajaOperacion,FechaPago,Fiado,NroDocFiscal,Recargo,Observacion,Externa,IDAtencion) " & _
-                     " values(" & idcliente & "," & idusuario & ",@folio,'" & _totalP & "'," & NROCAJA & ",'" & _pagaconP & "'," & CODIGOCAJAOPERACION & "," & fechaPago & "," & fiado & "," & _nrodocfiscal & ",'" & recargodespacho & "',@observacion," & vtaexterna & "," & idatencion & ")"
+                     " values(" & idcliente & "," & idusuario & ",@folio,'" & _totalP & "'," & NROCAJA & ",'" & _pagaconP & "'," & CODIGOCAJAOPERACION & "," & fechaPago & "," & fiado & "," & _nrodocfiscal & ",'" & _recargodespachoP & "',@observacion," & vtaexterna & "," & idatencion & ")"
 
             cmd = New SqlCeCommand(_query, oBcn._cnn)
             cmd.Parameters.AddWithValue("@folio", If(folio, ""))
@@ -358,7 +359,7 @@ Public Class clsVentas
                     If tdebito > 0 Then insertaVentaTipoPago(idventa, 3, tdebito, idcliente)
 
                     'Si quedó fiado
-                    If fiado = 1 Then insertaVentaTipoPago(idventa, 1, _totalP, idcliente)
+                    If fiado = 1 Then insertaVentaTipoPago(idventa, 1, total, idcliente)
 
                 End If
 
@@ -381,7 +382,7 @@ Public Class clsVentas
             End If
 
         Catch ex As Exception
-            insertaVenta = True
+            insertaVenta = False
         End Try
 
     End Function
@@ -451,7 +452,7 @@ Public Class clsVentas
             Next
 
         Catch ex As Exception
-            insertaDetalleVenta = True
+            insertaDetalleVenta = False
         End Try
 
     End Function

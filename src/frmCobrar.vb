@@ -156,8 +156,9 @@ Public Class frmCobrar
 
 
         If txtPagaCon.Text <> "" Then
-            ' montopaga stays 0 when the box is empty. CDbl throws on text it cannot convert, such
-            ' as a lone comma, and nothing here catches it.
+            ' montopaga stays 0 when the box is empty. Text that CDbl cannot convert, such as a
+            ' lone comma, is refused.
+            If Not montoValido() Then Exit Sub
             montopaga = CDbl(txtPagaCon.Text)
         End If
         If lblTotalgral.Text = "" Then
@@ -199,6 +200,7 @@ Public Class frmCobrar
 
 
         If txtPagaCon.Text <> "" Then
+            If Not montoValido() Then Exit Sub
             montopaga = CDbl(txtPagaCon.Text)
         End If
 
@@ -241,6 +243,7 @@ Public Class frmCobrar
 
 
         If txtPagaCon.Text <> "" Then
+            If Not montoValido() Then Exit Sub
             montopaga = CDbl(txtPagaCon.Text)
         End If
 
@@ -339,6 +342,15 @@ Public Class frmCobrar
     Private Sub txtObservaciones_TextChanged(sender As Object, e As EventArgs) Handles txtObservaciones.TextChanged
 
     End Sub
+
+    ''' <summary>
+    ''' False, after saying so, when the paid amount is not a number.
+    ''' </summary>
+    Private Function montoValido() As Boolean
+        If IsNumeric(txtPagaCon.Text) Then Return True
+        MessageBox.Show("Ingrese un monto válido", "Sistema", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Return False
+    End Function
 
     ''' <summary>
     ''' Only showing the fields resets the surcharge to 0, which raises TextChanged and recomputes

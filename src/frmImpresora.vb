@@ -48,7 +48,8 @@ Public Class frmImpresora
     End Sub
 
     Private Sub txtalto_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtalto.KeyPress
-        If txtalto.Text = "" Then
+        ' Enter in the empty box does nothing; any other first key still goes through the filter.
+        If txtalto.Text = "" And e.KeyChar = ChrW(13) Then
             Exit Sub
         End If
         ' IsNumeric is checked first because comparing the text with 0 converts it to a number,

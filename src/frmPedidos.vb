@@ -428,7 +428,7 @@ Public Class frmPedidos
         txtSubtotal.Text = "0"
         cboDocumento.SelectedIndex = 2
         dgvProductos.Rows.Clear()
-        txtNroDoc.Text = objVentas.ultimaVenta(IMPFISCAL)
+        cboDocumento_SelectedIndexChanged(cboDocumento, EventArgs.Empty)
         cursorVenta()
     End Sub
     Private Sub txtPrecio_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtPrecio.KeyPress
@@ -464,7 +464,7 @@ Public Class frmPedidos
         End If
     End Sub
     Private Sub txtCantidad_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtCantidad.KeyPress
-        If e.KeyChar = Chr(13) And CDbl(txtPrecio.Text) > 0 Then
+        If e.KeyChar = Chr(13) AndAlso IsNumeric(txtPrecio.Text) AndAlso CDbl(txtPrecio.Text) > 0 Then
             btnIngresar.PerformClick()
 
         End If
@@ -580,9 +580,9 @@ Public Class frmPedidos
     End Sub
     ''' <summary>
     ''' Steps a "u." row up or down by one and reprices it with its offer. Weight rows and results
-    ''' below zero are left untouched. The total moves by the absolute change in Importe, with the
-    ''' sign taken from the direction. For example, at price 1000 with no offer, going from 2 to 3
-    ''' moves Importe from 2000 to 3000, so the total rises by 1000. Any exception is swallowed
+    ''' below zero are left untouched. The total moves by the change in Importe. For example, at
+    ''' price 1000 with no offer, going from 2 to 3 moves Importe from 2000 to 3000, so the total
+    ''' rises by 1000; an offer that makes Importe drop lowers it. Any exception is swallowed
     ''' before the row cells are written.
     ''' </summary>
     Public Sub cantidadproducto(ByVal suma As Boolean)
@@ -638,7 +638,9 @@ Public Class frmPedidos
                     losaldomas = y
                 End If
                 aux = losaldomas - otrosaldo
-                If aux < 0 Then
+                ' A step down takes the change with its sign turned, so the total always moves by
+                ' the new Importe less the old one.
+                If suma = False Then
                     aux = aux * -1
                 End If
                 If suma = True Then

@@ -306,10 +306,12 @@ Public Class frmStock
 
     Private Sub btnAgregarstock_Click(sender As System.Object, e As System.EventArgs) Handles btnAgregarstock.Click
         ' idpro stays 0 until a grid row has been selected. The quantity is passed with its sign
-        ' unchanged, so a negative number subtracts.
-        If txtCantidad.Text <> "" And idpro > 0 Then
+        ' unchanged, so a negative number subtracts. A quantity that is not a whole number counts
+        ' as missing data.
+        Dim cantidad As Integer
+        If Integer.TryParse(txtCantidad.Text, cantidad) And idpro > 0 Then
             If MessageBox.Show("Está seguro de sumar " & txtCantidad.Text & "  a producto " & sNombreproducto & " ?", "Sistema", MessageBoxButtons.YesNo, MessageBoxIcon.Information) = Windows.Forms.DialogResult.No Then Exit Sub
-            If objStock.insertar_ingreso_salida_rapida(IDUSUARIO, idpro, CInt(txtCantidad.Text), Date.Now.ToString("yyyy-MM-dd HH:mm:ss"), "stock") = True Then
+            If objStock.insertar_ingreso_salida_rapida(IDUSUARIO, idpro, cantidad, Date.Now.ToString("yyyy-MM-dd HH:mm:ss"), "stock") = True Then
                 MessageBox.Show("Stock actualizado correctamente", "Sistema")
                 txtCantidad.Text = ""
                 ' After saving, the grid is reloaded by the current category, not by whichever
@@ -328,9 +330,10 @@ Public Class frmStock
     Private Sub btnPerdida_Click(sender As System.Object, e As System.EventArgs) Handles btnPerdida.Click
         ' The quantity is recorded as a loss (merma), which takes it out of stock together with a
         ' composite product's ingredients.
-        If txtCantidad.Text <> "" And idpro > 0 Then
+        Dim cantidad As Integer
+        If Integer.TryParse(txtCantidad.Text, cantidad) And idpro > 0 Then
             If MessageBox.Show("Está seguro de registrar pérdida de " & txtCantidad.Text & "  de producto " & sNombreproducto & " ?", "Sistema", MessageBoxButtons.YesNo, MessageBoxIcon.Information) = Windows.Forms.DialogResult.No Then Exit Sub
-            If objMermas.insertarMerma(idpro, CInt(txtCantidad.Text)) Then
+            If objMermas.insertarMerma(idpro, cantidad) Then
                 MessageBox.Show("Pérdida registrada correctamente", "Sistema")
                 txtCantidad.Text = ""
                 listarProductos()

@@ -63,6 +63,7 @@ Public Class CompraVentaTests
                                   End Sub)
         Assert.Equal(0, ven.getIDVentaxFolio(folios(0)))
         Assert.Equal(0, ven.getIDVentaxFolio(folios(1)))
+        Assert.Equal(0.0, ven.costoVenta("nadie", "", ""))
         Assert.Equal("Exportación guardada correctamente", msgs(0))
         Assert.True(IO.File.Exists(IO.Path.Combine(carpeta, "ventas.xlsx")))
     End Sub

@@ -35,12 +35,14 @@ Public Class InicioTests
     End Sub
 
     <Fact>
-    Public Sub validaLogin_da_el_nombre_de_la_cuenta_sembrada_y_vacio_con_clave_mala()
+    Public Sub validaLogin_da_el_nombre_de_la_cuenta_sembrada_y_vacio_con_clave_mala_y_validaAdmin_la_admite()
         Programa.Inicia()
         Dim usuario As New clsUsuarios
         Assert.Equal("Administrador", usuario.validaLogin("admin", "admin"))
         Assert.Equal(1, CInt(usuario.idperfil))
         Assert.Equal("", New clsUsuarios().validaLogin("admin", "otra"))
         Assert.Equal("", New clsUsuarios().validaLogin("nadie", "admin"))
+        Assert.True(usuario.validaAdmin("admin", "admin", 1))
+        Assert.False(usuario.validaAdmin("admin", "otra", 1))
     End Sub
 End Class

@@ -97,6 +97,7 @@ Public Class MantenedoresTests
                                       Next
                                       Assert.Equal("Cajero", usuario.validaLogin(cuenta, "uno"))
                                       Assert.Equal(2, usuario.idperfil)
+                                      Assert.False(usuario.validaAdmin(cuenta, "uno", 1))
                                       f.dgvUsuarios.CurrentCell = f.dgvUsuarios.Rows.Cast(Of DataGridViewRow).Single(Function(r) r.Cells("Cuenta").Value = cuenta).Cells(1)
                                       f.btnCambiarClave.PerformClick()
                                       Assert.Equal("NUEVA CONTRASEÑA", JalviNex.My.MyProject.Forms.frmClave.lblPass.Text)
@@ -223,6 +224,7 @@ Public Class MantenedoresTests
                                       imp.Show()
                                       imp.cboDefinido.SelectedIndex = 0
                                       imp.txtalto.Text = ""
+                                      Assert.Equal(ChrW(0), UI.Tecla(imp.txtalto, "a"c))
                                       imp.btnGuardarconf.PerformClick()
                                       Assert.Equal("200", imp.txtancho.Text)
                                       imp.Close()
@@ -326,6 +328,16 @@ Public Class MantenedoresTests
                                   End Sub)
         Assert.Equal(-300.0, CDbl(New clsReportes().listarProductosStockID(insumo).Rows(0)("Cantidad")))
         Dim prod As New clsProductos
+        ' A fractional quantity where the decimal separator is a comma.
+        Dim cultura = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("es-CL")
+        Try
+            Assert.True(prod.agregaProductoACompuesto(plato, insumo, 1.5, "GRAMOS"))
+            Assert.True(prod.modificaProductoACompuesto(prod.listarProductosCompuestosxIDProductoCompuesto(plato).Rows(0)("IDCompuesto"), insumo, 2.5, "GRAMOS"))
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = cultura
+        End Try
+        Assert.Equal(2.5, CDbl(prod.listarProductosCompuestosxIDProductoCompuesto(plato).Rows(0)("Cantidad")))
         Dim cero = "Seleccione el producto compuesto, el insumo y su cantidad"
         Assert.Equal({cero, "Operación realizada correctamente", prod.buscarProductosID(insumo).Rows(0)("Descripcion") & " ya es ingrediente de " & prod.buscarProductosID(plato).Rows(0)("Descripcion"),
                       "Operación realizada correctamente", cero}, msgs.Skip(2).Take(5))

@@ -113,6 +113,9 @@ Public Class PedidosTests
         Dim codigo = CStr(10000 + p2 Mod 90000)
         Dim cat2 = prod.listarProductos().Rows.Cast(Of DataRow).Single(Function(r) r("IDProducto") = p2)("IDCategoria")
         Assert.True(prod.actualizaProducto(p2, codigo, "Queso " & codigo, cat2, 0, 0, 2000, "KILO", 19, 30, 0, 1, 0, 0, 0))
+        ' Offer of p3: from 3, all at 600, so a third unit lowers the line.
+        Dim p3 = Datos.Producto(1000)
+        Assert.True(prod.insertarProductoOferta(p3, 3, 600, 0))
         UI.Run(Sub()
                    Dim principal = JalviNex.My.MyProject.Forms.frmPrincipal
                    principal.Show()
@@ -129,6 +132,18 @@ Public Class PedidosTests
                    ped.txtEan.Text = "24" & codigo & "01250" & "0"
                    UI.Tecla(ped.txtEan, ChrW(13))
                    Assert.Equal({"1250", "gr.", "2500"}, {4, 5, 8}.Select(Function(c) CStr(ped.dgvProductos.Item(c, 1).Value)))
+                   PrincipalTests.Elige(ped.cboProducto, p3)
+                   ped.txtPrecio.Text = ""
+                   Assert.Equal("2"c, UI.Tecla(ped.txtCantidad, "2"c))
+                   PrincipalTests.Elige(ped.cboProducto, p3)
+                   ped.txtCantidad.Text = "2"
+                   ped.btnIngresar.PerformClick()
+                   Assert.Equal("6900", ped.txtTotal.Text)
+                   ped.dgvProductos.CurrentCell = ped.dgvProductos.Item(2, 2)
+                   ped.btnmas.PerformClick()
+                   Assert.Equal({"1800", "6700"}, {CStr(ped.dgvProductos.Item(8, 2).Value), ped.txtTotal.Text})
+                   ped.btnmenos.PerformClick()
+                   Assert.Equal("6900", ped.txtTotal.Text)
                    ped.Close()
                    principal.Hide()
                End Sub)

@@ -42,6 +42,9 @@ Public Class RespaldoTests
                                       f.Show()
                                       f.btnBorraOperaciones.PerformClick()
                                       Assert.Equal(0, Datos.Consulta("select * from logs").Rows.Count)
+                                      ' With no sales, the fiscal folio starts from the company's first number.
+                                      Dim ven As New clsVentas
+                                      Assert.Equal(CLng(ven.getNroInicioFiscal() + 1), ven.ultimaVenta(True))
                                       Assert.NotEqual(0, Datos.Consulta("select * from productos").Rows.Count)
                                       gen.insertaLog("después de limpiar", 0)
                                       Assert.Equal(1, CInt(Datos.Consulta("select IDLog from logs").Rows(0)(0)))

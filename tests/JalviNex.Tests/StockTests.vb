@@ -20,6 +20,8 @@ Public Class StockTests
                                       PrincipalTests.Elige(f.cboProducto, idprod)
                                       Assert.Equal(1, f.dgvProductos.Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow))
                                       f.dgvProductos.CurrentCell = f.dgvProductos.Item(1, 0)
+                                      f.txtCantidad.Text = "cinco"
+                                      f.btnAgregarstock.PerformClick()
                                       f.txtCantidad.Text = "5"
                                       f.btnAgregarstock.PerformClick()
                                       f.btnSinStock.PerformClick()
@@ -34,7 +36,7 @@ Public Class StockTests
                                       f.Close()
                                   End Sub)
         Assert.Equal(5.0, CDbl(New clsReportes().listarProductosStockID(idprod).Rows(0)("Cantidad")))
-        Assert.Equal({"Está seguro de sumar 5  a producto " & prod("Descripcion") & " ?", "Stock actualizado correctamente", "Exportación guardada correctamente"}, msgs.Take(3))
+        Assert.Equal({"Faltan Datos", "Está seguro de sumar 5  a producto " & prod("Descripcion") & " ?", "Stock actualizado correctamente", "Exportación guardada correctamente"}, msgs.Take(4))
         Assert.True(IO.File.Exists(IO.Path.Combine(carpeta, "stock.xlsx")))
     End Sub
 

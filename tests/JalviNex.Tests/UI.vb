@@ -60,10 +60,13 @@ Public Module UI
         Return r
     End Function
 
-    ''' <summary>A key typed in the control, as its KeyPress handlers get it.</summary>
-    Public Sub Tecla(ByVal control As Control, ByVal tecla As Char)
-        GetType(Control).GetMethod("OnKeyPress", Privado).Invoke(control, {New KeyPressEventArgs(tecla)})
-    End Sub
+    ''' <summary>A key typed in the control, as its KeyPress handlers get it; gives the key they let
+    ''' through (Chr(0) for none).</summary>
+    Public Function Tecla(ByVal control As Control, ByVal caracter As Char) As Char
+        Dim e As New KeyPressEventArgs(caracter)
+        GetType(Control).GetMethod("OnKeyPress", Privado).Invoke(control, {e})
+        Return e.KeyChar
+    End Function
 
     ''' <summary>Runs the action and gives the texts of the message boxes it showed.</summary>
     Public Function Mensajes_de(ByVal accion As Action) As List(Of String)

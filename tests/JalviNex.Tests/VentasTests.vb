@@ -10,7 +10,7 @@ Public Class VentasTests
         Assert.True(prod.actualizaProducto(plato, "E" & plato & Date.Now.Ticks, "Plato " & plato, prod.listarProductos().Rows.Cast(Of DataRow).First(Function(r) r("IDProducto") = plato)("IDCategoria"), 0, 0, 1000, "UNIDAD", 19, 30, 0, 1, 0, 1, 0))
         Assert.True(prod.agregaProductoACompuesto(plato, insumo, 150, "GRAMOS"))
         Dim folio As String = ""
-        UI.Run(Sub()
+        Dim msgs = UI.Mensajes_de(Sub()
                    Datos.AbreCaja()
                    Dim v = JalviNex.My.MyProject.Forms.Ventas
                    v.Show()
@@ -22,12 +22,19 @@ Public Class VentasTests
                    Assert.Equal("2000", v.txtTotal.Text)
                    v.btnGuardar.PerformClick()
                    Dim cobro = JalviNex.My.MyProject.Forms.frmCobrar
+                   ' A paid amount that is not a number is refused by every payment button.
+                   cobro.txtPagaCon.Text = ","
+                   For Each boton In {cobro.btnCredito, cobro.btnDebito, cobro.btnEfectivo}
+                       boton.PerformClick()
+                   Next
+                   Assert.True(cobro.Visible)
                    cobro.txtPagaCon.Text = "5000"
                    Assert.Equal("3000", cobro.lblVuelto.Text)
                    UI.Respuestas.Enqueue(DialogResult.Cancel)
                    cobro.btnEfectivo.PerformClick()
                    v.Close()
                End Sub)
+        Assert.Equal({"Ingrese un monto válido", "Ingrese un monto válido", "Ingrese un monto válido", "Desea imprimir venta ?"}, msgs)
         Dim ven As New clsVentas
         Dim id = ven.getIDVentaxFolio(folio)
         Assert.True(id > 0)
@@ -78,6 +85,9 @@ Public Class VentasTests
                                       UI.Respuestas.Enqueue(DialogResult.OK)
                                       UI.Respuestas.Enqueue(DialogResult.Cancel)
                                       JalviNex.My.MyProject.Forms.frmCobrar.btnNoPago.PerformClick()
+                                      ' The external sale is made where the decimal separator is a comma.
+                                      Dim cultura = Threading.Thread.CurrentThread.CurrentCulture
+                                      Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("es-CL")
                                       Dim ve = Datos.VentaCon(idprod)
                                       folios.Add(ve.txtNroDoc.Text)
                                       ve.chkvtaexterna.Checked = True
@@ -87,11 +97,15 @@ Public Class VentasTests
                                       ve.btnGuardar.PerformClick()
                                       Dim cobro = JalviNex.My.MyProject.Forms.frmCobrar
                                       cobro.btnNoPago.PerformClick()
-                                      cobro.txtRecargo.Text = "500"
+                                      cobro.txtRecargo.Text = "2,5"
                                       cobro.txtObservaciones.Text = "Calle 2"
                                       cobro.txtPagaCon.Text = "2000"
                                       UI.Respuestas.Enqueue(DialogResult.Cancel)
-                                      cobro.btnEfectivo.PerformClick()
+                                      Try
+                                          cobro.btnEfectivo.PerformClick()
+                                      Finally
+                                          Threading.Thread.CurrentThread.CurrentCulture = cultura
+                                      End Try
                                       ve.chkvtaexterna.Checked = False
                                       ve.txtNroDoc.Text = folios(0)
                                       PrincipalTests.Elige(ve.cboProducto, idprod)
@@ -114,7 +128,7 @@ Public Class VentasTests
         Assert.Equal({"Tarjeta crédito", "Tarjeta débito"}, {pago(folios(0)), pago(folios(1))})
         Assert.Contains(ven.listaFiados("admin", hoy, hoy).Rows.Cast(Of DataRow), Function(r) r("NROFolio") = folios(2))
         Dim externa = Datos.Consulta("select Recargo,Observacion,Externa,IDCliente from ventas where IDVenta=" & ven.getIDVentaxFolio(folios(3)))
-        Assert.Equal({"500", "Calle 2", "1", CStr(idcli)}, externa.Rows(0).ItemArray.Select(Function(x) CStr(x)))
+        Assert.Equal({CStr(2.5), "Calle 2", "1", CStr(idcli)}, externa.Rows(0).ItemArray.Select(Function(x) CStr(x)))
     End Sub
 
     <Fact>
@@ -158,6 +172,8 @@ Public Class VentasTests
                                       Assert.Equal("5400", v.txtTotal.Text)
                                       Assert.Equal("CINCO MIL CUATROCIENTOS  PESOS.", v.lblletras.Text)
                                       Assert.Equal(2, v.dgvProductos.Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow))
+                                      v.txtPrecio.Text = ""
+                                      Assert.Equal("5"c, UI.Tecla(v.txtCantidad, "5"c))
                                       v.txtEan.Text = "no-existe"
                                       UI.Tecla(v.txtEan, ChrW(13))
                                       v.btnNueva.PerformClick()

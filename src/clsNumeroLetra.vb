@@ -64,7 +64,7 @@ Public Class clsNumeroLetra
                 Case Is < 1000000000000.0# 'se agrego ".0#" al final para evitar desbordamiento en la comparacion
                     ' For example, 3500000 gives "TRES MILLONES" followed by the spelling of
                     ' 500000.
-                    Num2Text = Num2Text(Int(value / 1000000)) & " MILLONES "
+                    Num2Text = Num2Text(Int(value / 1000000)) & " MILLONES"
                     If (value - Int(value / 1000000) * 1000000) Then
                         Num2Text = Num2Text & " " & Num2Text(value - Int(value / 1000000) * 1000000)
                     End If

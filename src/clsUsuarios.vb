@@ -79,6 +79,7 @@ Public Class clsUsuarios
         Dim _nombre As String = ""
         If _oDT.Rows.Count > 0 Then
             _idcaja = _oDT.Rows(0)("IDCaja")
+            _nombre = _idcaja
         End If
         Return _nombre
     End Function

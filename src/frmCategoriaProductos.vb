@@ -101,7 +101,8 @@ Public Class frmCategoriaProductos
     End Sub
 
     Private Sub btnEliminar_Click_1(sender As System.Object, e As System.EventArgs) Handles btnEliminar.Click
-        If lblID.Text <> "" Then
+        ' lblID reads "0" until a node is selected.
+        If lblID.Text <> "0" Then
             ' Answering No returns before any change is made.
             If MessageBox.Show("Está seguro de eliminar " & lblElimina.Text & " ?", "Sistema", MessageBoxButtons.YesNo, MessageBoxIcon.Information) = Windows.Forms.DialogResult.No Then
                 Return

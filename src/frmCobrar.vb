@@ -121,15 +121,14 @@ Public Class frmCobrar
                     txtRecargo.Text = 0
                 End If
 
-                txtPagaCon.Text = "0"
-                lblVuelto.Text = "0"
-
-                ' This is checked only after the user confirms, and paid and change have already
-                ' been reset to 0 by then.
+                ' This is checked only after the user confirms; paid and change are reset to 0
+                ' only for a tab that goes ahead.
                 If Ventas.chkvtaexterna.Checked = True Then
                     MessageBox.Show("No se puede fiar cuando la venta es externa", "Sistema", MessageBoxButtons.OK, MessageBoxIcon.Error)
 
                 Else
+                    txtPagaCon.Text = "0"
+                    lblVuelto.Text = "0"
                     ' A tab always goes to Ventas, with no paid amount, no surcharge and empty
                     ' notes.
                     Ventas.confirmaVenta(0, 1, 0, 0, 0, "0", "Fiado", 0, 0, "", Val(lblTotalgral.Text))

@@ -84,9 +84,9 @@ Public Class frmLogin
                         objUsuario.obtieneNroCaja(IDMAQUINA)
                     Else
                         MessageBox.Show("Vuelva a instalar y configure correctamente")
-                        ' Disables further clicks, but this click carries on with the idcaja it
-                        ' already has.
+                        ' Disables further clicks, and this click goes no further without a till.
                         Me.btnEntrar.Enabled = False
+                        Exit Sub
                     End If
                 End If
             Else

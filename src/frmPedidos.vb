@@ -454,7 +454,7 @@ Public Class frmPedidos
                 ' Removing a row subtracts its Importe from the total before the row goes.
                 Dim x As Double = Double.Parse(dgvProductos.Item(8, dgvProductos.CurrentRow.Index).Value)
                 txtTotal.Text = Double.Parse(txtTotal.Text) - x
-                txtIva.Text = Double.Parse(Double.Parse(txtTotal.Text) * 0.19)
+                txtIva.Text = Double.Parse(Double.Parse(txtTotal.Text) * IMPUESTO / 100)
                 txtSubtotal.Text = Double.Parse(Double.Parse(txtTotal.Text) - Double.Parse(txtIva.Text))
                 dgvProductos.Rows.RemoveAt(dgvProductos.CurrentRow.Index)
             Catch ex As Exception
@@ -649,7 +649,7 @@ Public Class frmPedidos
                     txtTotal.Text = Double.Parse(txtTotal.Text) - aux
                 End If
 
-                txtIva.Text = Double.Parse(Double.Parse(txtTotal.Text) * 0.19)
+                txtIva.Text = Double.Parse(Double.Parse(txtTotal.Text) * IMPUESTO / 100)
                 txtSubtotal.Text = Double.Parse(Double.Parse(txtTotal.Text) - Double.Parse(txtIva.Text))
                 dgvProductos.Item(4, idfila).Value = cantidad
                 dgvProductos.Item(6, idfila).Value = CLng(y)

@@ -25,9 +25,10 @@ Public Class frmRespaldo
                 ' The dd-MM-yyyy-HH-mm-ss stamp gives one name per second. A second backup to the
                 ' same folder within that second fails, because CopyFile does not overwrite, and
                 ' ends in the catch below.
-                ennuevo = txtRutaRespalda.Text & "\Respaldo" & DateTime.Now.ToString("dd-MM-yyyy-HH-mm-ss") & ".sdf"
+                Dim fecha As String = DateTime.Now.ToString("dd-MM-yyyy-HH-mm-ss")
+                ennuevo = txtRutaRespalda.Text & "\Respaldo" & fecha & ".sdf"
                 My.Computer.FileSystem.CopyFile(enorigen, ennuevo)
-                MessageBox.Show("Respaldo correcto ha sido guardado como Respaldo" & DateTime.Now.ToString("dd-MM-yyyy-HH-mm-ss"))
+                MessageBox.Show("Respaldo correcto ha sido guardado como Respaldo" & fecha)
                 txtRutaRespalda.Text = ""
             Catch ex As Exception
                 MessageBox.Show("Error,Verifique ruta seleccionada antes de continuar")

@@ -272,7 +272,7 @@ Public Class frmStock
                 ' Rows.Count + 2 is the last data row: with 10 grid rows the border covers A1 to
                 ' E12.
                 hoja.Range("A1", "E" & dgvProductos.Rows.Count + 2).Borders.LineStyle = Microsoft.Office.Interop.Excel.XlLineStyle.xlContinuous
-                hoja.Range("A1:E" & dgvProductos.Rows.Count).Columns.AutoFit()
+                hoja.Range("A1:E" & dgvProductos.Rows.Count + 2).Columns.AutoFit()
                 ' With alerts off, SaveAs replaces an existing file of the same name without
                 ' asking.
                 excel.DisplayAlerts = False

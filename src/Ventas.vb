@@ -126,10 +126,10 @@ Public Class Ventas
     End Sub
     Private Sub btnIngresar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnIngresar.Click
         Dim tb As DataTable
-        Dim _cant_vta, _precio_tot_v, _precio_kilo, _rest_precio As Double
+        Dim bloques, subtotal, descuento, resto As Double
         Dim granTotal As Double
         Dim tipoUnidad As String
-        Dim ocultoAgrega As Boolean
+        Dim yaEnGrilla As Boolean
         ' lblcodigo "0" means no product is loaded; every reset path sets it back to "0".
         If txtCantidad.Text <> "" And txtPrecio.Text <> "" And lblcodigo.Text <> "0" Then
 
@@ -142,15 +142,15 @@ Public Class Ventas
             ' If the product is not found, tipoUnidad stays Nothing and the line is priced per
             ' unit.
             If tb.Rows.Count > 0 Then tipoUnidad = tb.Rows(0).Item("Unidad")
-            Dim totalsinDescuento As Double
+            Dim importe As Double
 
             If dgvProductos.RowCount > 1 Then
                 ' Every line's amount is summed afresh here; the loop stops before the last grid
                 ' row, matching the RowCount > 1 checks.
                 For i = 0 To dgvProductos.Rows.Count - 2
-                    totalsinDescuento = 0
+                    importe = 0
                     ' A product already in the grid is merged into its row rather than added
-                    ' again; ocultoAgrega then skips the new-row branch. Columns are used by
+                    ' again; yaEnGrilla then skips the new-row branch. Columns are used by
                     ' position: 1 code, 3 price, 4 quantity, 5 unit, 6 subtotal, 7 discount, 8
                     ' amount.
                     If dgvProductos.Item(1, i).Value = lblcodigo.Text Then
@@ -163,7 +163,7 @@ Public Class Ventas
                             ' Weighed items keep the quantity in grams and the price per kilo,
                             ' hence the division by 1000. Example: 2000 per kilo and 250 gr give
                             ' 500.
-                            _precio_tot_v = Double.Parse(Double.Parse(dgvProductos.Item(3, i).Value) * Double.Parse(dgvProductos.Item(4, i).Value) / 1000)
+                            subtotal = Double.Parse(Double.Parse(dgvProductos.Item(3, i).Value) * Double.Parse(dgvProductos.Item(4, i).Value) / 1000)
 
                             If objProductos._cant_minima_oferta > 0 Then
                                 If objProductos._min_vta_igual Then
@@ -172,53 +172,53 @@ Public Class Ventas
                                     ' a minimum of 3, an offer price of 800, a normal price of
                                     ' 1000 and a quantity of 7, there are 2 blocks and 1 left
                                     ' over, so 4800 + 1000 = 5800 instead of 7000.
-                                    _cant_vta = Double.Parse(dgvProductos.Item(4, i).Value) \ objProductos._cant_minima_oferta
-                                    _rest_precio = Double.Parse(dgvProductos.Item(4, i).Value) Mod objProductos._cant_minima_oferta
-                                    totalsinDescuento = Double.Parse(objProductos._precio_oferta * (objProductos._cant_minima_oferta * _cant_vta) / 1000) + Double.Parse(Double.Parse(dgvProductos.Item(3, i).Value) * _rest_precio / 1000)
+                                    bloques = Double.Parse(dgvProductos.Item(4, i).Value) \ objProductos._cant_minima_oferta
+                                    resto = Double.Parse(dgvProductos.Item(4, i).Value) Mod objProductos._cant_minima_oferta
+                                    importe = Double.Parse(objProductos._precio_oferta * (objProductos._cant_minima_oferta * bloques) / 1000) + Double.Parse(Double.Parse(dgvProductos.Item(3, i).Value) * resto / 1000)
 
                                 Else
                                     ' Without _min_vta_igual, the whole quantity goes at the offer
                                     ' price.
-                                    totalsinDescuento = Double.Parse(Double.Parse(objProductos._precio_oferta) * Double.Parse(dgvProductos.Item(4, i).Value) / 1000)
+                                    importe = Double.Parse(Double.Parse(objProductos._precio_oferta) * Double.Parse(dgvProductos.Item(4, i).Value) / 1000)
                                 End If
 
-                                ' Despite its name, _precio_kilo holds the discount (normal total
-                                ' minus offer total) that goes to column 7, Descuento.
-                                _precio_kilo = _precio_tot_v - totalsinDescuento
+                                ' The discount (normal total minus offer total) goes to column 7,
+                                ' Descuento.
+                                descuento = subtotal - importe
                             Else
-                                _precio_kilo = 0
-                                totalsinDescuento = _precio_tot_v
+                                descuento = 0
+                                importe = subtotal
                             End If
                             dgvProductos.Item(5, i).Value = lblUnidadProducto.Text
                             ' CLng rounds halves to the even number, so 2.5 becomes 2 and 3.5
                             ' becomes 4.
-                            dgvProductos.Item(6, i).Value = CLng(_precio_tot_v)
-                            dgvProductos.Item(7, i).Value = CLng(_precio_kilo)
-                            dgvProductos.Item(8, i).Value = CLng(totalsinDescuento)
+                            dgvProductos.Item(6, i).Value = CLng(subtotal)
+                            dgvProductos.Item(7, i).Value = CLng(descuento)
+                            dgvProductos.Item(8, i).Value = CLng(importe)
                         Else
-                            _precio_tot_v = Double.Parse(dgvProductos.Item(3, i).Value) * Double.Parse(dgvProductos.Item(4, i).Value)
+                            subtotal = Double.Parse(dgvProductos.Item(3, i).Value) * Double.Parse(dgvProductos.Item(4, i).Value)
                             If objProductos._cant_minima_oferta > 0 Then
                                 If objProductos._min_vta_igual Then
-                                    _cant_vta = Double.Parse(dgvProductos.Item(4, i).Value) \ objProductos._cant_minima_oferta
-                                    _rest_precio = Double.Parse(dgvProductos.Item(4, i).Value) Mod objProductos._cant_minima_oferta
-                                    totalsinDescuento = Double.Parse(objProductos._precio_oferta * (objProductos._cant_minima_oferta * _cant_vta)) + Double.Parse(Double.Parse(dgvProductos.Item(3, i).Value) * _rest_precio)
+                                    bloques = Double.Parse(dgvProductos.Item(4, i).Value) \ objProductos._cant_minima_oferta
+                                    resto = Double.Parse(dgvProductos.Item(4, i).Value) Mod objProductos._cant_minima_oferta
+                                    importe = Double.Parse(objProductos._precio_oferta * (objProductos._cant_minima_oferta * bloques)) + Double.Parse(Double.Parse(dgvProductos.Item(3, i).Value) * resto)
                                 Else
-                                    totalsinDescuento = Double.Parse(Double.Parse(objProductos._precio_oferta) * Double.Parse(dgvProductos.Item(4, i).Value))
+                                    importe = Double.Parse(Double.Parse(objProductos._precio_oferta) * Double.Parse(dgvProductos.Item(4, i).Value))
                                 End If
-                                _precio_kilo = _precio_tot_v - totalsinDescuento
+                                descuento = subtotal - importe
                             Else
-                                _precio_kilo = 0
-                                totalsinDescuento = _precio_tot_v
+                                descuento = 0
+                                importe = subtotal
                             End If
                             dgvProductos.Item(5, i).Value = lblUnidadProducto.Text
-                            dgvProductos.Item(6, i).Value = CLng(_precio_tot_v)
-                            dgvProductos.Item(7, i).Value = CLng(_precio_kilo)
-                            dgvProductos.Item(8, i).Value = CLng(totalsinDescuento)
+                            dgvProductos.Item(6, i).Value = CLng(subtotal)
+                            dgvProductos.Item(7, i).Value = CLng(descuento)
+                            dgvProductos.Item(8, i).Value = CLng(importe)
                         End If
 
-                        granTotal = granTotal + totalsinDescuento
+                        granTotal = granTotal + importe
                         limpiaIngreso()
-                        ocultoAgrega = True
+                        yaEnGrilla = True
                     Else
                         granTotal = granTotal + dgvProductos.Item(8, i).Value
                     End If
@@ -234,50 +234,50 @@ Public Class Ventas
                 If MONEDA = 14 Then letrasPrecio()
             End If
 
-            If ocultoAgrega = False Then
+            If yaEnGrilla = False Then
 
 
                 objProductos.productoOferta(lblcodigo.Text, txtCantidad.Text)
                 If tipoUnidad = "KILO" Then
-                    _precio_tot_v = CLng(Double.Parse(Double.Parse(txtPrecio.Text) * CInt(txtCantidad.Text) / 1000))
+                    subtotal = CLng(Double.Parse(Double.Parse(txtPrecio.Text) * CInt(txtCantidad.Text) / 1000))
                     If objProductos._cant_minima_oferta > 0 Then
                         If objProductos._min_vta_igual Then
-                            _cant_vta = txtCantidad.Text \ objProductos._cant_minima_oferta
-                            _rest_precio = txtCantidad.Text Mod objProductos._cant_minima_oferta
-                            totalsinDescuento = CLng(Double.Parse(objProductos._precio_oferta * (objProductos._cant_minima_oferta * _cant_vta) / 1000) + Double.Parse(Double.Parse(txtPrecio.Text) * _rest_precio / 1000))
+                            bloques = txtCantidad.Text \ objProductos._cant_minima_oferta
+                            resto = txtCantidad.Text Mod objProductos._cant_minima_oferta
+                            importe = CLng(Double.Parse(objProductos._precio_oferta * (objProductos._cant_minima_oferta * bloques) / 1000) + Double.Parse(Double.Parse(txtPrecio.Text) * resto / 1000))
                         Else
-                            totalsinDescuento = CLng(Double.Parse(Double.Parse(objProductos._precio_oferta) * CInt(txtCantidad.Text) / 1000))
+                            importe = CLng(Double.Parse(Double.Parse(objProductos._precio_oferta) * CInt(txtCantidad.Text) / 1000))
                         End If
 
-                        _precio_kilo = _precio_tot_v - totalsinDescuento
+                        descuento = subtotal - importe
                     Else
-                        _precio_kilo = 0
-                        totalsinDescuento = _precio_tot_v
+                        descuento = 0
+                        importe = subtotal
                     End If
-                    dgvProductos.Rows.Add(dgvProductos.Rows.Count, lblcodigo.Text, cboProducto.Text, txtPrecio.Text, txtCantidad.Text, lblUnidadProducto.Text, _precio_tot_v, _precio_kilo, totalsinDescuento)
+                    dgvProductos.Rows.Add(dgvProductos.Rows.Count, lblcodigo.Text, cboProducto.Text, txtPrecio.Text, txtCantidad.Text, lblUnidadProducto.Text, subtotal, descuento, importe)
                 Else
-                    _precio_tot_v = CLng(Double.Parse(Double.Parse(txtPrecio.Text) * CInt(txtCantidad.Text)))
+                    subtotal = CLng(Double.Parse(Double.Parse(txtPrecio.Text) * CInt(txtCantidad.Text)))
 
                     If objProductos._cant_minima_oferta > 0 Then
                         If objProductos._min_vta_igual Then
-                            _cant_vta = txtCantidad.Text \ objProductos._cant_minima_oferta
-                            _rest_precio = txtCantidad.Text Mod objProductos._cant_minima_oferta
-                            totalsinDescuento = CLng(Double.Parse(objProductos._precio_oferta * (objProductos._cant_minima_oferta * _cant_vta)) + Double.Parse(Double.Parse(txtPrecio.Text) * _rest_precio))
+                            bloques = txtCantidad.Text \ objProductos._cant_minima_oferta
+                            resto = txtCantidad.Text Mod objProductos._cant_minima_oferta
+                            importe = CLng(Double.Parse(objProductos._precio_oferta * (objProductos._cant_minima_oferta * bloques)) + Double.Parse(Double.Parse(txtPrecio.Text) * resto))
                         Else
-                            totalsinDescuento = CLng(Double.Parse(Double.Parse(objProductos._precio_oferta) * CInt(txtCantidad.Text)))
+                            importe = CLng(Double.Parse(Double.Parse(objProductos._precio_oferta) * CInt(txtCantidad.Text)))
                         End If
 
-                        _precio_kilo = _precio_tot_v - totalsinDescuento
+                        descuento = subtotal - importe
                     Else
-                        _precio_kilo = 0
-                        totalsinDescuento = _precio_tot_v
+                        descuento = 0
+                        importe = subtotal
                     End If
-                    dgvProductos.Rows.Add(dgvProductos.Rows.Count, lblcodigo.Text, cboProducto.Text, txtPrecio.Text, txtCantidad.Text, lblUnidadProducto.Text, _precio_tot_v, _precio_kilo, totalsinDescuento)
+                    dgvProductos.Rows.Add(dgvProductos.Rows.Count, lblcodigo.Text, cboProducto.Text, txtPrecio.Text, txtCantidad.Text, lblUnidadProducto.Text, subtotal, descuento, importe)
                 End If
 
                 ' When the grid already had lines, txtTotal was just re-summed above, so this adds
                 ' only the new line.
-                txtTotal.Text = CLng(Double.Parse(txtTotal.Text) + totalsinDescuento)
+                txtTotal.Text = CLng(Double.Parse(txtTotal.Text) + importe)
                 txtIva.Text = CLng(Double.Parse(txtTotal.Text) * IMPUESTO / 100)
                 txtSubtotal.Text = CLng(Double.Parse(txtTotal.Text) - Double.Parse(txtIva.Text))
                 limpiaIngreso()
@@ -366,27 +366,27 @@ Public Class Ventas
         If e.KeyChar = " " Then e.KeyChar = Chr(0)
     End Sub
     Sub productoxean()
-        Dim codigo_weigth As String
-        Dim cantidad As Integer
+        Dim codigo As String
+        Dim codigoProducto As Integer
         Dim prefijo As String
         Dim peso As Integer
         Dim tabla As New DataTable
-        cantidad = 0
-        codigo_weigth = txtEan.Text.Trim
+        codigoProducto = 0
+        codigo = txtEan.Text.Trim
         ' A 13-digit, all-digit code starting with "24" is read as a weighed-item label. Any other
         ' code is looked up as typed, and prefijo stays Nothing, so the "24" tests below fail.
-        If codigo_weigth.Length = 13 AndAlso codigo_weigth.All(AddressOf Char.IsDigit) Then prefijo = Mid(codigo_weigth, 1, 2)
+        If codigo.Length = 13 AndAlso codigo.All(AddressOf Char.IsDigit) Then prefijo = Mid(codigo, 1, 2)
         If prefijo = "24" Then
             ' Digits 3-7 hold the product code and digits 8-12 the weight in grams; the 13th digit
             ' is not used. Example: "2400123012505" gives code 123 and weight 1250.
-            cantidad = Integer.Parse(Mid(codigo_weigth, 3, 5))
-            peso = Integer.Parse(Mid(codigo_weigth, 8, 5))
+            codigoProducto = Integer.Parse(Mid(codigo, 3, 5))
+            peso = Integer.Parse(Mid(codigo, 8, 5))
             ' Converting back from Integer drops leading zeros, so "00123" is looked up as "123".
-            codigo_weigth = cantidad
+            codigo = codigoProducto
 
 
         End If
-        tabla = objProductos.buscarProductosxEan2(codigo_weigth)
+        tabla = objProductos.buscarProductosxEan2(codigo)
         If tabla.Rows.Count > 0 Then
             cboProducto.Text = tabla.Rows(0).Item("Descripcion")
             lblcodigo.Text = tabla.Rows(0).Item("IDProducto")
@@ -410,7 +410,7 @@ Public Class Ventas
                 txtCantidad.Focus()
             End If
         Else
-            MessageBox.Show("Producto no esta registrado " & codigo_weigth, "Sistema", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            MessageBox.Show("Producto no esta registrado " & codigo, "Sistema", MessageBoxButtons.OK, MessageBoxIcon.Error)
             lblUnidadProducto.Text = ""
             lblcodigo.Text = "0"
             txtPrecio.Text = "0"
@@ -504,8 +504,8 @@ Public Class Ventas
         Try
             ' The parse comes before any change, so a row whose amount cannot be parsed leaves the
             ' totals and the grid untouched through the empty catch.
-            Dim itmedesc As Double = Double.Parse(dgvProductos.Item(8, dgvProductos.CurrentRow.Index).Value)
-            txtTotal.Text = Double.Parse(txtTotal.Text) - itmedesc
+            Dim importe As Double = Double.Parse(dgvProductos.Item(8, dgvProductos.CurrentRow.Index).Value)
+            txtTotal.Text = Double.Parse(txtTotal.Text) - importe
             txtIva.Text = Double.Parse(Double.Parse(txtTotal.Text) * IMPUESTO / 100)
             txtSubtotal.Text = Double.Parse(Double.Parse(txtTotal.Text) - Double.Parse(txtIva.Text))
             dgvProductos.Rows.RemoveAt(dgvProductos.CurrentRow.Index)

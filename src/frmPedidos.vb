@@ -108,11 +108,11 @@ Public Class frmPedidos
     Private Sub btnIngresar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnIngresar.Click
         If txtCantidad.Text <> "" And txtPrecio.Text <> "" And lblcodigo.Text <> "0" Then
             Dim dtx As New DataTable
-            Dim x As Double
-            Dim comprado As Boolean
-            Dim dife As Double
-            Dim otrosaldo As Double
-            Dim otrossaldomas As Double
+            Dim bloques As Double
+            Dim yaEnGrilla As Boolean
+            Dim resto As Double
+            Dim descuento As Double
+            Dim subtotal As Double
             Dim total As Double
             Dim unidad As String
 
@@ -127,16 +127,16 @@ Public Class frmPedidos
                 unidad = dtx.Rows(0).Item("Unidad")
             End If
 
-            Dim y As Double
+            Dim importe As Double
             ' The loop ends at Count - 2, treating the last grid row as the new-record row, so a
             ' real line exists only when RowCount is above 1.
             If dgvProductos.RowCount > 1 Then
 
                 ' If the product is already in the grid, its quantity is added to that row and the
-                ' whole row is repriced on the combined amount. comprado then stops a second row
+                ' whole row is repriced on the combined amount. yaEnGrilla then stops a second row
                 ' being added, and the total is rebuilt from every row's Importe.
                 For i As Integer = 0 To dgvProductos.Rows.Count - 2
-                    y = 0
+                    importe = 0
                     If dgvProductos.Item(1, i).Value = lblcodigo.Text Then
                         dgvProductos.Item(4, i).Value = Double.Parse(dgvProductos.Item(4, i).Value) + Double.Parse(txtCantidad.Text)
 
@@ -146,59 +146,59 @@ Public Class frmPedidos
                         If unidad = "KILO" Then
                             ' KILO quantities are grams against a price per kilo, hence the /1000.
                             ' For example, 8000 per kilo at 250 gr gives 2000.
-                            otrossaldomas = Double.Parse(Double.Parse(dgvProductos.Item(3, i).Value) * Double.Parse(dgvProductos.Item(4, i).Value) / 1000)
+                            subtotal = Double.Parse(Double.Parse(dgvProductos.Item(3, i).Value) * Double.Parse(dgvProductos.Item(4, i).Value) / 1000)
                             If objProductos._cant_minima_oferta > 0 Then
                                 If objProductos._min_vta_igual = True Then
                                     ' With _min_vta_igual, the offer price covers whole multiples
                                     ' of the minimum and the remainder goes at normal price. For
                                     ' example, price 1000, offer 800, minimum 3 and quantity 7
-                                    ' give x = 2 and dife = 1, so y = 800*6 + 1000 = 5800 and the
-                                    ' discount is 1200. The \ operator rounds both operands to
-                                    ' Long first.
-                                    x = Double.Parse(dgvProductos.Item(4, i).Value) \ objProductos._cant_minima_oferta
-                                    dife = Double.Parse(dgvProductos.Item(4, i).Value) Mod objProductos._cant_minima_oferta
-                                    y = Double.Parse(objProductos._precio_oferta * (objProductos._cant_minima_oferta * x) / 1000) + Double.Parse(Double.Parse(dgvProductos.Item(3, i).Value) * dife / 1000)
+                                    ' give bloques = 2 and resto = 1, so importe = 800*6 + 1000 =
+                                    ' 5800 and the discount is 1200. The \ operator rounds both
+                                    ' operands to Long first.
+                                    bloques = Double.Parse(dgvProductos.Item(4, i).Value) \ objProductos._cant_minima_oferta
+                                    resto = Double.Parse(dgvProductos.Item(4, i).Value) Mod objProductos._cant_minima_oferta
+                                    importe = Double.Parse(objProductos._precio_oferta * (objProductos._cant_minima_oferta * bloques) / 1000) + Double.Parse(Double.Parse(dgvProductos.Item(3, i).Value) * resto / 1000)
                                 Else
                                     ' Without _min_vta_igual, the offer price applies to the
                                     ' entire quantity.
-                                    y = Double.Parse(Double.Parse(objProductos._precio_oferta) * Double.Parse(dgvProductos.Item(4, i).Value) / 1000)
+                                    importe = Double.Parse(Double.Parse(objProductos._precio_oferta) * Double.Parse(dgvProductos.Item(4, i).Value) / 1000)
                                 End If
-                                otrosaldo = otrossaldomas - y
+                                descuento = subtotal - importe
 
                             Else
-                                otrosaldo = 0
-                                y = otrossaldomas
+                                descuento = 0
+                                importe = subtotal
                             End If
                             dgvProductos.Item(5, i).Value = lblUnidadProducto.Text
                             ' Columns 6, 7 and 8 are Subtotal, Descuento and Importe, rounded per
                             ' row. The total is the sum of column 8.
-                            dgvProductos.Item(6, i).Value = CLng(otrossaldomas)
-                            dgvProductos.Item(7, i).Value = CLng(otrosaldo)
-                            dgvProductos.Item(8, i).Value = CLng(y)
+                            dgvProductos.Item(6, i).Value = CLng(subtotal)
+                            dgvProductos.Item(7, i).Value = CLng(descuento)
+                            dgvProductos.Item(8, i).Value = CLng(importe)
                         Else
-                            otrossaldomas = Double.Parse(dgvProductos.Item(3, i).Value) * Double.Parse(dgvProductos.Item(4, i).Value)
+                            subtotal = Double.Parse(dgvProductos.Item(3, i).Value) * Double.Parse(dgvProductos.Item(4, i).Value)
                             If objProductos._cant_minima_oferta > 0 Then
                                 If objProductos._min_vta_igual = True Then
-                                    x = Double.Parse(dgvProductos.Item(4, i).Value) \ objProductos._cant_minima_oferta
-                                    dife = Double.Parse(dgvProductos.Item(4, i).Value) Mod objProductos._cant_minima_oferta
-                                    y = Double.Parse(objProductos._precio_oferta * (objProductos._cant_minima_oferta * x)) + Double.Parse(Double.Parse(dgvProductos.Item(3, i).Value) * dife)
+                                    bloques = Double.Parse(dgvProductos.Item(4, i).Value) \ objProductos._cant_minima_oferta
+                                    resto = Double.Parse(dgvProductos.Item(4, i).Value) Mod objProductos._cant_minima_oferta
+                                    importe = Double.Parse(objProductos._precio_oferta * (objProductos._cant_minima_oferta * bloques)) + Double.Parse(Double.Parse(dgvProductos.Item(3, i).Value) * resto)
                                 Else
-                                    y = Double.Parse(Double.Parse(objProductos._precio_oferta) * Double.Parse(dgvProductos.Item(4, i).Value))
+                                    importe = Double.Parse(Double.Parse(objProductos._precio_oferta) * Double.Parse(dgvProductos.Item(4, i).Value))
                                 End If
-                                otrosaldo = otrossaldomas - y
+                                descuento = subtotal - importe
 
                             Else
-                                otrosaldo = 0
-                                y = otrossaldomas
+                                descuento = 0
+                                importe = subtotal
                             End If
                             dgvProductos.Item(5, i).Value = lblUnidadProducto.Text
-                            dgvProductos.Item(6, i).Value = CLng(otrossaldomas)
-                            dgvProductos.Item(7, i).Value = CLng(otrosaldo)
-                            dgvProductos.Item(8, i).Value = CLng(y)
+                            dgvProductos.Item(6, i).Value = CLng(subtotal)
+                            dgvProductos.Item(7, i).Value = CLng(descuento)
+                            dgvProductos.Item(8, i).Value = CLng(importe)
                         End If
-                        total += y
+                        total += importe
                         limpiaIngreso()
-                        comprado = True
+                        yaEnGrilla = True
                     Else
                         total += dgvProductos.Item(8, i).Value
 
@@ -211,51 +211,51 @@ Public Class frmPedidos
                 txtSubtotal.Text = Double.Parse(Double.Parse(txtTotal.Text) - Double.Parse(txtIva.Text))
 
             End If
-            If comprado = False Then
+            If yaEnGrilla = False Then
                 objProductos.productoOferta(lblcodigo.Text, txtCantidad.Text)
                 If unidad = "KILO" Then
                     ' CInt rounds the typed quantity, so fractional grams or units are not kept.
-                    otrossaldomas = CLng(Double.Parse(Double.Parse(txtPrecio.Text) * CInt(txtCantidad.Text) / 1000))
+                    subtotal = CLng(Double.Parse(Double.Parse(txtPrecio.Text) * CInt(txtCantidad.Text) / 1000))
                     If objProductos._cant_minima_oferta > 0 Then
                         If objProductos._min_vta_igual = True Then
-                            x = CLng(txtCantidad.Text) \ objProductos._cant_minima_oferta
-                            dife = CDbl(txtCantidad.Text) Mod objProductos._cant_minima_oferta
-                            y = CLng(Double.Parse(objProductos._precio_oferta * (objProductos._cant_minima_oferta * x) / 1000) + Double.Parse(Double.Parse(txtPrecio.Text) * dife / 1000))
+                            bloques = CLng(txtCantidad.Text) \ objProductos._cant_minima_oferta
+                            resto = CDbl(txtCantidad.Text) Mod objProductos._cant_minima_oferta
+                            importe = CLng(Double.Parse(objProductos._precio_oferta * (objProductos._cant_minima_oferta * bloques) / 1000) + Double.Parse(Double.Parse(txtPrecio.Text) * resto / 1000))
                         Else
 
-                            y = CLng(Double.Parse(Double.Parse(objProductos._precio_oferta) * CInt(txtCantidad.Text) / 1000))
+                            importe = CLng(Double.Parse(Double.Parse(objProductos._precio_oferta) * CInt(txtCantidad.Text) / 1000))
 
                         End If
-                        otrosaldo = otrossaldomas - y
+                        descuento = subtotal - importe
                     Else
-                        otrosaldo = 0
-                        y = otrossaldomas
+                        descuento = 0
+                        importe = subtotal
                     End If
-                    dgvProductos.Rows.Add(dgvProductos.Rows.Count, lblcodigo.Text, cboProducto.Text, txtPrecio.Text, txtCantidad.Text, lblUnidadProducto.Text, otrossaldomas, otrosaldo, y)
+                    dgvProductos.Rows.Add(dgvProductos.Rows.Count, lblcodigo.Text, cboProducto.Text, txtPrecio.Text, txtCantidad.Text, lblUnidadProducto.Text, subtotal, descuento, importe)
                 Else
-                    otrossaldomas = CLng(Double.Parse(Double.Parse(txtPrecio.Text) * CInt(txtCantidad.Text)))
+                    subtotal = CLng(Double.Parse(Double.Parse(txtPrecio.Text) * CInt(txtCantidad.Text)))
                     If objProductos._cant_minima_oferta > 0 Then
                         If objProductos._min_vta_igual = True Then
-                            x = CLng(txtCantidad.Text) \ objProductos._cant_minima_oferta
-                            dife = CDbl(txtCantidad.Text) Mod objProductos._cant_minima_oferta
-                            y = CLng(Double.Parse(objProductos._precio_oferta * (objProductos._cant_minima_oferta * x)) + Double.Parse(Double.Parse(txtPrecio.Text) * dife))
+                            bloques = CLng(txtCantidad.Text) \ objProductos._cant_minima_oferta
+                            resto = CDbl(txtCantidad.Text) Mod objProductos._cant_minima_oferta
+                            importe = CLng(Double.Parse(objProductos._precio_oferta * (objProductos._cant_minima_oferta * bloques)) + Double.Parse(Double.Parse(txtPrecio.Text) * resto))
                         Else
 
-                            y = CLng(Double.Parse(Double.Parse(objProductos._precio_oferta) * CInt(txtCantidad.Text)))
+                            importe = CLng(Double.Parse(Double.Parse(objProductos._precio_oferta) * CInt(txtCantidad.Text)))
                         End If
-                        otrosaldo = otrossaldomas - y
+                        descuento = subtotal - importe
                     Else
-                        otrosaldo = 0
-                        y = otrossaldomas
+                        descuento = 0
+                        importe = subtotal
                     End If
 
 
-                    dgvProductos.Rows.Add(dgvProductos.Rows.Count, lblcodigo.Text, cboProducto.Text, txtPrecio.Text, txtCantidad.Text, lblUnidadProducto.Text, otrossaldomas, otrosaldo, y)
+                    dgvProductos.Rows.Add(dgvProductos.Rows.Count, lblcodigo.Text, cboProducto.Text, txtPrecio.Text, txtCantidad.Text, lblUnidadProducto.Text, subtotal, descuento, importe)
                 End If
 
-                ' The new-row path adds y to the displayed total instead of summing rows, so
-                ' txtTotal must already equal the sum of column 8.
-                txtTotal.Text = CLng(Double.Parse(txtTotal.Text) + y)
+                ' The new-row path adds importe to the displayed total instead of summing rows,
+                ' so txtTotal must already equal the sum of column 8.
+                txtTotal.Text = CLng(Double.Parse(txtTotal.Text) + importe)
                 txtIva.Text = CLng(Double.Parse(txtTotal.Text) * IMPUESTO / 100)
                 txtSubtotal.Text = CLng(Double.Parse(txtTotal.Text) - Double.Parse(txtIva.Text))
                 limpiaIngreso()
@@ -340,17 +340,17 @@ Public Class frmPedidos
     End Sub
     Public Sub productoxean()
 
-        Dim readLine, prefix As String
+        Dim codigo, prefijo As String
         Dim dtx As New DataTable
-        Dim pos1, pos2 As Integer
-        readLine = txtEan.Text.Trim
-        If readLine.Length = 13 AndAlso readLine.All(AddressOf Char.IsDigit) Then prefix = Mid(readLine, 1, 2)
-        If prefix = "24" Then
-            pos1 = Integer.Parse(Mid(readLine, 3, 5))
-            pos2 = Integer.Parse(Mid(readLine, 8, 5))
-            readLine = pos1
+        Dim codigoProducto, peso As Integer
+        codigo = txtEan.Text.Trim
+        If codigo.Length = 13 AndAlso codigo.All(AddressOf Char.IsDigit) Then prefijo = Mid(codigo, 1, 2)
+        If prefijo = "24" Then
+            codigoProducto = Integer.Parse(Mid(codigo, 3, 5))
+            peso = Integer.Parse(Mid(codigo, 8, 5))
+            codigo = codigoProducto
         End If
-        dtx = objProductos.buscarProductosxEan2(readLine)
+        dtx = objProductos.buscarProductosxEan2(codigo)
         If dtx.Rows.Count > 0 Then
             cboProducto.Text = dtx.Rows(0).Item("Descripcion")
             lblcodigo.Text = dtx.Rows(0).Item("IDProducto")
@@ -364,8 +364,8 @@ Public Class frmPedidos
                 lblUnidadProducto.Text = "u."
                 lbluprecio.Text = "x unidad"
             End If
-            If prefix = "24" Then
-                txtCantidad.Text = pos2
+            If prefijo = "24" Then
+                txtCantidad.Text = peso
                 btnIngresar.PerformClick()
             Else
                 txtCantidad.Text = 1
@@ -373,7 +373,7 @@ Public Class frmPedidos
             End If
 
         Else
-            MessageBox.Show("Producto no esta registrado " & readLine, "Sistema", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            MessageBox.Show("Producto no esta registrado " & codigo, "Sistema", MessageBoxButtons.OK, MessageBoxIcon.Error)
             lblUnidadProducto.Text = ""
             lblcodigo.Text = "0"
             txtPrecio.Text = "0"
@@ -452,8 +452,8 @@ Public Class frmPedidos
         Else
             Try
                 ' Removing a row subtracts its Importe from the total before the row goes.
-                Dim x As Double = Double.Parse(dgvProductos.Item(8, dgvProductos.CurrentRow.Index).Value)
-                txtTotal.Text = Double.Parse(txtTotal.Text) - x
+                Dim importe As Double = Double.Parse(dgvProductos.Item(8, dgvProductos.CurrentRow.Index).Value)
+                txtTotal.Text = Double.Parse(txtTotal.Text) - importe
                 txtIva.Text = Double.Parse(Double.Parse(txtTotal.Text) * IMPUESTO / 100)
                 txtSubtotal.Text = Double.Parse(Double.Parse(txtTotal.Text) - Double.Parse(txtIva.Text))
                 dgvProductos.Rows.RemoveAt(dgvProductos.CurrentRow.Index)
@@ -587,17 +587,17 @@ Public Class frmPedidos
     ''' </summary>
     Public Sub cantidadproducto(ByVal suma As Boolean)
         Try
-            Dim diferen, aux As Double
-            Dim cociente, resto As Double
+            Dim descuento, cambio As Double
+            Dim bloques, resto As Double
 
-            Dim productodid As String
+            Dim idproducto As String
             Dim idfila As Integer
 
             Dim cantidad As Integer
-            Dim precioVentaa As Integer
-            Dim losaldomas As Double
-            Dim otrosaldo As Double
-            Dim y As Double
+            Dim precioVenta As Integer
+            Dim importe As Double
+            Dim importeAnterior As Double
+            Dim subtotal As Double
             Dim unidad As String
 
             idfila = dgvProductos.CurrentRow.Index
@@ -613,48 +613,48 @@ Public Class frmPedidos
 
             If cantidad >= 0 And unidad.Equals("u.") Then
 
-                productodid = dgvProductos.Item(1, idfila).Value
-                precioVentaa = dgvProductos.Item(3, idfila).Value
-                otrosaldo = dgvProductos.Item(8, idfila).Value
+                idproducto = dgvProductos.Item(1, idfila).Value
+                precioVenta = dgvProductos.Item(3, idfila).Value
+                importeAnterior = dgvProductos.Item(8, idfila).Value
 
-                objProductos.productoOferta(productodid, cantidad)
+                objProductos.productoOferta(idproducto, cantidad)
                 ' Obtiene cantidad apra evaluar ofertas
 
-                y = Double.Parse(precioVentaa) * Double.Parse(cantidad)
+                subtotal = Double.Parse(precioVenta) * Double.Parse(cantidad)
 
                 If objProductos._cant_minima_oferta > 0 Then
                     If objProductos._min_vta_igual = True Then
-                        cociente = Double.Parse(cantidad) \ objProductos._cant_minima_oferta
+                        bloques = Double.Parse(cantidad) \ objProductos._cant_minima_oferta
                         resto = Double.Parse(cantidad) Mod objProductos._cant_minima_oferta
-                        losaldomas = Double.Parse(objProductos._precio_oferta * (objProductos._cant_minima_oferta * cociente)) + Double.Parse(Double.Parse(precioVentaa) * resto)
+                        importe = Double.Parse(objProductos._precio_oferta * (objProductos._cant_minima_oferta * bloques)) + Double.Parse(Double.Parse(precioVenta) * resto)
                     Else
-                        losaldomas = Double.Parse(Double.Parse(objProductos._precio_oferta) * Double.Parse(cantidad))
+                        importe = Double.Parse(Double.Parse(objProductos._precio_oferta) * Double.Parse(cantidad))
 
                     End If
 
-                    diferen = y - losaldomas
+                    descuento = subtotal - importe
                 Else
-                    diferen = 0
-                    losaldomas = y
+                    descuento = 0
+                    importe = subtotal
                 End If
-                aux = losaldomas - otrosaldo
+                cambio = importe - importeAnterior
                 ' A step down takes the change with its sign turned, so the total always moves by
                 ' the new Importe less the old one.
                 If suma = False Then
-                    aux = aux * -1
+                    cambio = cambio * -1
                 End If
                 If suma = True Then
-                    txtTotal.Text = Double.Parse(txtTotal.Text) + aux
+                    txtTotal.Text = Double.Parse(txtTotal.Text) + cambio
                 Else
-                    txtTotal.Text = Double.Parse(txtTotal.Text) - aux
+                    txtTotal.Text = Double.Parse(txtTotal.Text) - cambio
                 End If
 
                 txtIva.Text = Double.Parse(Double.Parse(txtTotal.Text) * IMPUESTO / 100)
                 txtSubtotal.Text = Double.Parse(Double.Parse(txtTotal.Text) - Double.Parse(txtIva.Text))
                 dgvProductos.Item(4, idfila).Value = cantidad
-                dgvProductos.Item(6, idfila).Value = CLng(y)
-                dgvProductos.Item(7, idfila).Value = CLng(diferen)
-                dgvProductos.Item(8, idfila).Value = CLng(losaldomas)
+                dgvProductos.Item(6, idfila).Value = CLng(subtotal)
+                dgvProductos.Item(7, idfila).Value = CLng(descuento)
+                dgvProductos.Item(8, idfila).Value = CLng(importe)
             End If
 
         Catch ex As Exception

@@ -10,17 +10,17 @@ Public Class Ventas
     ''' category's products through Button1.
     ''' </summary>
     Private Sub Ventas_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
-        If e.KeyValue = 123 Then ' F12
+        If e.KeyValue = Keys.F12 Then
             btnGuardar.PerformClick()
             e.Handled = True
-        ElseIf e.KeyValue = 112 Then ' F1
+        ElseIf e.KeyValue = Keys.F1 Then
             btnNueva.PerformClick()
             e.Handled = True
-        ElseIf e.KeyValue = 116 Then ' F5
+        ElseIf e.KeyValue = Keys.F5 Then
             Button1.PerformClick()
             e.Handled = True
 
-        ElseIf e.KeyValue = 27 Then 'ESC
+        ElseIf e.KeyValue = Keys.Escape Then
             txtEan.Text = ""
             cursorVenta()
             e.Handled = True
@@ -559,7 +559,7 @@ Public Class Ventas
     Private Sub dgvProductos_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles dgvProductos.KeyUp
         ' The grid has AllowUserToDeleteRows off, so Supr goes through btnEliminar and the totals
         ' stay in step.
-        If e.KeyValue = 46 Then ' Supr
+        If e.KeyValue = Keys.Delete Then
             btnEliminar.PerformClick()
             e.Handled = True
         End If

@@ -142,7 +142,7 @@ Public Class frmCaja
         End If
     End Sub
     Private Sub txtDinero_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtDinero.KeyPress
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = ChrW(Keys.Enter) Then
             txtComentario.Focus()
         End If
         ' Keeps only ',' through '9' in character order (',', '-', '.', '/' and digits) plus

@@ -31,11 +31,11 @@ Public Class frmImpresora
     End Sub
 
     Private Sub txtancho_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtancho.KeyPress
-        If e.KeyChar = ChrW(13) And txtancho.Text > 0 Then
+        If e.KeyChar = ChrW(Keys.Enter) And txtancho.Text > 0 Then
             txtalto.Focus()
         End If
 
-        If (e.KeyChar < ChrW(44) Or e.KeyChar > ChrW(57)) And e.KeyChar <> ChrW(8) Or e.KeyChar = "-" Or e.KeyChar = "+" Then
+        If (e.KeyChar < ","c Or e.KeyChar > "9"c) And e.KeyChar <> ChrW(Keys.Back) Or e.KeyChar = "-" Or e.KeyChar = "+" Then
             e.KeyChar = ChrW(0)
         End If
         If e.KeyChar = Chr(CARACTMAL) Then
@@ -49,18 +49,18 @@ Public Class frmImpresora
 
     Private Sub txtalto_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtalto.KeyPress
         ' Enter in the empty box does nothing; any other first key still goes through the filter.
-        If txtalto.Text = "" And e.KeyChar = ChrW(13) Then
+        If txtalto.Text = "" And e.KeyChar = ChrW(Keys.Enter) Then
             Exit Sub
         End If
         ' IsNumeric is checked first because comparing the text with 0 converts it to a number,
         ' which throws on non-numeric text. AndAlso stops before that.
-        If e.KeyChar = ChrW(13) AndAlso IsNumeric(txtalto.Text) AndAlso txtalto.Text > 0 Then
+        If e.KeyChar = ChrW(Keys.Enter) AndAlso IsNumeric(txtalto.Text) AndAlso txtalto.Text > 0 Then
             btnGuardarconf.Focus()
         End If
 
         ' And binds tighter than Or, so only backspace, digits and ',' to '/' except '-' get
         ' through. Enter is swallowed here, so the focus move above must come first.
-        If (e.KeyChar < ChrW(44) Or e.KeyChar > ChrW(57)) And e.KeyChar <> ChrW(8) Or e.KeyChar = "-" Or e.KeyChar = "+" Then
+        If (e.KeyChar < ","c Or e.KeyChar > "9"c) And e.KeyChar <> ChrW(Keys.Back) Or e.KeyChar = "-" Or e.KeyChar = "+" Then
             e.KeyChar = ChrW(0)
         End If
         If e.KeyChar = Chr(CARACTMAL) Then

@@ -6,12 +6,12 @@ Public Class frmPedidos
     Dim objPedidos As New clsPedidos
 
     Private Sub frmPedidos_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
-        ' 116 is F5, which reloads the products of the selected category through Button1.
-        If e.KeyValue = 116 Then
+        ' F5 reloads the products of the selected category through Button1.
+        If e.KeyValue = Keys.F5 Then
             Button1.PerformClick()
             e.Handled = True
         End If
-        If e.KeyValue = 27 Then ' escape
+        If e.KeyValue = Keys.Escape Then
             txtEan.Text = ""
             cursorVenta()
             e.Handled = True
@@ -330,7 +330,7 @@ Public Class frmPedidos
 
     Private Sub txtEan_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtEan.KeyPress
         ' Enter looks up the typed code, and spaces are dropped from it.
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = ChrW(Keys.Enter) Then
             productoxean()
         End If
         If e.KeyChar = " " Then
@@ -432,12 +432,12 @@ Public Class frmPedidos
         cursorVenta()
     End Sub
     Private Sub txtPrecio_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtPrecio.KeyPress
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = ChrW(Keys.Enter) Then
             txtCantidad.Focus()
         End If
-        ' Only characters 44 to 57 and backspace pass. Enter moves focus before it is discarded by
+        ' Only "," to "9" and backspace pass. Enter moves focus before it is discarded by
         ' this filter.
-        If (e.KeyChar < Chr(44) Or e.KeyChar > Chr(57)) And e.KeyChar <> Chr(8) Then
+        If (e.KeyChar < ","c Or e.KeyChar > "9"c) And e.KeyChar <> ChrW(Keys.Back) Then
             e.KeyChar = Nothing
         End If
         ' One configured character is swapped for another before it reaches the box.
@@ -464,13 +464,13 @@ Public Class frmPedidos
         End If
     End Sub
     Private Sub txtCantidad_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtCantidad.KeyPress
-        If e.KeyChar = Chr(13) AndAlso IsNumeric(txtPrecio.Text) AndAlso CDbl(txtPrecio.Text) > 0 Then
+        If e.KeyChar = ChrW(Keys.Enter) AndAlso IsNumeric(txtPrecio.Text) AndAlso CDbl(txtPrecio.Text) > 0 Then
             btnIngresar.PerformClick()
 
         End If
-        ' And binds tighter than Or, so '-' is rejected even though it lies inside the 44 to 57
+        ' And binds tighter than Or, so '-' is rejected even though it lies inside the ',' to '9'
         ' range. Enter only triggers entry when the price is positive.
-        If (e.KeyChar < Chr(44) Or e.KeyChar > Chr(57)) And e.KeyChar <> Chr(8) Or e.KeyChar = "-" Or e.KeyChar = "+" Then
+        If (e.KeyChar < ","c Or e.KeyChar > "9"c) And e.KeyChar <> ChrW(Keys.Back) Or e.KeyChar = "-" Or e.KeyChar = "+" Then
             e.KeyChar = Nothing
         End If
         If e.KeyChar = Chr(CARACTMAL) Then
@@ -488,7 +488,7 @@ Public Class frmPedidos
     End Sub
 
     Private Sub txtNroDoc_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtNroDoc.KeyPress
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = ChrW(Keys.Enter) Then
             cboCliente.Focus()
         End If
 
@@ -511,8 +511,7 @@ Public Class frmPedidos
     End Sub
 
     Private Sub dgvProductos_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles dgvProductos.KeyUp
-        ' 46 is the Delete key.
-        If e.KeyValue = 46 Then ' suprimir
+        If e.KeyValue = Keys.Delete Then
             btnEliminar.PerformClick()
             e.Handled = True
         End If

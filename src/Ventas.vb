@@ -37,7 +37,6 @@ Public Class Ventas
             Exit Sub
         End If
 
-        tb = New DataTable
         tb = objgeneral.cajaAbierta
         ' Sales need exactly one open cash session; its Codigo is stored in CODIGOCAJAOPERACION.
         If tb.Rows.Count <> 1 Then
@@ -133,7 +132,6 @@ Public Class Ventas
         ' lblcodigo "0" means no product is loaded; every reset path sets it back to "0".
         If txtCantidad.Text <> "" And txtPrecio.Text <> "" And lblcodigo.Text <> "0" Then
 
-            tb = New DataTable
 
             ' Closes any open payment window, whose amounts were copied when it opened and would
             ' no longer match.
@@ -331,8 +329,7 @@ Public Class Ventas
         ' Setting DataSource before ValueMember raises this event while ValueMember is still
         ' empty. The check skips that pass, when SelectedValue would not be an ID.
         If cboProducto.ValueMember <> "" Then
-            Dim tabla As New DataTable
-            tabla = objProductos.buscarProductosID(cboProducto.SelectedValue)
+            Dim tabla As DataTable = objProductos.buscarProductosID(cboProducto.SelectedValue)
             If tabla.Rows.Count > 0 Then
                 txtEan.Text = tabla.Rows(0).Item("EAN")
                 lblcodigo.Text = tabla.Rows(0).Item("IDProducto")
@@ -370,7 +367,7 @@ Public Class Ventas
         Dim codigoProducto As Integer
         Dim prefijo As String
         Dim peso As Integer
-        Dim tabla As New DataTable
+        Dim tabla As DataTable
         codigoProducto = 0
         codigo = txtEan.Text.Trim
         ' A 13-digit, all-digit code starting with "24" is read as a weighed-item label. Any other

@@ -11,7 +11,6 @@ Public Class frmAtenciones
         ' here before Load sets them to Now, so no query runs while either still holds it.
         If FD = "2014-07-07" Or FH = "2014-07-07" Then Exit Sub
 
-        DT = New DataTable
 
         DT = objPedido.listaAtenciones(txtusuario.Text, FD, FH)
         
@@ -51,7 +50,6 @@ Public Class frmAtenciones
             Dim idpedido As Integer = dgvAtenciones.Item(0, dgvAtenciones.CurrentRow.Index).Value
             Dim DT As DataTable
 
-            DT = New DataTable
             DT = objPedido.listaDetalleAtencion(idpedido)
 
             Me.dgvDetalle.DataSource = DT

@@ -5,8 +5,7 @@ Public Class frmCaja
 
     Private Sub frmCaja_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         objGeneral.insertaLog("Ingresa a formulario caja", 0)
-        Dim dtCompara As New DataTable
-        dtCompara = objGeneral.cajaAbierta()
+        Dim dtCompara As DataTable = objGeneral.cajaAbierta()
 
         ' Zero or several open tills both leave only opening enabled; operations need exactly one.
         If dtCompara.Rows.Count <> 1 Then

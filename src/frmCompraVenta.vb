@@ -59,7 +59,6 @@ Public Class frmCompraVenta
         ' both pickers to Now.
         If f1 = "2014-07-07" Or f2 = "2014-07-07" Then Exit Sub
 
-        dt = New DataTable
         Dim total As Double = 0
         dt = objVentas.listaFiados(txtusuario.Text, f1, f2)
 
@@ -97,7 +96,6 @@ Public Class frmCompraVenta
         If f1 = "2014-07-07" Or f2 = "2014-07-07" Then Exit Sub
         lblTotalCosto.Text = SIMBOLOM & " " & 0
 
-        dt = New DataTable
         dt = objVentas.listaVentas(txtusuario.Text, f1, f2)
         Dim endebito, encredito As Double
 

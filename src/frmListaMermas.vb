@@ -134,7 +134,6 @@ Public Class frmListaMermas
             Exit Sub
         End If
 
-        DtTicket = New DataTable
         DtTicket = objMermas.listarMermas(FechaDesde, FechaHasta)
         dgvTabMermas.DataSource = DtTicket
         dgvTabMermas.Refresh()

@@ -119,8 +119,7 @@ Public Class frmLogin
 
                 ' An empty name means the account or password did not match.
                 If nombreUsuario <> "" Then
-                    Dim dt As New DataTable
-                    dt = objGeneral.datosEmpresa()
+                    Dim dt As DataTable = objGeneral.datosEmpresa()
                     ' Business globals are loaded only when exactly one empresa row exists. With
                     ' zero or several rows they keep their previous values and the login still
                     ' goes ahead.
@@ -285,9 +284,8 @@ Public Class frmLogin
         If Not objGeneral.existeTabla("ventas_tipopago") Then
             objGeneral.ejecutaQuery("CREATE TABLE [ventas_tipopago] ([IDVenta] int  NOT NULL,[IDTipoPago] int  NOT NULL , [Monto] real  NOT NULL,[IDCliente] int  NOT NULL);")
 
-            Dim dt As New DataTable
+            Dim dt As DataTable = objVenta.todasVentas()
 
-            dt = objVenta.todasVentas()
             If dt.Rows.Count > 0 Then
                 For i = 0 To dt.Rows.Count - 1
                     objVenta.insertaVentaTipoPago(dt.Rows(i).Item("IDVenta"), dt.Rows(i).Item("Fiado"), dt.Rows(i).Item("Total"), dt.Rows(i).Item("IDCliente"))

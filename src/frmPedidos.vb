@@ -107,7 +107,7 @@ Public Class frmPedidos
 
     Private Sub btnIngresar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnIngresar.Click
         If txtCantidad.Text <> "" And txtPrecio.Text <> "" And lblcodigo.Text <> "0" Then
-            Dim dtx As New DataTable
+            Dim dtx As DataTable
             Dim bloques As Double
             Dim yaEnGrilla As Boolean
             Dim resto As Double
@@ -298,8 +298,7 @@ Public Class frmPedidos
         ' This guard skips those calls.
         If cboProducto.ValueMember <> "" Then
 
-            Dim dtx As New DataTable
-            dtx = objProductos.buscarProductosID(cboProducto.SelectedValue)
+            Dim dtx As DataTable = objProductos.buscarProductosID(cboProducto.SelectedValue)
             If dtx.Rows.Count > 0 Then
                 txtEan.Text = dtx.Rows(0).Item("EAN")
                 lblcodigo.Text = dtx.Rows(0).Item("IDProducto")
@@ -341,7 +340,7 @@ Public Class frmPedidos
     Public Sub productoxean()
 
         Dim codigo, prefijo As String
-        Dim dtx As New DataTable
+        Dim dtx As DataTable
         Dim codigoProducto, peso As Integer
         codigo = txtEan.Text.Trim
         If codigo.Length = 13 AndAlso codigo.All(AddressOf Char.IsDigit) Then prefijo = Mid(codigo, 1, 2)
@@ -687,7 +686,7 @@ Public Class frmPedidos
 
     Private Sub btnTerminarPedido_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnTerminarPedido.Click
         'BUscar si caja está abierta
-        Dim dtx As New DataTable
+        Dim dtx As DataTable
         Dim objGeneral As New clsGeneral
         dtx = objGeneral.cajaAbierta()
         ' Exactly one open cash box is required, and its code is kept in CODIGOCAJAOPERACION for

@@ -4,8 +4,7 @@ Public Class frmPermisos
         Call lista()
     End Sub
     Sub lista()
-        Dim dtpermiso As New DataTable
-        dtpermiso = objGeneral.permisos()
+        Dim dtpermiso As DataTable = objGeneral.permisos()
         dgvPermisos.Rows.Clear()
         dgvPermisos.Refresh()
         For Each dtr As DataRow In dtpermiso.Rows

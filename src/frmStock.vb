@@ -64,8 +64,7 @@ Public Class frmStock
     Private Sub txtbuscar_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles txtbuscar.KeyPress
         ' Only the Enter key runs the EAN search. The box holds at most 13 characters.
         If e.KeyChar = ChrW(Keys.Enter) Then
-            Dim dt As New DataTable
-            dt = objStock.listarProductosStockEan(txtbuscar.Text)
+            Dim dt As DataTable = objStock.listarProductosStockEan(txtbuscar.Text)
             dgvProductos.DataSource = dt
             If dt.Rows.Count > 0 Then
                 dgvProductos.Columns(0).Width = 50
@@ -121,8 +120,7 @@ Public Class frmStock
         ' so those early events are ignored here.
         If cboProducto.ValueMember <> "" Then
 
-            Dim dt As New DataTable
-            dt = objStock.listarProductosStockID(CStr(cboProducto.SelectedValue))
+            Dim dt As DataTable = objStock.listarProductosStockID(CStr(cboProducto.SelectedValue))
             dgvProductos.DataSource = dt
             If dt.Rows.Count > 0 Then
                 dgvProductos.Columns(0).Width = 50

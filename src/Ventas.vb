@@ -26,7 +26,7 @@ Public Class Ventas
             e.Handled = True
         End If
     End Sub
-    Private Sub Compras_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub Ventas_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim tb As DataTable
         Dim objgeneral As New clsGeneral
         objgeneral.insertaLog("Ingresa a formulario ventas ", OPERACION.ROL_VENDEDOR)
@@ -383,7 +383,7 @@ Public Class Ventas
 
 
         End If
-        tabla = objProductos.buscarProductosxEan2(codigo)
+        tabla = objProductos.buscarProductosxEan(codigo)
         If tabla.Rows.Count > 0 Then
             cboProducto.Text = tabla.Rows(0).Item("Descripcion")
             lblcodigo.Text = tabla.Rows(0).Item("IDProducto")

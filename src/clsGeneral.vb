@@ -94,7 +94,7 @@ Public Class clsGeneral
         Return dt
     End Function
 
-    Public Function listarTiendas2() As DataTable
+    Public Function listarTiendas() As DataTable
         Dim dt As New DataTable
         _query = " select 0 as IDTienda,'Todos' as NombreTienda union all select IDTienda,NombreTienda from tiendas"
         Dim da As New SqlCeDataAdapter(_query, oBcn._cnn())

@@ -87,7 +87,7 @@ Public Class clsPedidos
     ''' Returns the ID of the first open order on the table, or 0 if there is none. Table status is
     ''' not checked here.
     ''' </summary>
-    Function buscaAtencionActiva2(ByVal idmesa As Integer) As Integer
+    Function idAtencionActiva(ByVal idmesa As Integer) As Integer
         Dim dt As New DataTable
         _query = "SELECT pe.IDAtencion FROM atenciones pe " & _
                  " where pe.FechaFin is null " & _

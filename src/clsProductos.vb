@@ -47,7 +47,7 @@ Public Class clsProductos
         Return dt
     End Function
 
-    Public Function buscarProductosxEan2(ByVal ean As String) As DataTable
+    Public Function buscarProductosxEan(ByVal ean As String) As DataTable
         Dim dt As New DataTable
         _query = "select  IDProducto,EAN,P.Descripcion,C.Descripcion AS [Categoria],PVenta AS [P. Venta],IVA,PCompraCIVA as [P. Neto],PorcentajeGanancia AS [Ganancia(%)] ,Unidad,P.IDCategoria,StockMinimo,case VentaSinStock when 1 then 'SI' ELSE 'NO' END AS [V. S/Stock],CantidadStock,case Insumo when 1 then 'SI' ELSE 'NO' END AS [Insumo],case Compuesto when 1 then 'SI' ELSE 'NO' END AS [Compuesto] FROM productos  as P inner join categoria_producto as C on(P.IDCategoria=C.IDCategoria) WHERE P.EAN=@ean"
         Dim da As New SqlCeDataAdapter(_query, oBcn._cnn)

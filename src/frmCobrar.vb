@@ -111,8 +111,8 @@ Public Class frmCobrar
         If Ventas.cboCliente.SelectedValue > 1 Then
 
 
-            Dim validadia As MsgBoxResult = MessageBox.Show("Está seguro que desea fiar venta de $ " + lblSubTotalPagar.Text + " a " + Ventas.cboCliente.GetItemText(Ventas.cboCliente.SelectedItem) + " ?", "Sistema", MessageBoxButtons.OKCancel, MessageBoxIcon.Information)
-            If validadia = vbOK Then
+            Dim confirmaFiado As MsgBoxResult = MessageBox.Show("Está seguro que desea fiar venta de $ " + lblSubTotalPagar.Text + " a " + Ventas.cboCliente.GetItemText(Ventas.cboCliente.SelectedItem) + " ?", "Sistema", MessageBoxButtons.OKCancel, MessageBoxIcon.Information)
+            If confirmaFiado = vbOK Then
 
                 If lblTotalgral.Text = "" Then
                     lblTotalgral.Text = 0

@@ -125,7 +125,7 @@ Public Class frmListaMermas
     End Sub
 
     Sub grilla()
-        Dim DtTicket As DataTable
+        Dim dtMermas As DataTable
         Dim FechaDesde As String = dteFechaDesde.Value.ToString("yyyy-MM-dd")
         Dim FechaHasta As String = dteFechaHasta.Value.ToString("yyyy-MM-dd")
         ' 2014-07-07 is the designer's initial date, and assigning it raises ValueChanged before
@@ -134,8 +134,8 @@ Public Class frmListaMermas
             Exit Sub
         End If
 
-        DtTicket = objMermas.listarMermas(FechaDesde, FechaHasta)
-        dgvTabMermas.DataSource = DtTicket
+        dtMermas = objMermas.listarMermas(FechaDesde, FechaHasta)
+        dgvTabMermas.DataSource = dtMermas
         dgvTabMermas.Refresh()
     End Sub
     Private Sub dteFechaDesde_ValueChanged(sender As System.Object, e As System.EventArgs) _

@@ -349,7 +349,7 @@ Public Class frmPedidos
             peso = Integer.Parse(Mid(codigo, 8, 5))
             codigo = codigoProducto
         End If
-        dtx = objProductos.buscarProductosxEan2(codigo)
+        dtx = objProductos.buscarProductosxEan(codigo)
         If dtx.Rows.Count > 0 Then
             cboProducto.Text = dtx.Rows(0).Item("Descripcion")
             lblcodigo.Text = dtx.Rows(0).Item("IDProducto")

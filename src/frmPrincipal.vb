@@ -95,7 +95,7 @@ Public Class frmPrincipal
         frmPedidos.Show()
         frmPedidos.lblidmesa.Text = boton.Tag
         frmPedidos.lblmesa.Text = boton.Text.Split(vbCrLf.ToCharArray())(0)
-        frmPedidos.lblidatencion.Text = objPedidos.buscaAtencionActiva2(boton.Tag)
+        frmPedidos.lblidatencion.Text = objPedidos.idAtencionActiva(boton.Tag)
         frmPedidos.cboCliente.SelectedValue = 1
         frmPedidos.dgvProductos.Rows.Clear()
         Dim total As Double = 0

@@ -343,9 +343,9 @@ Public Class frmStock
         End If
     End Sub
     Sub perfilqueIngresa()
-        Dim objclases As New clsGeneral
+        Dim objGeneral As New clsGeneral
         Dim pPermisos() As Integer
-        pPermisos = objclases.permisomodulo(IDPERFIL, 15)
+        pPermisos = objGeneral.permisomodulo(IDPERFIL, 15)
         ' A zero in slot 0 denies access to the form; a zero in slot 1 hides stock editing.
         If pPermisos(0) = 0 Then
             Me.Close()

@@ -96,7 +96,7 @@ Public Class PedidosTests
                    Assert.Equal(id, ped.lblidatencion.Text)
                    ped.btnCancelarPedido.PerformClick()
                    Assert.Contains("Libre", principal.flpMesas.Controls("mesa3").Text)
-                   Assert.Equal(0, New clsPedidos().buscaAtencionActiva2(3))
+                   Assert.Equal(0, New clsPedidos().idAtencionActiva(3))
                    DirectCast(principal.flpMesas.Controls("mesa1"), Button).PerformClick()
                    JalviNex.My.MyProject.Forms.frmPedidos.btnCancelarPedido.PerformClick()
                    principal.Hide()

@@ -226,9 +226,9 @@ Public Class Ventas
                 ' IVA is taken as a percentage of the total and the subtotal is what remains.
                 ' Example: IMPUESTO 19 and a total of 1000 give IVA 190 and subtotal 810. This
                 ' path keeps IVA unrounded, while the new-row path rounds it with CLng.
-                txtIva.Text = Double.Parse(Double.Parse(txtTotal.Text) * IMPUESTO / 100)
+                txtIva.Text = Double.Parse(txtTotal.Text) * IMPUESTO / 100
 
-                txtSubtotal.Text = Double.Parse(Double.Parse(txtTotal.Text) - Double.Parse(txtIva.Text))
+                txtSubtotal.Text = Double.Parse(txtTotal.Text) - Double.Parse(txtIva.Text)
                 If MONEDA = 14 Then letrasPrecio()
             End If
 
@@ -503,8 +503,8 @@ Public Class Ventas
             ' totals and the grid untouched through the empty catch.
             Dim importe As Double = Double.Parse(dgvProductos.Item(8, dgvProductos.CurrentRow.Index).Value)
             txtTotal.Text = Double.Parse(txtTotal.Text) - importe
-            txtIva.Text = Double.Parse(Double.Parse(txtTotal.Text) * IMPUESTO / 100)
-            txtSubtotal.Text = Double.Parse(Double.Parse(txtTotal.Text) - Double.Parse(txtIva.Text))
+            txtIva.Text = Double.Parse(txtTotal.Text) * IMPUESTO / 100
+            txtSubtotal.Text = Double.Parse(txtTotal.Text) - Double.Parse(txtIva.Text)
             dgvProductos.Rows.RemoveAt(dgvProductos.CurrentRow.Index)
             If MONEDA = 14 Then letrasPrecio()
         Catch ex As Exception

@@ -207,8 +207,8 @@ Public Class frmPedidos
                 ' Tax is treated as included in the total. For example, total 11900 with IMPUESTO
                 ' 19 gives IVA 2261 and subtotal 9639.
                 txtTotal.Text = CLng(total)
-                txtIva.Text = Double.Parse(Double.Parse(txtTotal.Text) * IMPUESTO / 100)
-                txtSubtotal.Text = Double.Parse(Double.Parse(txtTotal.Text) - Double.Parse(txtIva.Text))
+                txtIva.Text = Double.Parse(txtTotal.Text) * IMPUESTO / 100
+                txtSubtotal.Text = Double.Parse(txtTotal.Text) - Double.Parse(txtIva.Text)
 
             End If
             If yaEnGrilla = False Then
@@ -453,8 +453,8 @@ Public Class frmPedidos
                 ' Removing a row subtracts its Importe from the total before the row goes.
                 Dim importe As Double = Double.Parse(dgvProductos.Item(8, dgvProductos.CurrentRow.Index).Value)
                 txtTotal.Text = Double.Parse(txtTotal.Text) - importe
-                txtIva.Text = Double.Parse(Double.Parse(txtTotal.Text) * IMPUESTO / 100)
-                txtSubtotal.Text = Double.Parse(Double.Parse(txtTotal.Text) - Double.Parse(txtIva.Text))
+                txtIva.Text = Double.Parse(txtTotal.Text) * IMPUESTO / 100
+                txtSubtotal.Text = Double.Parse(txtTotal.Text) - Double.Parse(txtIva.Text)
                 dgvProductos.Rows.RemoveAt(dgvProductos.CurrentRow.Index)
             Catch ex As Exception
 
@@ -647,8 +647,8 @@ Public Class frmPedidos
                     txtTotal.Text = Double.Parse(txtTotal.Text) - cambio
                 End If
 
-                txtIva.Text = Double.Parse(Double.Parse(txtTotal.Text) * IMPUESTO / 100)
-                txtSubtotal.Text = Double.Parse(Double.Parse(txtTotal.Text) - Double.Parse(txtIva.Text))
+                txtIva.Text = Double.Parse(txtTotal.Text) * IMPUESTO / 100
+                txtSubtotal.Text = Double.Parse(txtTotal.Text) - Double.Parse(txtIva.Text)
                 dgvProductos.Item(4, idfila).Value = cantidad
                 dgvProductos.Item(6, idfila).Value = CLng(subtotal)
                 dgvProductos.Item(7, idfila).Value = CLng(descuento)

@@ -588,7 +588,6 @@ Public Class Ventas
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Dim Queue As New DataSet
 
     End Sub
 

@@ -259,7 +259,6 @@ Public Class clsGeneral
 
     Public Function cierraCaja(ByVal total As Int32, ByVal ventas As Integer, ByVal anotacion As String) As Boolean
         Dim resultado As Boolean
-        Dim actualizado As Boolean
         ' VENTAS and CERRAR rows are written already closed (Abierto=0).
         _query = "insert into cajaoperacion(IDCaja,Operacion,Descripcion,Total,IDUsuario,Codigo,Abierto) values('" & NROCAJA & "','VENTAS','Total vendido','" & ventas & "'," & IDUSUARIO & "," & CODIGOCAJAOPERACION & ",0)"
         Dim cmd As New SqlCeCommand(_query, oBcn._cnn())
@@ -297,9 +296,7 @@ Public Class clsGeneral
                     oBcn._cnn.Open()
                 End If
                 cmd.ExecuteNonQuery()
-                actualizado = True
             Catch ex As Exception
-                actualizado = False
             End Try
         End If
         Return resultado
@@ -536,7 +533,6 @@ Public Class clsGeneral
     ''' Returns True even if some statements failed, since ejecutaQuery never throws.
     ''' </summary>
     Public Function limpiaOperaciones() As Boolean
-        Dim cmd As New SqlCeCommand(_query, oBcn._cnn())
         Try
             ejecutaQuery("delete from   ventas_tipopago")
             ejecutaQuery("delete from ingreso_salida_rapida")

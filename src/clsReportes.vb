@@ -120,10 +120,9 @@ Public Class clsReportes
     Public Function graficoVentasMes() As DataTable
         Dim dat As New DataTable
         Dim datTemp As New DataTable
-        Dim Mes, año, strmes As String
+        Dim año, strmes As String
         Dim mesEntero As Integer
 
-        Mes = Now.Month
         año = Now.Year
 
         _query = "select datepart(month,Fecha)  AS Mes,SUM(Total)as Total  from ventas WHERE Estado=1  and datepart(year,Fecha)=" & año & " group by  datepart(year,Fecha), datepart(month,Fecha) "
@@ -152,11 +151,10 @@ Public Class clsReportes
     ''' </summary>
     Public Function graficoVentasDiaMes() As DataTable
         Dim dat As New DataTable
-        Dim anno, mesActual, dia As String
+        Dim anno, mesActual As String
 
         mesActual = Now.Month
         anno = Now.Year
-        dia = Now.Day
 
         _query = "select datepart(day,Fecha)  AS Dia,SUM(Total)as Total from ventas  WHERE Estado=1  and datepart(year,Fecha)=" & anno & " and datepart(month,Fecha)=" & mesActual & "  group by  datepart(year,Fecha), datepart(month,Fecha),datepart(day,Fecha) "
 

@@ -40,8 +40,7 @@ Public Class frmCategoriaProductos
         objdatat = objProductos.listarCategorias()
         If objdatat.Rows.Count > 0 Then
             For X As Integer = 0 To objdatat.Rows.Count - 1
-                Dim newnode As New TreeNode
-                newnode = TreeView1.Nodes.Add(objdatat.Rows(X).Item("Descripcion"))
+                TreeView1.Nodes.Add(objdatat.Rows(X).Item("Descripcion"))
                 TreeView1.Nodes(X).Name = objdatat.Rows(X).Item("IDCategoria")
 
             Next

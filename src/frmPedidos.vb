@@ -538,7 +538,6 @@ Public Class frmPedidos
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
 
-        Dim ds As New DataSet
 
     End Sub
 

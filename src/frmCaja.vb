@@ -1,5 +1,3 @@
-Imports System.Windows.Forms
-
 Public Class frmCaja
     Dim objGeneral As New clsGeneral
 

@@ -1,6 +1,4 @@
-Imports JalviNex.clsGeneral
 Imports System.Data.SqlServerCe
-Imports Microsoft.Office.Interop
 Imports Microsoft.Office.Interop.Excel
 
 Public Class frmCompraVenta

@@ -1,5 +1,3 @@
-Imports System.Windows.Forms.VisualStyles.VisualStyleElement
-
 Public Class frmStock
     Private objStock As New clsReportes
     Private objProductos As New clsProductos

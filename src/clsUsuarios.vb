@@ -76,12 +76,12 @@ Public Class clsUsuarios
         _oDaT.SelectCommand.Parameters.AddWithValue("@idmaquina", If(idmaquina, ""))
 
         _oDaT.Fill(_oDT)
-        Dim _nombre As String = ""
+        Dim nroCaja As String = ""
         If _oDT.Rows.Count > 0 Then
             _idcaja = _oDT.Rows(0)("IDCaja")
-            _nombre = _idcaja
+            nroCaja = _idcaja
         End If
-        Return _nombre
+        Return nroCaja
     End Function
     Public Function listarPerfiles() As DataTable
         Dim _oDaT As SqlCeDataAdapter
@@ -104,12 +104,12 @@ Public Class clsUsuarios
         Return _total
     End Function
     Public Function insertaNroCaja(ByVal idMachine As String) As Boolean
-        Dim _cantidad As Integer = getCantidadMaquinas() + 1
+        Dim nroCaja As Integer = getCantidadMaquinas() + 1
         _query = "insert into empresa_maquinas (IDEmpresa,IDMaquina,IDCaja)" & _
                                                   "values(1,@idmaquina, @idcaja);"
         Dim _cmd As New SqlCeCommand(_query, oBcn._cnn)
         _cmd.Parameters.AddWithValue("@idmaquina", If(idMachine, ""))
-        _cmd.Parameters.AddWithValue("@idcaja", _cantidad)
+        _cmd.Parameters.AddWithValue("@idcaja", nroCaja)
         Try
             If (oBcn._cnn.State = ConnectionState.Closed) Then
                 oBcn._cnn.Open()

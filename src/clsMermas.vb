@@ -44,7 +44,6 @@ Public Class clsMermas
                 _query = "select pc.IDProducto,pc.Cantidad,pc.Unidad FROM productos_compuestos pc where pc.IDProductoCompuesto=" & idProd
                 Dim _daP As New SqlCeDataAdapter(_query, oBcn._cnn)
                 Dim dtProductos As New DataTable
-                dtProductos.Clear()
                 _daP.Fill(dtProductos)
 
                 For i = 0 To dtProductos.Rows.Count - 1

@@ -236,7 +236,7 @@ Public Class clsPedidos
             End If
 
             ' The last grid row is never stored.
-            For i = 0 To CInt(frmPedidos.dgvProductos.Rows.Count) - 2
+            For i = 0 To frmPedidos.dgvProductos.Rows.Count - 2
                 resultado = True
                 _query = "insert into detalle_atencion(IDAtencion,IDProducto,Cantidad,Precio,Subtotal,Descuento,Total) " & _
                         "values(" & IDAtencion & ",@idProducto,@cantidad,'" & dosDecimales(frmPedidos.dgvProductos.Item(3, i).Value) & "','" & dosDecimales(frmPedidos.dgvProductos.Item(6, i).Value) & "','" & dosDecimales(frmPedidos.dgvProductos.Item(7, i).Value) & "','" & dosDecimales(frmPedidos.dgvProductos.Item(8, i).Value) & "')"

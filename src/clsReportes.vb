@@ -335,10 +335,8 @@ Public Class clsReportes
     ''' </summary>
     Public Function nombreMes(mes As Integer) As String
         Dim strMes As String
-        Dim mesEntero As Integer
 
-        mesEntero = mes
-        Select Case mesEntero
+        Select Case mes
             Case 1
                 strMes = "Enero"
             Case 2

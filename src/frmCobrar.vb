@@ -84,7 +84,7 @@ Public Class frmCobrar
             ' Change is the amount paid minus (subtotal + surcharge). For example, paying 20000 on
             ' a 15000 subtotal with a 2000 surcharge gives 3000. If the paid text cannot be
             ' parsed, for instance when it is empty, the change falls back to 0.
-            lblVuelto.Text = Double.Parse(txtPagaCon.Text) - (Double.Parse(Val(lblSubTotalPagar.Text)) + recargo)
+            lblVuelto.Text = Double.Parse(txtPagaCon.Text) - (Val(lblSubTotalPagar.Text) + recargo)
 
 
         Catch ex As Exception
@@ -313,10 +313,10 @@ Public Class frmCobrar
         Try
 
 
-            lblVuelto.Text = Double.Parse(txtPagaCon.Text) - (Double.Parse(Val(lblSubTotalPagar.Text)) + recargo)
+            lblVuelto.Text = Double.Parse(txtPagaCon.Text) - (Val(lblSubTotalPagar.Text) + recargo)
             ' The total is only recomputed when the surcharge changes, not when the paid amount
             ' changes.
-            lblTotalgral.Text = Double.Parse(Val(lblSubTotalPagar.Text)) + recargo
+            lblTotalgral.Text = Val(lblSubTotalPagar.Text) + recargo
 
         Catch ex As Exception
             lblVuelto.Text = 0
@@ -361,7 +361,6 @@ Public Class frmCobrar
         lblTotalgral.Visible = valor
         lbltotgral.Visible = valor
 
-        lblRecargo.Visible = valor
         lblRecargo.Visible = valor
         lblpesototal.Visible = valor
         txtRecargo.Visible = valor

@@ -48,17 +48,17 @@ Public Class frmCompraVenta
     End Sub
     Public Sub fiados()
         Dim dt As DataTable
-        Dim f1 As String
-        Dim f2 As String
+        Dim fechaDesde As String
+        Dim fechaHasta As String
 
-        f1 = dteFechaDesde.Value.ToString("yyyy-MM-dd")
-        f2 = dteFechaHasta.Value.ToString("yyyy-MM-dd")
+        fechaDesde = dteFechaDesde.Value.ToString("yyyy-MM-dd")
+        fechaHasta = dteFechaHasta.Value.ToString("yyyy-MM-dd")
         ' The designer starts both pickers on this date, so loads are skipped until Load has set
         ' both pickers to Now.
-        If f1 = "2014-07-07" Or f2 = "2014-07-07" Then Exit Sub
+        If fechaDesde = "2014-07-07" Or fechaHasta = "2014-07-07" Then Exit Sub
 
         Dim total As Double = 0
-        dt = objVentas.listaFiados(txtusuario.Text, f1, f2)
+        dt = objVentas.listaFiados(txtusuario.Text, fechaDesde, fechaHasta)
 
         If dt.Rows.Count > 0 Then
             ' Compute returns Object and is only called when rows exist; an empty table leaves the
@@ -86,15 +86,15 @@ Public Class frmCompraVenta
         Dim totalefectivo As Object
         Dim totalefectivoval As Double = 0
         Dim dt As DataTable
-        Dim f1 As String
-        Dim f2 As String
+        Dim fechaDesde As String
+        Dim fechaHasta As String
 
-        f1 = dteFechaDesde.Value.ToString("yyyy-MM-dd")
-        f2 = dteFechaHasta.Value.ToString("yyyy-MM-dd")
-        If f1 = "2014-07-07" Or f2 = "2014-07-07" Then Exit Sub
+        fechaDesde = dteFechaDesde.Value.ToString("yyyy-MM-dd")
+        fechaHasta = dteFechaHasta.Value.ToString("yyyy-MM-dd")
+        If fechaDesde = "2014-07-07" Or fechaHasta = "2014-07-07" Then Exit Sub
         lblTotalCosto.Text = SIMBOLOM & " " & 0
 
-        dt = objVentas.listaVentas(txtusuario.Text, f1, f2)
+        dt = objVentas.listaVentas(txtusuario.Text, fechaDesde, fechaHasta)
         Dim endebito, encredito As Double
 
         Dim valor As Double = 0
@@ -109,7 +109,7 @@ Public Class frmCompraVenta
             valor = dt.Compute("SUM(Total)", "")
             ' Cost comes from a separate query over the same user and dates, and stays 0 when
             ' there are no sales.
-            valorcosto = objVentas.costoVenta(txtusuario.Text, f1, f2)
+            valorcosto = objVentas.costoVenta(txtusuario.Text, fechaDesde, fechaHasta)
 
             ' A payment type with no matching rows gives DBNull, so each sum is checked before
             ' use. The filter text must match the stored value exactly, accents included. The
@@ -173,9 +173,8 @@ Public Class frmCompraVenta
             _fechaventa = dgvVentas.Item(4, dgvVentas.CurrentRow.Index).Value
             _cliente = dgvVentas.Item(1, dgvVentas.CurrentRow.Index).Value
 
-            dt = New DataTable
             ' Loads the lines of the selected sale into the detail grid. Column 8 is cost, and
-            ' column 9 holds the line id used when deleting a line.
+            ' column 9 holds the product id used when deleting a line.
             dt = objVentas.detalleVenta(id)
             dgvDetalleVentas.DataSource = dt
             dgvDetalleVentas.AutoResizeColumns(DataGridViewAutoSizeColumnsMode.DisplayedCells)
@@ -207,10 +206,10 @@ Public Class frmCompraVenta
     End Sub
 
     Private Sub btnEliminarVenta_Click(sender As Object, e As EventArgs) Handles btnEliminarVenta.Click
-        Dim er As Boolean
+        Dim eliminado As Boolean
         Dim id As Integer
         Dim respuesta As MsgBoxResult
-        Dim costo As String
+        Dim total As String
 
         If dgvVentas.CurrentRow Is Nothing Then
             MessageBox.Show("Seleccione registro de venta que desea Eliminar", "Sistema", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -219,13 +218,13 @@ Public Class frmCompraVenta
         ' Column 3 holds the total, and it is shown only in the confirmation text.
         id = CInt(dgvVentas.Item(0, dgvVentas.CurrentRow.Index).Value)
 
-        costo = dgvVentas.Item(3, dgvVentas.CurrentRow.Index).Value
+        total = dgvVentas.Item(3, dgvVentas.CurrentRow.Index).Value
 
 
-        respuesta = MessageBox.Show("Está seguro que desea eliminar venta con ID " & id & " equivalente a un total de " & costo & " ?.Esta operación eliminará venta con su detalle y no tiene opción de volver atrás", "Sistema", MessageBoxButtons.OKCancel, MessageBoxIcon.Error)
+        respuesta = MessageBox.Show("Está seguro que desea eliminar venta con ID " & id & " equivalente a un total de " & total & " ?.Esta operación eliminará venta con su detalle y no tiene opción de volver atrás", "Sistema", MessageBoxButtons.OKCancel, MessageBoxIcon.Error)
         If respuesta = MsgBoxResult.Ok Then
-            er = objVentas.eliminaVenta(id)
-            If er = True Then
+            eliminado = objVentas.eliminaVenta(id)
+            If eliminado = True Then
                 iniciaGrids(False, True, False)
             Else
                 MessageBox.Show("Hubo un problema en eliminar, inténtelo mas tarde", "Sistema", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -254,25 +253,25 @@ Public Class frmCompraVenta
     End Sub
 
     Private Sub btnEliminarFiado_Click(sender As Object, e As EventArgs) Handles btnEliminarFiado.Click
-        Dim er As Boolean
+        Dim eliminado As Boolean
         Dim id As Integer
         Dim respuesta As MsgBoxResult
-        Dim costo As String
+        Dim total As String
 
         If dgvFiados.CurrentRow Is Nothing Then
             MessageBox.Show("Seleccione registro de venta que desea Eliminar", "Sistema", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Exit Sub
         End If
         id = CInt(dgvFiados.Item(0, dgvFiados.CurrentRow.Index).Value)
-        costo = dgvFiados.Item(3, dgvFiados.CurrentRow.Index).Value
+        total = dgvFiados.Item(3, dgvFiados.CurrentRow.Index).Value
 
 
-        respuesta = MessageBox.Show("Está seguro que desea eliminar fiado con ID " & id & " equivalente a un total de " & costo & " ?.Esta operación eliminará fiado con su detalle y no tiene opción de volver atrás", "Sistema", MessageBoxButtons.OKCancel, MessageBoxIcon.Error)
+        respuesta = MessageBox.Show("Está seguro que desea eliminar fiado con ID " & id & " equivalente a un total de " & total & " ?.Esta operación eliminará fiado con su detalle y no tiene opción de volver atrás", "Sistema", MessageBoxButtons.OKCancel, MessageBoxIcon.Error)
         If respuesta = MsgBoxResult.Ok Then
             ' Credit sales are removed with the same delete call as sales, using the id in column
             ' 0.
-            er = objVentas.eliminaVenta(id)
-            If er = True Then
+            eliminado = objVentas.eliminaVenta(id)
+            If eliminado = True Then
                 iniciaGrids(False, True, True)
             Else
                 MessageBox.Show("Hubo un problema en eliminar, inténtelo mas tarde", "Sistema", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -324,15 +323,15 @@ Public Class frmCompraVenta
 
     End Sub
     Sub exportar_excel_ventas()
-        Dim f1, f2, ruta As String
+        Dim fechaDesde, fechaHasta, ruta As String
         Dim ruta_principal As String
         Dim FolderBD As New FolderBrowserDialog
 
         If FolderBD.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
             ruta_principal = FolderBD.SelectedPath
-            Dim dtCliente As New DataTable
-            f1 = dteFechaDesde.Value.ToString("yyyy-MM-dd")
-            f2 = dteFechaHasta.Value.ToString("yyyy-MM-dd")
+            Dim dtCliente As DataTable
+            fechaDesde = dteFechaDesde.Value.ToString("yyyy-MM-dd")
+            fechaHasta = dteFechaHasta.Value.ToString("yyyy-MM-dd")
 
             ' The name is used as typed, with .xlsx added to match the save format below.
             ruta = ruta_principal & "\" & archivoguardar & ".xlsx"
@@ -345,7 +344,7 @@ Public Class frmCompraVenta
                 Dim wb As Workbook
                 Dim ws As Worksheet
                 'Registro ventas clientes
-                dtCliente = objVentas.listaVentasExportar(txtusuario.Text, f1, f2)
+                dtCliente = objVentas.listaVentasExportar(txtusuario.Text, fechaDesde, fechaHasta)
 
                 'hoja excel
                 app.SheetsInNewWorkbook = 1
@@ -452,29 +451,29 @@ Public Class frmCompraVenta
 
     Private Sub btnEliminadetallevta_Click(sender As Object, e As EventArgs) Handles btnEliminadetallevta.Click
 
-        Dim er As Boolean
+        Dim eliminado As Boolean
         Dim id As Integer
-        Dim iddetalle As Integer
+        Dim idproducto As Integer
         Dim producto As String
         Dim respuesta As MsgBoxResult
-        Dim costo As String
+        Dim total As String
 
         If dgvDetalleVentas.CurrentRow Is Nothing Then
             MessageBox.Show("Seleccione registro del detalle que desea Eliminar", "Sistema", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Exit Sub
         End If
-        ' Column 0 is the sale id, and column 9 is the id of the line inside that sale.
+        ' Column 0 is the sale id, and column 9 is the product of the line inside that sale.
         id = CInt(dgvDetalleVentas.Item(0, dgvDetalleVentas.CurrentRow.Index).Value)
         producto = dgvDetalleVentas.Item(1, dgvDetalleVentas.CurrentRow.Index).Value
 
-        costo = dgvDetalleVentas.Item(7, dgvDetalleVentas.CurrentRow.Index).Value
-        iddetalle = dgvDetalleVentas.Item(9, dgvDetalleVentas.CurrentRow.Index).Value
+        total = dgvDetalleVentas.Item(7, dgvDetalleVentas.CurrentRow.Index).Value
+        idproducto = dgvDetalleVentas.Item(9, dgvDetalleVentas.CurrentRow.Index).Value
 
-        respuesta = MessageBox.Show("Está seguro que desea eliminar detalle para producto " & producto & " equivalente a un total de " & costo & " ?.Esta operación no tiene opción de volver atrás", "Sistema", MessageBoxButtons.OKCancel, MessageBoxIcon.Error)
+        respuesta = MessageBox.Show("Está seguro que desea eliminar detalle para producto " & producto & " equivalente a un total de " & total & " ?.Esta operación no tiene opción de volver atrás", "Sistema", MessageBoxButtons.OKCancel, MessageBoxIcon.Error)
         If respuesta = MsgBoxResult.Ok Then
             ' The line total from column 7 is passed as text along with both ids.
-            er = objVentas.eliminaDetalleVenta(id, iddetalle, costo)
-            If er = True Then
+            eliminado = objVentas.eliminaDetalleVenta(id, idproducto, total)
+            If eliminado = True Then
                 iniciaGrids(False, True, False)
             Else
                 MessageBox.Show("Hubo un problema en eliminar, inténtelo mas tarde", "Sistema", MessageBoxButtons.OK, MessageBoxIcon.Error)

@@ -33,7 +33,7 @@ Public Class frmCategoriaProductos
 
     End Sub
     Public Sub llenaTreeview()
-        Dim objdatat As New DataTable
+        Dim objdatat As DataTable
         ' Clearing first makes Nodes(X) the node just added for row X, so each ID lands on its own
         ' description.
         TreeView1.Nodes.Clear()

@@ -20,7 +20,7 @@ Public Class frmMovimientoStock
         If (fechaDesde = "2014-07-07" Or fechaHasta = "2014-07-07") Then
             Return
         End If
-        Dim dtb As New DataTable
+        Dim dtb As DataTable
         Dim idProducto As Integer
         Try
             ' If SelectedValue is empty or not numeric, idProducto stays 0.
@@ -37,19 +37,19 @@ Public Class frmMovimientoStock
         End Try
 
         dtb = objStock.listaMovimientoStock(fechaDesde, fechaHasta, idCateg, idProducto)
-        Dim kilo As Double
-        Dim litro As Double
+        Dim gramos As Double
+        Dim mililitros As Double
         Dim unidad As Double
         If (dtb.Rows.Count > 0) Then
             Try
                 ' Compute returns DBNull when no row has this unit, so the conversion throws and
                 ' the total stays 0.
-                kilo = dtb.Compute("SUM(Cantidad)", "Unidad='GRAMOS'")
+                gramos = dtb.Compute("SUM(Cantidad)", "Unidad='GRAMOS'")
             Catch ex As Exception
 
             End Try
             Try
-                litro = dtb.Compute("SUM(Cantidad)", "Unidad='MILILITROS'")
+                mililitros = dtb.Compute("SUM(Cantidad)", "Unidad='MILILITROS'")
             Catch ex As Exception
 
             End Try
@@ -60,16 +60,16 @@ Public Class frmMovimientoStock
             End Try
         End If
 
-        lblkilo.Text = kilo & " g."
+        lblkilo.Text = gramos & " g."
         ' Kilograms are added only from 1000 in either sign, e.g. 2500 → "2500 g.(2.5 kg.)", with
         ' the culture's decimal separator.
-        If (kilo >= 1000 Or kilo <= -1000) Then
-            lblkilo.Text &= "(" & kilo / 1000 & " kg.)"
+        If (gramos >= 1000 Or gramos <= -1000) Then
+            lblkilo.Text &= "(" & gramos / 1000 & " kg.)"
         End If
 
-        lbllitro.Text = litro & " ml."
-        If (litro >= 1000 Or litro <= -1000) Then
-            lbllitro.Text &= "(" & litro / 1000 & " l.)"
+        lbllitro.Text = mililitros & " ml."
+        If (mililitros >= 1000 Or mililitros <= -1000) Then
+            lbllitro.Text &= "(" & mililitros / 1000 & " l.)"
         End If
 
         lblunidad.Text = unidad & " u."

@@ -7,7 +7,7 @@ Public Class frmStock
     Private idpro As Integer
     Private archivoguardar As String
     Private Sub frmStock_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
-        Dim dt As New DataTable
+        Dim dt As DataTable
         Try
             objGenericos.insertaLog("Ingresa a formulario stock ", 0)
             dt = objProductos.listarCategorias
@@ -34,7 +34,7 @@ Public Class frmStock
         perfilqueIngresa()
     End Sub
     Sub listarProductos()
-        Dim dt As New DataTable
+        Dim dt As DataTable
         Try
             ' The category ID is read from SelectedValue. While the combo is still being bound,
             ' this conversion can fail, and the Try absorbs it.
@@ -145,7 +145,7 @@ Public Class frmStock
     End Sub
 
     Private Sub btnExpTodos_Click(sender As System.Object, e As System.EventArgs) Handles btnExpTodos.Click
-        Dim dt As New DataTable
+        Dim dt As DataTable
         Try
             dt = objStock.listarProductosStockTodos()
             dgvProductos.DataSource = dt
@@ -162,7 +162,7 @@ Public Class frmStock
     End Sub
 
     Private Sub btnSinStock_Click(sender As System.Object, e As System.EventArgs) Handles btnSinStock.Click
-        Dim dt As New DataTable
+        Dim dt As DataTable
         Try
             ' Out of stock uses the same query as Menos de, with a threshold of 1.
             dt = objStock.listarProductosStockCantidadMenor(1)
@@ -180,7 +180,7 @@ Public Class frmStock
     End Sub
 
     Private Sub btnMenosde_Click(sender As System.Object, e As System.EventArgs) Handles btnMenosde.Click
-        Dim dt As New DataTable
+        Dim dt As DataTable
         Try
             ' nuCantidad keeps the default NumericUpDown range, so the threshold is 0 to 100.
             dt = objStock.listarProductosStockCantidadMenor(CInt(nuCantidad.Value))
@@ -215,8 +215,8 @@ Public Class frmStock
     Sub exportar_excel_stock()
         Dim fldr As New FolderBrowserDialog
         If fldr.ShowDialog() = Windows.Forms.DialogResult.OK Then
-            Dim valor As String = fldr.SelectedPath
-            Dim sNombrearchivo As String = valor + "\" + archivoguardar + ".xlsx"
+            Dim carpeta As String = fldr.SelectedPath
+            Dim sNombrearchivo As String = carpeta + "\" + archivoguardar + ".xlsx"
             frmProgress.Show()
             Try
                 Dim excel As New Microsoft.Office.Interop.Excel.Application

@@ -559,7 +559,7 @@ Public Class clsVentas
 
     Function getTotalAbono(ByVal _idcliente As Integer) As Double
         Dim dt = New DataTable
-        Dim deuda As Double = 0
+        Dim totalAbono As Double = 0
 
         _query = "select Sum(Abono) as Total from abonos  " & _
                          " where Estado=1  and IDCliente=" & _idcliente & "  "
@@ -569,14 +569,14 @@ Public Class clsVentas
         If dt.Rows.Count > 0 Then
 
             Try
-                deuda = dt.Rows(0)("Total")
+                totalAbono = dt.Rows(0)("Total")
             Catch ex As Exception
-                deuda = 0
+                totalAbono = 0
             End Try
 
         End If
 
-        Return deuda
+        Return totalAbono
     End Function
 
     ''' <summary>

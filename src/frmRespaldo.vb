@@ -43,20 +43,20 @@ Public Class frmRespaldo
         Dim Verificador As Boolean = False
         ' The restore writes to bdpventresTmp.sdf, not to bdpventres.sdf, the file the backup
         ' reads.
-        Dim enorigen = Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & "\bdpventresTmp.sdf"
-        Dim paginaweb As String = txtRutaImporta.Text
+        Dim restaurada = Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & "\bdpventresTmp.sdf"
+        Dim archivoRespaldo As String = txtRutaImporta.Text
 
-        If paginaweb <> "" And Path.GetExtension(paginaweb) = ".sdf" Then
+        If archivoRespaldo <> "" And Path.GetExtension(archivoRespaldo) = ".sdf" Then
             Try
-                Dim connectBackup As SqlCeConnection = New SqlCeConnection("Data Source=" & paginaweb & "; Encrypt Database=True; File Mode=Read Write;Persist Security Info=False;   Password=<database-password>")
-                Dim Ds As New DataTable
+                Dim connectBackup As SqlCeConnection = New SqlCeConnection("Data Source=" & archivoRespaldo & "; Encrypt Database=True; File Mode=Read Write;Persist Security Info=False;   Password=<database-password>")
+                Dim dtUsuarios As New DataTable
                 Dim Da As New SqlCeDataAdapter("select * FROM usuarios", connectBackup)
-                Da.Fill(Ds)
+                Da.Fill(dtUsuarios)
                 connectBackup.Close()
                 ' A file counts as a backup only if it opens with this password and its usuarios
                 ' table has at least one row. With an empty table nothing is shown and nothing is
                 ' replaced.
-                If (Ds.Rows.Count > 0) Then
+                If (dtUsuarios.Rows.Count > 0) Then
                     Verificador = True
                 End If
             Catch ex As Exception
@@ -66,16 +66,14 @@ Public Class frmRespaldo
 
             If Verificador Then
                 Try
-                    ' DialogResult.OK and MsgBoxResult.Ok share the value 1, so the cast keeps the
-                    ' comparison valid.
-                    Dim vAnswer As MsgBoxResult = CType(MessageBox.Show("¿Está seguro que desea reemplazar datos ?", "Sistema", MessageBoxButtons.OKCancel, MessageBoxIcon.Asterisk), MsgBoxResult)
+                    Dim vAnswer As MsgBoxResult = MessageBox.Show("¿Está seguro que desea reemplazar datos ?", "Sistema", MessageBoxButtons.OKCancel, MessageBoxIcon.Asterisk)
                     If vAnswer = MsgBoxResult.Ok Then
                         ' CopyFile without overwrite throws if the target exists, so an earlier
                         ' temp copy is deleted first.
-                        If My.Computer.FileSystem.FileExists(enorigen) Then
-                            My.Computer.FileSystem.DeleteFile(enorigen)
+                        If My.Computer.FileSystem.FileExists(restaurada) Then
+                            My.Computer.FileSystem.DeleteFile(restaurada)
                         End If
-                        My.Computer.FileSystem.CopyFile(paginaweb, enorigen)
+                        My.Computer.FileSystem.CopyFile(archivoRespaldo, restaurada)
                         MessageBox.Show("Se ha remplazado correctamente los datos, recuerde volver a ingresar con los usuarios creados del nuevo reemplazo. Los cambios serán reflejados en el nuevo inicio de sesión")
                         txtRutaImporta.Text = ""
                     Else

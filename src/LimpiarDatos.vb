@@ -4,11 +4,11 @@
 ''' </summary>
 Public Class LimpiarDatos
     Private Sub btnBorraTodo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnBorraTodo.Click
-        Dim x As New clsGeneral
+        Dim objGeneral As New clsGeneral
         ' Nothing is deleted until the user confirms. With YesNo, only "No" can come back besides
         ' "Yes".
         If MessageBox.Show("¿Está seguro que desea borrar todos los datos ? ", "Sistema", MessageBoxButtons.YesNo, MessageBoxIcon.Information) = System.Windows.Forms.DialogResult.No Then Exit Sub
-        If x.limpiaBase() Then
+        If objGeneral.limpiaBase() Then
             MessageBox.Show("Operación correcta", "Sistema")
         Else
             ' A False result gives no detail about what failed.
@@ -17,9 +17,9 @@ Public Class LimpiarDatos
     End Sub
 
     Private Sub btnBorraOperaciones_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnBorraOperaciones.Click
-        Dim x As New clsGeneral
+        Dim objGeneral As New clsGeneral
         If MessageBox.Show("¿Está seguro que desea borrar todos los datos operacionales ? ", "Sistema", MessageBoxButtons.YesNo, MessageBoxIcon.Information) = System.Windows.Forms.DialogResult.No Then Exit Sub
-        If x.limpiaOperaciones() Then
+        If objGeneral.limpiaOperaciones() Then
             MessageBox.Show("Operación correcta", "Sistema")
         Else
             MessageBox.Show("Falló operación", "Sistema", MessageBoxButtons.OK, MessageBoxIcon.Error)

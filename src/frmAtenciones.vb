@@ -5,14 +5,14 @@ Public Class frmAtenciones
     End Sub
     Public Sub grilla()
         Dim DT As DataTable
-        Dim FD As String = dteFechaDesde.Value.ToString("yyyy-MM-dd")
-        Dim FH As String = dteFechaHasta.Value.ToString("yyyy-MM-dd")
+        Dim fechaDesde As String = dteFechaDesde.Value.ToString("yyyy-MM-dd")
+        Dim fechaHasta As String = dteFechaHasta.Value.ToString("yyyy-MM-dd")
         ' Both pickers start at this date in the designer and their ValueChanged handlers call
         ' here before Load sets them to Now, so no query runs while either still holds it.
-        If FD = "2014-07-07" Or FH = "2014-07-07" Then Exit Sub
+        If fechaDesde = "2014-07-07" Or fechaHasta = "2014-07-07" Then Exit Sub
 
 
-        DT = objPedido.listaAtenciones(txtusuario.Text, FD, FH)
+        DT = objPedido.listaAtenciones(txtusuario.Text, fechaDesde, fechaHasta)
         
         Dim totalsp As Double = 0.0
         Dim propina As Double = 0.0
@@ -84,7 +84,6 @@ Public Class frmAtenciones
         Dim strNumero As String = ""
         Dim strDecimales As String = ""
         Dim strReturnValue As String = ""
-        Dim intSobra As Integer = 0
         Dim booNegativo As Boolean = False
 
         If strValor.Length = 0 Then

@@ -33,15 +33,15 @@ Public Class frmCategoriaProductos
 
     End Sub
     Public Sub llenaTreeview()
-        Dim objdatat As DataTable
+        Dim dtCategorias As DataTable
         ' Clearing first makes Nodes(X) the node just added for row X, so each ID lands on its own
         ' description.
         TreeView1.Nodes.Clear()
-        objdatat = objProductos.listarCategorias()
-        If objdatat.Rows.Count > 0 Then
-            For X As Integer = 0 To objdatat.Rows.Count - 1
-                TreeView1.Nodes.Add(objdatat.Rows(X).Item("Descripcion"))
-                TreeView1.Nodes(X).Name = objdatat.Rows(X).Item("IDCategoria")
+        dtCategorias = objProductos.listarCategorias()
+        If dtCategorias.Rows.Count > 0 Then
+            For X As Integer = 0 To dtCategorias.Rows.Count - 1
+                TreeView1.Nodes.Add(dtCategorias.Rows(X).Item("Descripcion"))
+                TreeView1.Nodes(X).Name = dtCategorias.Rows(X).Item("IDCategoria")
 
             Next
         End If

@@ -15,14 +15,7 @@ Public Class CompraVentaTests
                    JalviNex.My.MyProject.Forms.frmCobrar.txtPagaCon.Text = "1500"
                    UI.Respuestas.Enqueue(DialogResult.Cancel)
                    JalviNex.My.MyProject.Forms.frmCobrar.btnEfectivo.PerformClick()
-                   v = Datos.VentaCon(p1)
-                   folios.Add(v.txtNroDoc.Text)
-                   PrincipalTests.Elige(v.cboCliente, idcli)
-                   v.btnGuardar.PerformClick()
-                   UI.Respuestas.Enqueue(DialogResult.OK)
-                   UI.Respuestas.Enqueue(DialogResult.Cancel)
-                   JalviNex.My.MyProject.Forms.frmCobrar.btnNoPago.PerformClick()
-                   v.Close()
+                   folios.Add(Datos.VentaFiada(p1, idcli))
                End Sub)
         Dim ven As New clsVentas
         Dim rep As New clsReportes

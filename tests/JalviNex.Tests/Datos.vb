@@ -32,6 +32,19 @@ Public Module Datos
         Return v
     End Function
 
+    ''' <summary>A credit sale (btnNoPago) of one unit of the product to the client through Ventas; gives its folio.</summary>
+    Public Function VentaFiada(ByVal idproducto As Integer, ByVal idcliente As Integer) As String
+        Dim v = VentaCon(idproducto)
+        Dim folio = v.txtNroDoc.Text
+        PrincipalTests.Elige(v.cboCliente, idcliente)
+        v.btnGuardar.PerformClick()
+        UI.Respuestas.Enqueue(DialogResult.OK)
+        UI.Respuestas.Enqueue(DialogResult.Cancel)
+        JalviNex.My.MyProject.Forms.frmCobrar.btnNoPago.PerformClick()
+        v.Close()
+        Return folio
+    End Function
+
     ''' <summary>A new client; gives its IDCliente.</summary>
     Public Function Cliente() As Integer
         Dim cli As New clsClientes

@@ -19,14 +19,7 @@ Public Class FiadosTests
                                       Assert.True(sinCaja.IsDisposed)
                                       ' A credit sale of 1000 to the client, then frmFiados on that client.
                                       Dim fia = Function() As frmFiados
-                                                    Dim v = Datos.VentaCon(idprod)
-                                                    folios.Add(v.txtNroDoc.Text)
-                                                    PrincipalTests.Elige(v.cboCliente, idcli)
-                                                    v.btnGuardar.PerformClick()
-                                                    UI.Respuestas.Enqueue(DialogResult.OK)
-                                                    UI.Respuestas.Enqueue(DialogResult.Cancel)
-                                                    JalviNex.My.MyProject.Forms.frmCobrar.btnNoPago.PerformClick()
-                                                    v.Close()
+                                                    folios.Add(Datos.VentaFiada(idprod, idcli))
                                                     principal.mnuFiados.PerformClick()
                                                     Dim fiados = JalviNex.My.MyProject.Forms.frmFiados
                                                     PrincipalTests.Elige(fiados.cboCliente, idcli)
